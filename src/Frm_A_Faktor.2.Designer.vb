@@ -1,0 +1,57 @@
+Partial Class Frm_A_Faktor
+    Inherits ESH.Tools.Form
+
+    Friend WithEvents CmdExit As System.Windows.Forms.Button
+    Friend WithEvents ToltHelp As System.Windows.Forms.ToolTip
+    Friend WithEvents CmdSEdit As System.Windows.Forms.Button
+    Friend WithEvents CmdNew As System.Windows.Forms.Button
+    Friend WithEvents CmdSDelete As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents CmdSNew As System.Windows.Forms.Button
+    Friend WithEvents CmdSave As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtCode As ESH.Tools.Textbox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Z_Date1 As Z_Date
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtSharh As ESH.Tools.Textbox
+    Friend WithEvents cmbUser As ESH.Tools.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents DGW As System.Windows.Forms.DataGridView
+    Friend WithEvents Price_Kala As ESH.Tools.Z_Price
+    Friend WithEvents Price_Vizitor As ESH.Tools.Z_Price
+    Friend WithEvents Price_Mandeh As ESH.Tools.Z_Price
+    Friend WithEvents CMS As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TMI_New As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TMI_Edit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TMI_Delet As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TMI_RPT_Kartex As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Z_S_Sarfasl As Z_Sarfasl
+    Friend WithEvents Z_S_Hazine As Z_Select
+    Friend WithEvents Z_S_Project As Z_Select
+    Friend WithEvents Z_S_Hesab As Z_Hesab
+    Friend WithEvents GRP As System.Windows.Forms.GroupBox
+    Friend WithEvents cmd_Hazine As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtSN As ESH.Tools.Textbox
+    Friend WithEvents cmd_Vizit As System.Windows.Forms.Button
+    Friend WithEvents Price_Takhfif As ESH.Tools.Z_Price
+    Friend WithEvents Price_Hazine As ESH.Tools.Z_Price
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents TxtName As ESH.Tools.Textbox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtTavasot As ESH.Tools.Textbox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtTel As ESH.Tools.Textbox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents CHB_Mal As ESH.Tools.Checkbox
+    Friend WithEvents Price_Mal As ESH.Tools.Z_Price
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents cmbBGN As ESH.Tools.ComboBox
+    Friend WithEvents Z_Person As Z_SH
+End Class
