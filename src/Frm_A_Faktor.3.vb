@@ -2,7 +2,7 @@ Imports RALVELIN.Public
 Imports System.Linq
 
 Partial Public Class Frm_A_Faktor
-    Inherits RALVELIN.Tools.Form
+    Inherits ESH.Tools.Form
 
     Public Sub L_Data()
         ' Any failure below jumps to the error box, and fields filled before it keep their values.

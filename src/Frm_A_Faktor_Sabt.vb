@@ -1,5 +1,5 @@
 Partial Public Class Frm_A_Faktor
-    Inherits RALVELIN.Tools.Form
+    Inherits ESH.Tools.Form
 
     Public Sub CmdSEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSEdit.Click
         ' A call made while the button is hidden does nothing.

@@ -1,5 +1,5 @@
 Partial Class Frm_A_G_Report
-    Inherits RALVELIN.Tools.Form
+    Inherits ESH.Tools.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  

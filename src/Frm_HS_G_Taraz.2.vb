@@ -1,6 +1,6 @@
 Imports RALVELIN.Error.RALVELIN_Error
 Partial Public Class Frm_HS_G_Taraz
-    Inherits RALVELIN.Tools.Form
+    Inherits ESH.Tools.Form
 
     ''' <summary>
     ''' Created once per form, so one tree form is reused by every CmdSelect click and keeps its

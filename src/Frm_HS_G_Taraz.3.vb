@@ -15,7 +15,7 @@ Imports Sarresid.Mdls_Report
 Imports Sarresid.Mdls_Taraz
 Imports RALVELIN.Public.MDLs_Print
 Partial Public Class Frm_HS_G_Taraz
-    Inherits RALVELIN.Tools.Form
+    Inherits ESH.Tools.Form
 
     Sub CmdReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdReport.Click, cmdChart.Click
 

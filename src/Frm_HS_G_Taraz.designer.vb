@@ -1,7 +1,7 @@
 Imports RALVELIN.Tools
 
 Partial Class Frm_HS_G_Taraz
-    Inherits RALVELIN.Tools.Form
+    Inherits ESH.Tools.Form
 
 
     'Do not delete or move it.

@@ -15,7 +15,7 @@ Public Class Frm_K_Vosol
         DGW.ClearSelection()
         Mdl_FrmClosing(Me, Nothing)
     End Sub
-    Public Sub New(ByVal cNoe_Vosol As mdls_Khazaneh.Zen_Noe_Check, Optional ByVal Code_V_Check As Long = 0, Optional ByVal Date_Vosol As String = Nothing)
+    Friend Sub New(ByVal cNoe_Vosol As mdls_Khazaneh.Zen_Noe_Check, Optional ByVal Code_V_Check As Long = 0, Optional ByVal Date_Vosol As String = Nothing)
         Me.cNoe_Vosol = cNoe_Vosol
         ' Only a positive code is kept. With 0, Frm_Load disables saving.
         If Code_V_Check > 0 Then TableCode = Code_V_Check

@@ -1,5 +1,5 @@
 Partial Class MdiMainForm
-    Inherits RALVELIN.Tools.Form
+    Inherits ESH.Tools.Form
 
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents مديريتToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

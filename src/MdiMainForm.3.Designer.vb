@@ -1,5 +1,5 @@
 Partial Class MdiMainForm
-    Inherits RALVELIN.Tools.Form
+    Inherits ESH.Tools.Form
 
     Friend WithEvents خزانهداريToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents تعاريفToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

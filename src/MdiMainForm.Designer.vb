@@ -1,5 +1,5 @@
 Partial Class MdiMainForm
-    Inherits RALVELIN.Tools.Form
+    Inherits ESH.Tools.Form
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  

@@ -1229,7 +1229,7 @@ Module Mdls_Sarresid
 
     End Sub
 
-    Public Function MDL_Form_Load(ByVal MeForm As Form, ByVal NewForm As Object, Optional ByVal TableCode As String = Nothing, Optional ByVal TableName As String = Nothing, Optional ByVal cIs_User As Boolean = True, Optional ByVal isModal As Boolean = True) As DialogResult
+    Public Function MDL_Form_Load(ByVal MeForm As Windows.Forms.Form, ByVal NewForm As Object, Optional ByVal TableCode As String = Nothing, Optional ByVal TableName As String = Nothing, Optional ByVal cIs_User As Boolean = True, Optional ByVal isModal As Boolean = True) As DialogResult
         Dim xForm As Object = NewForm
         Try
             If TableCode <> Nothing Then xForm.TableCode = TableCode
@@ -1248,7 +1248,7 @@ Module Mdls_Sarresid
         Return DialogResult.None
     End Function
 
-    Public Function MDL_Form_SMA(ByVal MeForm As Form, ByVal cNoe_Form As Ze_Noe_Main, Optional ByVal Main_IS_Select As Boolean = False, Optional ByVal cIs_User As Boolean = False, Optional ByVal Code_Edit As Object = Nothing, Optional ByVal x_SQL As String = Nothing) As Long
+    Public Function MDL_Form_SMA(ByVal MeForm As Windows.Forms.Form, ByVal cNoe_Form As Ze_Noe_Main, Optional ByVal Main_IS_Select As Boolean = False, Optional ByVal cIs_User As Boolean = False, Optional ByVal Code_Edit As Object = Nothing, Optional ByVal x_SQL As String = Nothing) As Long
         On Error GoTo L0
         If cIs_User Then
             If ESH_User.Mdl_User_FormS(cNoe_Form.ToString, True) = False Then
