@@ -15,6 +15,8 @@ Module MdlsPoblic
 
     Public ESH_Adad As New Adad_To_Harf
     Public ESH_User As New User
+    Public RALVELIN_Public As Poblic = ESH_Public
+    Public RALVELIN_User As User = ESH_User
     Public ESH_Date As New _Date
 
     Public ID_Server As Integer = -1

@@ -4,15 +4,17 @@ Namespace ESH.Error
         ' Kinds of message. Callers also pass the numbers and MsgBoxStyle values: 0 information,
         ' 1 warning, 2 error, 4 and 5 a question answered Yes or No (5 with a warning sign).
         Public Enum Noe_Msgbox
-            MsgBox_Info = 0 : Msg_Info = 0 : Kh_Information = 0 : msg_Information = 0 : vbInformation = 0 : vbNormal = 0
-            Warning = 1 : Kh_Warning = 1 : msgwarning = 1 : Trk = 1
-            MsgBox_Error = 2 : MsgBox_Critical = 2 : vbCritical = 2 : Err = 2
+            MsgBox_Info = 0 : Msg_Info = 0 : Kh_Information = 0 : msg_Information = 0 : vbInformation = 0 : vbNormal = 0 : information_ = 0
+            Nofication_Ok = 0 : vbInformation_Ok = 0 : zs_Information = 0
+            Warning = 1 : Kh_Warning = 1 : msgwarning = 1 : Trk = 1 : Exclamation_ = 1 : Monaf = 1
+            MsgBox_Error = 2 : MsgBox_Critical = 2 : vbCritical = 2 : Err = 2 : Error_Ok = 2 : zs_Error = 2 : Chon = 2
             MsgBox_Yes_No = 4 : Yes_No = 4 : YesNo = 4 : vbYesNo = 4 : msgbox_yesno = 4 : Msg_Ask = 4
+            QuestionYes_No = 4 : vbQuestion_YesNo = 4 : Question_ = 4
             MsgBox_QDanger = 5 : Vrk_Nh = 5
         End Enum
         ' The first button is the default one.
         Public Enum Noe_Button
-            OK = 0 : Kh_OK = 0 : vbOKOnly = 0 : vbDefaultButton1 = 0 : Btn_Default = 0
+            OK = 0 : Kh_OK = 0 : vbOKOnly = 0 : vbDefaultButton1 = 0 : Btn_Default = 0 : OK_ = 0
         End Enum
 
         Public ESH_Public As ESH.Public.Poblic
