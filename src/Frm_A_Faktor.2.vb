@@ -84,14 +84,14 @@ Partial Public Class Frm_A_Faktor
 
                 Me.Text = "فاكتور فروش"
                 GRP.Text = "مشخصات خريدار"
-            Case Mdls_Anbar.Zen_Noe_Faktor.F_B_Forosh
+            Case Mdls_Anbar.Zen_Noe_Faktor.F_F_Barghasht
                 Me.Text = "فاكتور برگشت از فروش"
                 GRP.Text = "مشخصات خريدار"
                 b_LBL.Visible = True
                 b_TXT.Visible = True
                 b_TXT.Text = Mid(Code_F_B, 3)
                 Is_Barghasht = True
-            Case Mdls_Anbar.Zen_Noe_Faktor.PF_Kharid
+            Case Mdls_Anbar.Zen_Noe_Faktor.F_F_PishFaktor
                 Me.Text = "پيش فاكتور"
                 GRP.Text = "مشخصات درخواست كننده"
                 cmbBGN.Visible = False
@@ -109,8 +109,8 @@ Partial Public Class Frm_A_Faktor
             ' Code_H_F, matching the columns Find_Sarfasl reads for each type.
             Case Mdls_Anbar.Zen_Noe_Faktor.F_K_Barghasht, Mdls_Anbar.Zen_Noe_Faktor.F_Forosh
                 Z_Person.Z_SQL = " AND Code_H_K IS Not Null"
-            Case Mdls_Anbar.Zen_Noe_Faktor.F_B_Forosh, Mdls_Anbar.Zen_Noe_Faktor.F_Kharid, _
-                 Mdls_Anbar.Zen_Noe_Faktor.PF_Kharid
+            Case Mdls_Anbar.Zen_Noe_Faktor.F_F_Barghasht, Mdls_Anbar.Zen_Noe_Faktor.F_Kharid, _
+                 Mdls_Anbar.Zen_Noe_Faktor.F_F_PishFaktor
                 Z_Person.Z_SQL = " AND Code_H_F IS Not Null"
 
         End Select
@@ -175,8 +175,8 @@ Partial Public Class Frm_A_Faktor
             Select Case Noe_Faktor
                 Case Mdls_Anbar.Zen_Noe_Faktor.F_K_Barghasht, Mdls_Anbar.Zen_Noe_Faktor.F_Forosh
                     CodeH_P = E_Data.Find_Dual_Data(Me, "Select Code_H_K,Code_SF_K From A_T_Person Where Code_AP =" & Val(Z_Person.z_ID), Code_SF)
-                Case Mdls_Anbar.Zen_Noe_Faktor.F_B_Forosh, Mdls_Anbar.Zen_Noe_Faktor.F_Kharid, _
-                     Mdls_Anbar.Zen_Noe_Faktor.PF_Kharid
+                Case Mdls_Anbar.Zen_Noe_Faktor.F_F_Barghasht, Mdls_Anbar.Zen_Noe_Faktor.F_Kharid, _
+                     Mdls_Anbar.Zen_Noe_Faktor.F_F_PishFaktor
                     CodeH_P = E_Data.Find_Dual_Data(Me, "Select Code_H_F,Code_SF_F From A_T_Person Where Code_AP =" & Val(Z_Person.z_ID), Code_SF)
             End Select
         End If

@@ -169,9 +169,9 @@ Public Class Frm_K_Naghd
     Private Sub txt_Babat_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txt_Babat.KeyDown
         If e.KeyCode <> Keys.Enter Then Exit Sub
         If sender.text = "" Then Exit Sub
-        If Mdl_Sanad.MDL_IS_Project(Me) Then
+        If Mdls_Sanad.MDL_IS_Project(Me) Then
             Z_Project.Focus()
-        ElseIf Mdl_Sanad.MDL_IS_Hazineh(Me) Then
+        ElseIf Mdls_Sanad.MDL_IS_Hazineh(Me) Then
             z_Hazineh.Focus()
         Else
             Z_Multi1.CmdSNew.Focus()
@@ -201,15 +201,15 @@ Public Class Frm_K_Naghd
 
             Case txt_Babat.Name
                 If sender.text = "" Then Exit Sub
-                If Mdl_Sanad.MDL_IS_Project(Me) Then
+                If Mdls_Sanad.MDL_IS_Project(Me) Then
                     Z_Project.Focus()
-                ElseIf Mdl_Sanad.MDL_IS_Hazineh(Me) Then
+                ElseIf Mdls_Sanad.MDL_IS_Hazineh(Me) Then
                     z_Hazineh.Focus()
                 Else
                     Z_Multi1.CmdSNew.Focus()
                 End If
             Case Z_Project.Name
-                If Mdl_Sanad.MDL_IS_Hazineh(Me) Then
+                If Mdls_Sanad.MDL_IS_Hazineh(Me) Then
                     z_Hazineh.Focus()
                 Else
                     Z_Multi1.CmdSNew.Focus()

@@ -10,7 +10,7 @@ Partial Public Class MdiMainForm
 
 #Region " Tab Sanad "
 
-    Private Sub Mt_A_F_Anbar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Mt_A_F_Anbar.Click, Mt_A_F_Forosh.Click, Mt_A_F_Forosh_Edit.Click, Mt_A_F_Kharid.Click, Mt_A_F_Kharid_Edit.Click, Mt_A_F_Pish.Click, Mt_A_F_Tolid.Click
+    Private Sub Mt_A_F_Anbar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Mt_A_F_Anbar.Click, Mt_A_F_Forosh.Click, Mt_A_F_Forosh_Edit.Click, Mt_A_F_Kharid.Click, Mt_A_F_Kharid_Edit.Click, Mt_A_F_Pish.Click, Mt_A_F_Tolid.Click, Mt_A_F_Tolid_Riz.Click
         ' Dispatch is by the sender's Name through late binding, so every sender must expose a
         ' Name. A name with no matching Case does nothing.
         Select Case sender.name
@@ -230,7 +230,7 @@ Partial Public Class MdiMainForm
         Dim dtRows As New DataTable
         ' If the query fails, the method returns before the panel is cleared, so the old buttons
         ' stay. Rows are the user's own or public ones, limited to IS_Main = 1 and BGN = 1.
-        If Not Open_Data(Me, dtRows, "Select * from User_Save_Report Where IS_Main = 1 AND BGN = 1 AND (IS_Public = 1 OR Code_User =" & ESH_User.z_User.Code_User & ")", True) Then Return
+        If Not E_Data.Open_Data(Me, dtRows, "Select * from User_Save_Report Where IS_Main = 1 AND BGN = 1 AND (IS_Public = 1 OR Code_User =" & ESH_User.z_User.Code_User & ")", True) Then Return
 
         Dim Btn As Button
         Report_Panel.Controls.Clear()

@@ -122,11 +122,11 @@ Partial Public Class MdiMainForm
     End Sub
 
 
-    Private Sub Mt_S_Excel_Click(sender As Object, e As EventArgs)
+    Private Sub Mt_S_Excel_Click(sender As Object, e As EventArgs) Handles Mt_S_Excel.Click
         MDL_Form_Load(Me, New frm_Import_Excell(ESH_User.z_User.Code_User, MeDate), Nothing, Nothing, True, True)
     End Sub
 
-    Private Sub mt_HS_Import_Excell_Click(sender As Object, e As EventArgs)
+    Private Sub mt_HS_Import_Excell_Click(sender As Object, e As EventArgs) Handles mt_HS_Import_Excell.Click
         MDL_Form_Load(Me, New frm_HS_Import_Excell(), Nothing, Nothing, True, True)
     End Sub
 
