@@ -33,6 +33,5 @@ Partial Public Class Frm_HS_G_Taraz
     Public TableCode As Long
     Public TableName As String
     Dim Str_Costum_RPT As String
-    Dim Sanad_Eftetahi As String, Sanad_Ekhtetamie As String
     Dim Str_Costum_Noe As Mdls_Sanad.Zen_Noe_Tree
 End Class
