@@ -73,7 +73,7 @@ Public NotInheritable Class Frm_Splash
                     ' the Catch shows the error and exits.
                     Dim Com_Sh() As String = Split(Command, "&")
                     If Com_Sh.Length > 1 Then
-                        If Left(Com_Sh(1), 1) = "U" Then
+                        If Strings.Left(Com_Sh(1), 1) = "U" Then
                             Dim ID() As String = Split(Com_Sh(1), ",")
                             If Mdl_UserCheck(Frm_ST_Load, ID(1), ID(2), ID(3), ID(4)) Then
                                 Mdl_Setting_Dore_Load(ID(1), ID(2))
