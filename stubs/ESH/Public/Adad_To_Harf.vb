@@ -20,7 +20,8 @@ Namespace ESH.Public
             Dim I As Integer = 0
             Do While xNum > 0
                 Dim xSe As Integer = CInt(xNum Mod 1000)
-                If xSe > 0 Then xStr = Se_Ragham(xSe) & Rade(I) & If(xStr = "", "", " و " & xStr)
+                ' A thousand is "هزار", not "يك هزار".
+                If xSe > 0 Then xStr = If(xSe = 1 AndAlso I = 1, "هزار", Se_Ragham(xSe) & Rade(I)) & If(xStr = "", "", " و " & xStr)
                 xNum = Decimal.Truncate(xNum / 1000) : I += 1
             Loop
             If Val(Convert.ToString(Number).Replace(",", "")) < 0 Then xStr = "منفي " & xStr
