@@ -60,7 +60,7 @@ Public Class Frm_HS_Prv
     ''' </summary>
     Private Function Source_SQL() As String
         If Is_Daftar() Then Return "Select * From " & Name_View_Daftar & " Order By Radif"
-        If Main_Noe >= Zen_Noe_HSG.zn_HSG_Rozname And Main_Noe <= Zen_Noe_HSG.zn_HSG_Rozname_TAX Then Return "Select * From Tmp_HS_Rozname_" & ID_SYS_TMP
+        If Main_Noe >= Zen_Noe_HSG.zn_HSG_Rozname And Main_Noe <= Zen_Noe_HSG.zn_HSG_Rozname_TAX Then Return "Select * From Tmp_HS_Rozname_" & ID_SYS_TMP & " Order By radif"
         Dim xWhere As String = SQL_Report
         If Main_Noe < Zen_Noe_HSG.zn_HSG_TarazSF_2 Or Main_Noe = Zen_Noe_HSG.zn_HSG_Sod Then xWhere &= SQL_Formula_Code_H
         Return "Select * From Tmp_HS_Trz_Pr_" & ID_SYS_TMP & " AS H Where 1=1 " & xWhere & " Order By radif"
@@ -73,7 +73,7 @@ Public Class Frm_HS_Prv
             C.ReadOnly = False
         Next
         If Is_Daftar() Then Daftar_Mande(DT)
-        Dim R As DataRow = Sum_Row(DT, Code_Sath = -1 And Not Is_Daftar())
+        Dim R As DataRow = Sum_Row(DT, Code_Sath = -1 And Main_Noe < Zen_Noe_HSG.zn_HSG_Daftar_H)
         If Main_Noe = Zen_Noe_HSG.zn_HSG_Sod AndAlso R IsNot Nothing Then
             Dim Sod As Double = Val(ESH_Public.Null_Load(R("Bes"))) - Val(ESH_Public.Null_Load(R("Bed")))
             lblSod.Text = IIf(Sod >= 0, "سود خالص: ", "زيان خالص: ") & Format(Math.Abs(Sod), "#,0")
