@@ -92,14 +92,14 @@ Public Class Frm_HS_G_Tree
         Dim M As Double = 0
         For Each R As DataRow In DT.Rows
             Dim H As String = R("Code_H").ToString.Trim
-            Dim SF As Long = Val(ESH_Public.Null_Load(R("Code_SF")))
+            Dim SF As Long = Frm_HS_Prv.Nz(R("Code_SF"))
             If P.Length = 1 Then
                 If Not H.StartsWith(P(0)) Then Continue For
             Else
                 If SF <> Val(P(1)) Then Continue For
                 If P(0) <> "" And H <> P(0) Then Continue For
             End If
-            M += Val(ESH_Public.Null_Load(R("Mande")))
+            M += Frm_HS_Prv.Nz(R("Mande"))
         Next
         Return M
     End Function

@@ -75,7 +75,7 @@ Public Class Frm_HS_Prv
         If Is_Daftar() Then Daftar_Mande(DT)
         Dim R As DataRow = Sum_Row(DT, Code_Sath = -1 And Main_Noe < Zen_Noe_HSG.zn_HSG_Daftar_H)
         If Main_Noe = Zen_Noe_HSG.zn_HSG_Sod AndAlso R IsNot Nothing Then
-            Dim Sod As Double = Val(ESH_Public.Null_Load(R("Bes"))) - Val(ESH_Public.Null_Load(R("Bed")))
+            Dim Sod As Double = Nz(R("Bes")) - Nz(R("Bed"))
             lblSod.Text = IIf(Sod >= 0, "سود خالص: ", "زيان خالص: ") & Format(Math.Abs(Sod), "#,0")
         End If
         DGW.DataSource = DT
@@ -106,11 +106,16 @@ Public Class Frm_HS_Prv
     Public Shared Sub Daftar_Mande(ByVal DT As DataTable)
         Dim Mnd As Double = 0
         For Each R As DataRow In DT.Rows
-            Mnd += Val(ESH_Public.Null_Load(R("Bed"))) - Val(ESH_Public.Null_Load(R("Bes")))
+            Mnd += Nz(R("Bed")) - Nz(R("Bes"))
             R("Mande") = Math.Abs(Mnd)
             R("Tashkhis") = Tashkhis(Mnd)
         Next
     End Sub
+
+    Public Shared Function Nz(ByVal X As Object) As Double
+        If X Is Nothing OrElse IsDBNull(X) Then Return 0
+        Return Val(X)
+    End Function
 
     Public Shared Function Tashkhis(ByVal Mnd As Double) As String
         If Mnd > 0 Then Return "بد"
@@ -129,7 +134,7 @@ Public Class Frm_HS_Prv
         Dim Codes As New HashSet(Of String)
         If Has_H Then
             For Each R As DataRow In DT.Rows
-                Codes.Add(ESH_Public.Null_Load(R("Code_H")) & "")
+                Codes.Add(R("Code_H").ToString.Trim)
             Next
         End If
         Dim S As DataRow = DT.NewRow
@@ -139,14 +144,14 @@ Public Class Frm_HS_Prv
             Dim Tot As Double = 0
             For Each R As DataRow In DT.Rows
                 If Only_Roots And Has_H Then
-                    Dim H As String = ESH_Public.Null_Load(R("Code_H")) & ""
+                    Dim H As String = R("Code_H").ToString.Trim
                     Dim Is_Child As Boolean = False
                     For L As Integer = 1 To H.Length - 1
                         If Codes.Contains(H.Substring(0, L)) Then Is_Child = True : Exit For
                     Next
                     If Is_Child Then Continue For
                 End If
-                Tot += Val(ESH_Public.Null_Load(R(C)))
+                Tot += Nz(R(C))
             Next
             S(C) = Tot
         Next
@@ -154,7 +159,7 @@ Public Class Frm_HS_Prv
             If DT.Columns.Contains(xName) Then S(xName) = "جمع" : Exit For
         Next
         If DT.Columns.Contains("Mande") Then
-            Dim Mnd As Double = Val(ESH_Public.Null_Load(S("Bed"))) - Val(ESH_Public.Null_Load(S("Bes")))
+            Dim Mnd As Double = Nz(S("Bed")) - Nz(S("Bes"))
             S("Mande") = Math.Abs(Mnd)
             If DT.Columns.Contains("Tashkhis") Then S("Tashkhis") = Tashkhis(Mnd)
         End If
@@ -176,8 +181,8 @@ Public Class Frm_HS_Prv
             Exit Sub
         End If
         If Main_Noe >= Zen_Noe_HSG.zn_HSG_Rozname Then Exit Sub
-        Dim H As String = IIf(DT.Columns.Contains("Code_H"), ESH_Public.Null_Load(R("Code_H")) & "", "")
-        Dim SF As Long = IIf(DT.Columns.Contains("Code_SF"), Val(ESH_Public.Null_Load(R("Code_SF"))), 0)
+        Dim H As String = If(DT.Columns.Contains("Code_H"), R("Code_H").ToString.Trim, "")
+        Dim SF As Long = If(DT.Columns.Contains("Code_SF"), Nz(R("Code_SF")), 0)
         Dim W As String = "XT"
         Dim Noe As Zen_Noe_HSG = Zen_Noe_HSG.zn_HSG_Daftar_H
         Dim Caption As String = "دفتر حساب " & H

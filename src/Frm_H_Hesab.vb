@@ -109,7 +109,7 @@ Public Class Frm_H_Hesab
         If Not ESH_User.Mdl_User_New() Then Exit Sub
         Dim P As String = Nothing
         If TRV.SelectedNode IsNot Nothing Then P = TRV.SelectedNode.Tag
-        Dim L As Integer = IIf(P Is Nothing, 0, Sath_Index(P) + 1)
+        Dim L As Integer = If(P Is Nothing, 0, Sath_Index(P) + 1)
         If L < 0 Or L > Mdls_Hesab.H_Sath.Length - 1 Then Exit Sub
         Dim F As New Frm_H_Hesab_New
         F.Code_GH = P
