@@ -20,9 +20,13 @@ Namespace ESH.HardLock
         End Function
 
         ' Looks for the lock of the software: none is found, so the check fails and there is no trial.
+        ' The refusal goes to the error log and the console; no box waits for an answer, so a start
+        ' without the lock ends by itself.
         Public Function Check_Lock(ByVal Noe_Software As xNoe_Software, ByVal Date_Update As String, ByRef IS_Terial As Boolean, Optional ByVal UIS As String = "") As Boolean
             IS_Terial = False
-            E_Error.MDL_MsgBox("قفل سخت افزاري نرم افزار يافت نشد", ESH.Error.ESH_Error.Noe_Msgbox.MsgBox_Error, "قفل سخت افزاري")
+            Const Message As String = "قفل سخت افزاري نرم افزار يافت نشد (hardware lock not found)"
+            Console.Error.WriteLine(Message)
+            E_Error.Error_Box(New InvalidOperationException(Message), Nothing, False, "E_Lock.Check_Lock " & Noe_Software.ToString)
             Return False
         End Function
 
