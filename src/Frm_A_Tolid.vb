@@ -194,7 +194,7 @@ Public Class Frm_A_Tolid
         End If
         '2- Zakhire dar BD
         If S_Data() Then
-            ESH_Public.User_Log(ZS_User_Log.US_UA, Me.txtCode.Text, Me.Text & " " & Me.txtSharh.Text)
+            ESH_Public.User_Log(ESH.Public.User.ZS_User_Log.US_UA, Me.txtCode.Text, Me.Text & " " & Me.txtSharh.Text)
             Back_SMA = Windows.Forms.DialogResult.Yes
             MDL_Ob_ENTM()
             Empty()

@@ -89,7 +89,7 @@ Public Class Frm_HS_Copy
         If S_Data() = False Then Exit Sub
         ' The log entry is written only after the copy has succeeded.
         ESH_Public.User_Log(ESH.Public.User.ZS_User_Log.Hs_Sanad, txtCode.Text, Me.Text & " " & Z_SH1.z_ID)
-        MDL_MsgBox("كپي سند با موفقيت انجام شد")
+        E_Error.MDL_MsgBox("كپي سند با موفقيت انجام شد")
         Me.DialogResult = Windows.Forms.DialogResult.Yes
 
     End Sub
@@ -112,7 +112,7 @@ Public Class Frm_HS_Copy
         ' Val is applied to the number here and in both inserts, so the duplicate check tests
         ' exactly the number that gets written.
         If E_Data.Find_Data(Me, "Select Code_S From HS_Sanad Where Code_S =" & Val(txtCode.Text)) <> Nothing Then
-            MDL_MsgBox("اين شماره سند موجود مي باشد، لطفا شماره جديد وارد كنيد")
+            E_Error.MDL_MsgBox("اين شماره سند موجود مي باشد، لطفا شماره جديد وارد كنيد")
             Focus_(txtCode)
         Else
 

@@ -147,7 +147,7 @@ Public Class frm_A_Tolid_Formula
         If Z_SH_Shobe.Check_Validate = False Then Exit Sub
 
         If S_Data() = True Then
-            ESH_Public.User_Log(User.ZS_User_Log.Ed, txtCode.Text, Me.Text & " " & txtSharh.Text)
+            ESH_Public.User_Log(ESH.Public.User.ZS_User_Log.Ed, txtCode.Text, Me.Text & " " & txtSharh.Text)
             Back_SMA = DialogResult.Yes
             MDL_Ob_ENTM()
             ' Empty sets TableCode to 0, so the next save builds an INSERT instead of an UPDATE.
