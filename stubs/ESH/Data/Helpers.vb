@@ -1,0 +1,45 @@
+' Stand-in for ESH.Data (SQL Server access): the SQL Server built-ins the program's SQL uses, made once in each schema.
+Namespace ESH.Data
+    Partial Class Databank
+        Friend Const Helpers As String = "
+CREATE FUNCTION {S}.getdate() RETURNS timestamp LANGUAGE sql STABLE AS 'SELECT localtimestamp(3)::timestamp';
+CREATE FUNCTION {S}.len(text) RETURNS int LANGUAGE sql IMMUTABLE AS 'SELECT length(rtrim($1))';
+CREATE FUNCTION {S}.len(bigint) RETURNS int LANGUAGE sql IMMUTABLE AS 'SELECT length($1::text)';
+CREATE FUNCTION {S}.left(bigint, int) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT left($1::text, $2)';
+CREATE FUNCTION {S}.right(bigint, int) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT right($1::text, $2)';
+CREATE FUNCTION {S}.charindex(text, text) RETURNS int LANGUAGE sql IMMUTABLE AS 'SELECT strpos($2, $1)';
+CREATE FUNCTION {S}.replicate(text, int) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT repeat($1, $2)';
+CREATE FUNCTION {S}.space(int) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT repeat('' '', $1)';
+CREATE FUNCTION {S}.str_plus(text, text) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT $1 || $2';
+CREATE OPERATOR {S}.+ (LEFTARG = text, RIGHTARG = text, FUNCTION = {S}.str_plus);
+CREATE VIEW {S}.sysobjects AS
+  SELECT c.oid::int AS id, c.relname::varchar AS name, (CASE c.relkind WHEN 'v' THEN 'V ' ELSE 'U ' END)::char(2) AS xtype
+    FROM pg_class c WHERE c.relnamespace = '{s}'::regnamespace AND c.relkind IN ('r', 'v', 'p')
+  UNION ALL
+  SELECT p.oid::int, p.proname::varchar, (CASE p.prokind WHEN 'p' THEN 'P ' ELSE 'FN' END)::char(2)
+    FROM pg_proc p WHERE p.pronamespace = '{s}'::regnamespace;
+CREATE FUNCTION {S}.object_id(text, text DEFAULT NULL) RETURNS int LANGUAGE sql STABLE AS
+  'SELECT id FROM {S}.sysobjects WHERE name = lower(regexp_replace(replace(replace($1, ''['', ''''), '']'', ''''), ''^.*\.'', '''')) LIMIT 1';
+CREATE PROCEDURE {S}.del_filde(text) LANGUAGE plpgsql AS $$
+DECLARE r record; nm text := lower(trim(both '#' from regexp_replace(replace(replace($1, '[', ''), ']', ''), '^.*\.', '')));
+BEGIN
+  FOR r IN SELECT c.relkind, n.nspname FROM pg_class c JOIN pg_namespace n ON n.oid = c.relnamespace
+      WHERE c.relname = nm AND c.relkind IN ('r', 'v') AND (n.nspname = current_schema() OR n.oid = pg_my_temp_schema()) LOOP
+    EXECUTE format(CASE r.relkind WHEN 'v' THEN 'DROP VIEW %I.%I CASCADE' ELSE 'DROP TABLE %I.%I CASCADE' END, r.nspname, nm);
+  END LOOP;
+  FOR r IN SELECT p.oid::regprocedure::text AS sig, p.prokind FROM pg_proc p WHERE p.proname = nm AND p.pronamespace = current_schema()::regnamespace LOOP
+    EXECUTE CASE r.prokind WHEN 'p' THEN 'DROP PROCEDURE ' ELSE 'DROP FUNCTION ' END || r.sig || ' CASCADE';
+  END LOOP;
+END $$;
+CREATE PROCEDURE {S}.sp_rename(text, text, text DEFAULT NULL) LANGUAGE plpgsql AS $$
+DECLARE p text[] := string_to_array(lower(regexp_replace(replace(replace($1, '[', ''), ']', ''), '^dbo\.', '')), '.');
+BEGIN
+  IF upper(coalesce($3, '')) = 'COLUMN' THEN
+    EXECUTE format('ALTER TABLE %I RENAME COLUMN %I TO %I', p[1], p[2], lower($2));
+  ELSE
+    EXECUTE format('ALTER TABLE %I RENAME TO %I', p[1], lower($2));
+  END IF;
+END $$;
+"
+    End Class
+End Namespace
