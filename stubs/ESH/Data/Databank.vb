@@ -141,7 +141,11 @@ Namespace ESH.Data
                     Run_Pg(C, "CREATE SCHEMA " & TSql.Quote(Schema) & ";" & Helpers.Replace("{S}", TSql.Quote(Schema)).Replace("{s}", Schema))
                     For Each B As String In Batches
                         Dim P As String = Translate(B)
-                        If P <> "" Then Run_Pg(C, P)
+                        Try
+                            If P <> "" Then Run_Pg(C, P)
+                        Catch ex As Exception
+                            Throw New Exception(ex.Message & vbCrLf & B & vbCrLf & P, ex)
+                        End Try
                     Next
                     T.Commit()
                 End Using

@@ -7,6 +7,8 @@ CREATE FUNCTION {S}.len(text) RETURNS int LANGUAGE sql IMMUTABLE AS 'SELECT leng
 CREATE FUNCTION {S}.len(bigint) RETURNS int LANGUAGE sql IMMUTABLE AS 'SELECT length($1::text)';
 CREATE FUNCTION {S}.left(bigint, int) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT left($1::text, $2)';
 CREATE FUNCTION {S}.right(bigint, int) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT right($1::text, $2)';
+CREATE FUNCTION {S}.ltrim(bigint) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT $1::text';
+CREATE FUNCTION {S}.rtrim(bigint) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT $1::text';
 CREATE FUNCTION {S}.charindex(text, text) RETURNS int LANGUAGE sql IMMUTABLE AS 'SELECT strpos($2, $1)';
 CREATE FUNCTION {S}.replicate(text, int) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT repeat($1, $2)';
 CREATE FUNCTION {S}.space(int) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT repeat('' '', $1)';
@@ -39,6 +41,28 @@ BEGIN
   ELSE
     EXECUTE format('ALTER TABLE %I RENAME TO %I', p[1], lower($2));
   END IF;
+END $$;
+CREATE PROCEDURE {S}.alter_with_views(text, text) LANGUAGE plpgsql AS $$
+DECLARE names text[] := '{}'; defs text[] := '{}'; r record; i int;
+BEGIN
+  FOR r IN WITH RECURSIVE v(oid, lvl) AS (
+      SELECT DISTINCT rw.ev_class, 1 FROM pg_depend d JOIN pg_rewrite rw ON rw.oid = d.objid
+        WHERE d.refobjid = $1::regclass AND rw.ev_class <> $1::regclass
+      UNION
+      SELECT DISTINCT rw.ev_class, v.lvl + 1 FROM v JOIN pg_depend d ON d.refobjid = v.oid JOIN pg_rewrite rw ON rw.oid = d.objid
+        WHERE rw.ev_class <> v.oid)
+    SELECT c.relname, max(v.lvl) AS lvl, pg_get_viewdef(c.oid) AS def FROM v JOIN pg_class c ON c.oid = v.oid
+      GROUP BY c.oid, c.relname ORDER BY 2 DESC LOOP
+    names := names || r.relname::text; defs := defs || r.def;
+  END LOOP;
+  FOR i IN 1 .. coalesce(array_length(names, 1), 0) LOOP EXECUTE format('DROP VIEW IF EXISTS %I CASCADE', names[i]); END LOOP;
+  EXECUTE $2;
+  FOR i IN REVERSE coalesce(array_length(names, 1), 0) .. 1 LOOP
+    BEGIN
+      EXECUTE format('CREATE VIEW %I AS %s', names[i], defs[i]);
+    EXCEPTION WHEN others THEN NULL;
+    END;
+  END LOOP;
 END $$;
 "
     End Class

@@ -159,6 +159,10 @@ Namespace ESH.Data
                             If nx IsNot Nothing AndAlso nx.T = "(" Then t = New Tok(TK.Word, "coalesce")
                         Case "PRIMARY", "UNIQUE"
                             pkDepth = depth + 1
+                        Case "CONSTRAINT"
+                            ' SQL Server takes a table constraint without the comma before it
+                            If depth = 1 AndAlso pv IsNot Nothing AndAlso pv.T <> "," AndAlso pv.T <> "(" AndAlso i + 2 < src.Count AndAlso
+                                (src(i + 2).U = "PRIMARY" OrElse src(i + 2).U = "FOREIGN" OrElse src(i + 2).U = "UNIQUE") Then L.Add(New Tok(TK.Sym, ","))
                         Case "ASC", "DESC"
                             If pkDepth > 0 AndAlso depth >= pkDepth Then i += 1 : Continue While
                         Case "IDENTITY"
@@ -267,7 +271,7 @@ Namespace ESH.Data
                 End If
                 Dim u As String = t.U
                 If u = "CASE" Then caseD += 1
-                If d = 0 AndAlso cur.Count > 0 AndAlso StmtStart.Contains(u) AndAlso Not (u = "END" AndAlso caseD > 0) Then
+                If d = 0 AndAlso cur.Count > 0 AndAlso StmtStart.Contains(u) AndAlso Not ((u = "END" OrElse u = "ELSE") AndAlso caseD > 0) Then
                     Dim pv As Tok = cur(cur.Count - 1)
                     Dim first As String = cur(0).U
                     Dim split As Boolean = True
@@ -278,7 +282,7 @@ Namespace ESH.Data
                                 pv.U = "DISTINCT" OrElse (first = "IF" AndAlso Not cur.Exists(Function(x) x.U = "BEGIN")) AndAlso False)
                         Case "SET"
                             split = Not (first = "UPDATE" AndAlso Not cur.Exists(Function(x) x.U = "SET")) AndAlso pv.U <> "ALTER" AndAlso Not (first = "ALTER" AndAlso pv.T = ")")
-                            If pv.U = "DROP" OrElse (pv.U = "ON" AndAlso first = "ALTER") Then split = False
+                            If pv.U = "DROP" OrElse pv.U = "ON" OrElse pv.U = "DELETE" OrElse pv.U = "UPDATE" Then split = False
                             If first = "ALTER" AndAlso pv.U = "DEFAULT" Then split = False
                         Case "UPDATE", "DELETE"
                             split = pv.U <> "ON" AndAlso pv.U <> "FOR"
@@ -461,18 +465,25 @@ Namespace ESH.Data
                         nn = ", ALTER COLUMN " & c & " DROP NOT NULL"
                     End If
                     Dim ty As String = Join(tl)
-                    Return head & " ALTER COLUMN " & c & " TYPE " & ty & " USING " & c & "::" & ty & nn
+                    Return WithViews(st(2).T, head & " ALTER COLUMN " & c & " TYPE " & ty & " USING " & c & "::" & ty & nn)
                 Case "DROP"
                     If rest.Count > 0 AndAlso rest(0).U = "COLUMN" Then
                         Dim parts As New List(Of String)
                         For Each a In SplitArgs(rest, 1, rest.Count)
                             parts.Add("DROP COLUMN " & Join(a))
                         Next
-                        Return head & " " & String.Join(", ", parts)
+                        Return WithViews(st(2).T, head & " " & String.Join(", ", parts))
                     End If
+                    ' a default is no constraint here, and does not stand in the way of a column change
+                    If rest.Count > 1 AndAlso rest(0).U = "CONSTRAINT" AndAlso rest(1).T.Trim(""""c).ToUpperInvariant().StartsWith("DF_") Then Return ""
                     Return head & " DROP " & Join(rest)
             End Select
             Return Join(st)
+        End Function
+
+        ' The views over a table are set aside while its columns change, as SQL Server allows.
+        Private Shared Function WithViews(ByVal Table As String, ByVal Stmt As String) As String
+            Return "CALL alter_with_views('" & Table.Trim(""""c).ToLowerInvariant() & "', $q$" & Stmt & "$q$)"
         End Function
 
         '--------------------------------------------------------------------- procedural
@@ -497,7 +508,7 @@ Namespace ESH.Data
                         If nextU = "BEGIN" Then
                             stack.Push("#" & closer) ' BEGIN will take it
                         Else
-                            closeAfterOne.Push(closer)
+                            closeAfterOne.Push(closer & "|" & stack.Count)
                             Continue For
                         End If
                         Continue For
@@ -514,7 +525,7 @@ Namespace ESH.Data
                         If idx + 1 < S.Count AndAlso S(idx + 1)(0).U = "BEGIN" Then
                             stack.Push("#END IF;")
                         Else
-                            closeAfterOne.Push("END IF;")
+                            closeAfterOne.Push("END IF;|" & stack.Count)
                         End If
                         Continue For
                     Case "BEGIN"
@@ -551,8 +562,8 @@ Namespace ESH.Data
                         End If
                     Case "SELECT"
                         sb.Append(PlSelect(st)).Append(vbLf)
-                    Case "RETURN"
-                        sb.Append(Join(st)).Append(";").Append(vbLf)
+                    Case "RETURN", "RETURN QUERY"
+                        sb.Append(Join(TopLimit(st))).Append(";").Append(vbLf)
                     Case "EXECUTE", "EXEC"
                         If st.Count > 1 AndAlso st(1).T = "(" Then
                             sb.Append("EXECUTE " & Join(st.GetRange(1, st.Count - 1)) & ";").Append(vbLf)
@@ -572,14 +583,11 @@ Namespace ESH.Data
         End Function
 
         Private Shared Sub CloseSingles(ByVal sb As StringBuilder, ByVal one As Stack(Of String), ByVal stack As Stack(Of String), ByVal S As List(Of List(Of Tok)), ByVal idx As Integer)
-            ' a single-statement IF/WHILE body ends after one complete statement (unless ELSE follows)
-            While one.Count > 0 AndAlso (stack.Count = 0 OrElse True)
-                If idx + 1 < S.Count AndAlso S(idx + 1)(0).U = "ELSE" AndAlso one.Peek() = "END IF;" Then
-                    sb.Append(one.Pop()).Append(vbLf)
-                    Exit While
-                End If
-                sb.Append(one.Pop()).Append(vbLf)
-                Exit While
+            ' single-statement IF/WHILE bodies of this block end after one complete statement; an ELSE that follows belongs to the innermost IF
+            While one.Count > 0 AndAlso one.Peek().EndsWith("|" & stack.Count)
+                Dim closer As String = one.Pop().Split("|"c)(0)
+                sb.Append(closer).Append(vbLf)
+                If closer = "END IF;" AndAlso idx + 1 < S.Count AndAlso S(idx + 1)(0).U = "ELSE" Then Exit While
             End While
         End Sub
 
@@ -611,11 +619,18 @@ Namespace ESH.Data
             Dim asI As Integer
             Dim pStart As Integer = k, pEnd As Integer
             Dim ret As String = ""
+            Dim tvf As String = ""
             If isFunc Then
                 Dim ri As Integer = L.FindIndex(k, Function(x) x.U = "RETURNS")
                 pEnd = ri
                 asI = L.FindIndex(ri, Function(x) x.U = "AS" OrElse x.U = "BEGIN")
-                ret = Join(L.GetRange(ri + 1, asI - ri - 1))
+                Dim rl As List(Of Tok) = L.GetRange(ri + 1, asI - ri - 1)
+                ' RETURNS @t TABLE (...): rows inserted into @t are returned
+                If rl.Count > 1 AndAlso rl(0).T.StartsWith("@") AndAlso rl(1).U = "TABLE" Then
+                    tvf = rl(0).T.ToLowerInvariant()
+                    rl.RemoveAt(0)
+                End If
+                ret = Join(rl)
             Else
                 asI = L.FindIndex(k, Function(x) x.U = "AS")
                 pEnd = asI
@@ -637,6 +652,16 @@ Namespace ESH.Data
             Dim body As List(Of Tok) = L.GetRange(asI + If(L(asI).U = "AS", 1, 0), L.Count - asI - If(L(asI).U = "AS", 1, 0))
             Dim decl As New List(Of String)
             Dim S As List(Of List(Of Tok)) = SplitStatements(body)
+            If tvf <> "" Then
+                For Each st In S
+                    ' INSERT INTO @t (cols) SELECT ...  ->  RETURN QUERY SELECT ...
+                    If st.Count > 3 AndAlso st(0).U = "INSERT" AndAlso st(1).U = "INTO" AndAlso st(2).T.ToLowerInvariant() = tvf Then
+                        Dim k2 As Integer = st.FindIndex(Function(x) x.U = "SELECT")
+                        st.RemoveRange(0, k2)
+                        st.Insert(0, New Tok(TK.Word, "RETURN QUERY"))
+                    End If
+                Next
+            End If
             ' an outer BEGIN ... END is the routine's own block
             If S.Count >= 2 AndAlso S(0)(0).U = "BEGIN" AndAlso S(S.Count - 1)(0).U = "END" AndAlso S(S.Count - 1).Count = 1 AndAlso S(0).Count = 1 Then
                 S.RemoveAt(S.Count - 1) : S.RemoveAt(0)
@@ -647,9 +672,13 @@ Namespace ESH.Data
             Dim sb As New StringBuilder
             sb.Append(If(isAlter, "CREATE OR REPLACE ", "CREATE ") & If(isFunc, "FUNCTION ", "PROCEDURE ") & name & "(" & String.Join(", ", ps) & ")")
             If isFunc Then sb.Append(" RETURNS " & ret)
-            sb.Append(" LANGUAGE plpgsql AS $body$").Append(vbLf)
+            sb.Append(" LANGUAGE plpgsql AS $body$").Append(vbLf).Append("#variable_conflict use_column").Append(vbLf)
             If decl.Count > 0 Then sb.Append("DECLARE ").Append(String.Join(vbLf, decl)).Append(vbLf)
             sb.Append("BEGIN").Append(vbLf).Append(code).Append("END $body$")
+            If isAlter Then
+                ' a changed return type needs the old routine dropped first
+                Return "DO $x$ BEGIN EXECUTE $q$" & sb.ToString() & "$q$; EXCEPTION WHEN invalid_function_definition THEN CALL del_filde('" & name.Trim(""""c) & "'); EXECUTE $q$" & sb.ToString() & "$q$; END $x$"
+            End If
             Return sb.ToString()
         End Function
 
