@@ -293,7 +293,7 @@ Namespace ESH.Data
                         Case "CREATE"
                             split = pv.U <> "OR"
                         Case "IF"
-                            split = pv.U <> "ELSE" AndAlso pv.U <> "ON"
+                            split = pv.U <> "ELSE" AndAlso pv.U <> "ON" AndAlso first <> "DROP" AndAlso first <> "CREATE" AndAlso first <> "ALTER"
                         Case "END"
                             split = True
                         Case "BEGIN"
