@@ -305,7 +305,7 @@ Namespace ESH.Data
         Public Function MsgBox_Delete(ByVal Meform As Object, ByVal Table As String, ByVal Field As String, ByVal Value As Object, Optional ByVal Where As String = "", Optional ByVal Msg As String = "",
                                       Optional ByVal IS_Msg As Boolean = True, Optional ByVal IS_Log As Boolean = False) As Boolean
             If Msg = "" Then Msg = "آيا مايل به حذف هستيد؟"
-            If E_Error.MDL_MsgBox(Msg) <> MsgBoxResult.Yes Then Return False
+            If E_Error.MDL_MsgBox(Msg, ESH_Error.Noe_Msgbox.MsgBox_Yes_No) <> MsgBoxResult.Yes Then Return False
             Return Sql_Command(Meform, "Delete From " & Table & " Where " & Field & " = " & Convert.ToString(Value) & Where, IS_Msg)
         End Function
 
