@@ -228,7 +228,7 @@ Namespace ESH.Data
         End Function
 
         ' Like Find_Data; the following columns of the row come back in V2..V7.
-        Public Function Find_Dual_Data(ByVal Meform As Object, ByVal Sql As String, ByRef V2 As Object, Optional ByRef V3 As Object = Nothing, Optional ByRef V4 As Object = Nothing,
+        Public Function Find_Dual_Data(ByVal Meform As Object, ByVal Sql As String, Optional ByRef V2 As Object = Nothing, Optional ByRef V3 As Object = Nothing, Optional ByRef V4 As Object = Nothing,
                                        Optional ByRef V5 As Object = Nothing, Optional ByRef V6 As Object = Nothing, Optional ByRef V7 As Object = Nothing) As Object
             Try
                 Using Cmd As NpgsqlCommand = New_Command(Sql)

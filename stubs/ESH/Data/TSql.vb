@@ -303,6 +303,8 @@ Namespace ESH.Data
                         Case "EXECUTE", "EXEC"
                             split = pv.U <> "FOR"
                     End Select
+                    ' WITH x AS (...) SELECT ... is one statement
+                    If first = "WITH" AndAlso pv.T = ")" AndAlso (u = "SELECT" OrElse u = "INSERT" OrElse u = "UPDATE" OrElse u = "DELETE") Then split = False
                     ' Control keywords stay with their condition (IF x BEGIN / WHILE x BEGIN are split at BEGIN).
                     If split Then R.Add(cur) : cur = New List(Of Tok)
                 End If
