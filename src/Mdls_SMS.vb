@@ -55,12 +55,12 @@ Module Mdls_SMS
         Select Case Noe_Form
             Case 1
                 ReDim MDL_SMS_Set_List(0)
-                MDL_SMS_Set_List(0) = SMS_Sarfasl_
+                MDL_SMS_Set_List.SetValue(SMS_Sarfasl_, 0)
 
             Case 2
                 ReDim MDL_SMS_Set_List(1)
-                MDL_SMS_Set_List(0) = SMS_Sarfasl_
-                MDL_SMS_Set_List(1) = SMS_Faktor_
+                MDL_SMS_Set_List.SetValue(SMS_Sarfasl_, 0)
+                MDL_SMS_Set_List.SetValue(SMS_Faktor_, 1)
 
         End Select
     End Function
