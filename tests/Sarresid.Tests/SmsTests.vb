@@ -1,0 +1,47 @@
+Imports Sarresid
+Imports Sarresid.MdlsPoblic
+
+''' <summary>The program's send path (Mdls_SMS): to whom a message goes and how it shows in the sent list.</summary>
+Public Class SmsTests
+
+    ''' <summary>A period's database as Mdl_Dore_Open opens it, with one account that has a mobile.</summary>
+    Private Shared Sub Open_Period()
+        If E_Data Is Nothing Then
+            E_Data = New ESH.Data.Databank("EHS_Maly_Sms_Test", ESH_SData.db_UserName, ESH_SData.db_Password, ESH_Public, E_Error, 30)
+            Assert.True(E_Data.Dir_Server(ID_Server))
+            Assert.True(E_Data.Database_Open("EHS_Maly_Sms_Test", "EHS_Maly", "\Maly\Sms\"))
+        End If
+        Assert.True(E_Data.Sql_Command(Nothing, "Delete From H_Sarfasl Where Code_SF = 4712", True))
+        Assert.True(E_Data.Sql_Command(Nothing, "Insert Into H_Sarfasl (Code_SF,Name_SF,IS_SFM,Mobile_SF) Values(4712,N'حساب پيامك',0,'09351112233')", True))
+    End Sub
+
+    ''' <summary>The row of the sent list (as the menu opens it for that kind of message) that holds the text.</summary>
+    Private Shared Function Sent(ByVal Noe_Form As Integer, ByVal Matn As String) As DataRow
+        Using F As New ESH.SMS.frm_SMS_Recive_List(Sarresid.My.MyProject.Forms.MdiMainForm.Z_SMS1, False, MDL_SMS_Set_List(Noe_Form))
+            Dim T As DataTable = F.Controls.OfType(Of DataGridView).First.DataSource
+            Return T.Select("Matn = '" & Matn & "'").Single
+        End Using
+    End Function
+
+    ' An invoice message goes to the number its caller found, under the invoice's code, as an invoice message.
+    <Fact>
+    Public Sub Invoice_Message_Shows_In_Sent_List_With_Its_Number()
+        Dim Matn As String = "فاكتور " & Guid.NewGuid.ToString("N")
+        Assert.True(MDL_SMS_Send_Save(Nothing, 2, 4711, "09121234567", Matn))
+        Dim R As DataRow = Sent(2, Matn)
+        Assert.Equal("09121234567", R("Mobile"))
+        Assert.Equal("4711", R("Code_CRM"))
+        Assert.Equal(SMS_Faktor_.Caption, R("Kind"))
+    End Sub
+
+    ' An account message goes to the account's stored mobile, not to the number passed in.
+    <Fact>
+    Public Sub Account_Message_Goes_To_The_Stored_Mobile()
+        Open_Period()
+        Dim Matn As String = "حساب " & Guid.NewGuid.ToString("N")
+        Assert.True(MDL_SMS_Send_Save(Nothing, 1, 4712, "09120000000", Matn))
+        Dim R As DataRow = Sent(1, Matn)
+        Assert.Equal("09351112233", R("Mobile"))
+        Assert.Equal(SMS_Sarfasl_.Caption, R("Kind"))
+    End Sub
+End Class
