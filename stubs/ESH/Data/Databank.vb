@@ -273,6 +273,15 @@ Namespace ESH.Data
             End Try
         End Function
 
+        ' The same for callers that hand a DataTable; its rows are replaced.
+        Public Function Open_Data(ByVal Meform As Object, ByVal DT As DataTable, ByVal Sql As String, Optional ByVal IS_Msg As Boolean = True) As Boolean
+            Dim DS As New DataSet
+            If Not Open_Data(Meform, DS, Sql, Nothing, "DB", IS_Msg) Then Return False
+            DT.Clear()
+            DT.Merge(DS.Tables("DB"))
+            Return True
+        End Function
+
         ' The next free code of Field in Table.
         Public Function Max_Data(ByVal Meform As Object, ByVal Table As String, ByVal Field As String, Optional ByVal Start As Long = 1) As Long
             Dim V As Object = Find_Data(Meform, "Select isnull(Max(" & Field & ")," & (Start - 1) & ") + 1 From " & Table)
