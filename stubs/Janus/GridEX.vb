@@ -17,6 +17,9 @@ Namespace Janus.Windows.GridEX
         Private _editBox As TextBox
         Private _inValueChanged, _inRecordEvent As Boolean
         Private _dirtyRow As Integer = -1, _newRow As Integer = -1
+        ' The blank record that is the new-record line of a bound grid, and that record once edited.
+        Private _placeholder, _adding As DataRow
+        Private _pending As Object()
         ' The control of a custom edit and where it came from.
         Private _custom As Control, _customList As ComboBox
         Private _customParent As Control, _customBounds As Rectangle, _customVisible As Boolean
@@ -147,22 +150,44 @@ Namespace Janus.Windows.GridEX
         Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
             _filters.Clear()
             _dirtyRow = -1 : _newRow = -1
+            _placeholder = Nothing : _adding = Nothing
             MyBase.OnDataSourceChanged(e)
+            SetAddNew()
         End Sub
+        ''' <summary>
+        ''' A bound grid that allows new records ends with a blank record of its table, the line a
+        ''' new record is typed in; an unbound one uses the DataGridView's own new row.
+        ''' </summary>
+        Friend Sub SetAddNew()
+            Dim allow = RootTable.AllowAddNew = InheritableBoolean.True
+            Dim view = BoundView()
+            AllowUserToAddRows = allow AndAlso view Is Nothing
+            Dim live = _placeholder IsNot Nothing AndAlso _placeholder.RowState <> DataRowState.Detached AndAlso _placeholder.RowState <> DataRowState.Deleted
+            If Not allow AndAlso live Then
+                _placeholder.Delete()
+                _placeholder = Nothing
+            ElseIf allow AndAlso Not live AndAlso view IsNot Nothing AndAlso _adding Is Nothing Then
+                Try
+                    _placeholder = view.Table.NewRow()
+                    view.Table.Rows.Add(_placeholder)
+                Catch ex As Exception
+                    _placeholder = Nothing
+                End Try
+            End If
+        End Sub
+        ''' <summary>Whether a grid row is the line for a new record.</summary>
+        Friend Function IsNewRecordLine(ByVal r As Integer) As Boolean
+            If r < 0 OrElse r >= Rows.Count Then Return False
+            If Rows(r).IsNewRow Then Return True
+            Dim rv = TryCast(Rows(r).DataBoundItem, DataRowView)
+            Return _placeholder IsNot Nothing AndAlso rv IsNot Nothing AndAlso rv.Row Is _placeholder
+        End Function
 
-        ''' <summary>Records, not counting the empty row for a new record.</summary>
-        Public Shadows ReadOnly Property RowCount As Integer
-            Get
-                Dim n = Rows.Count
-                If n > 0 AndAlso Rows(n - 1).IsNewRow Then n -= 1
-                Return n
-            End Get
-        End Property
         Public Function GetRow(ByVal position As Integer) As GridEXRow
             Return New GridEXRow(Me, position)
         End Function
         Public Function GetRows() As GridEXRow()
-            Dim l(RowCount - 1) As GridEXRow
+            Dim l(Rows.Count - 1) As GridEXRow
             For i As Integer = 0 To l.Length - 1
                 l(i) = New GridEXRow(Me, i)
             Next
@@ -213,11 +238,7 @@ Namespace Janus.Windows.GridEX
             If Not EndEdit() Then Return False
             Dim r = CurrentCellAddress.Y
             If r < 0 Then Return True
-            Dim e As New DataGridViewCellCancelEventArgs(CurrentCellAddress.X, r)
-            OnRowValidating(e)
-            If e.Cancel Then Return False
-            OnRowValidated(New DataGridViewCellEventArgs(CurrentCellAddress.X, r))
-            Return True
+            Return CommitRecord()
         End Function
 #End Region
 
@@ -280,7 +301,7 @@ Namespace Janus.Windows.GridEX
         Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
             MyBase.OnCellBeginEdit(e)
             If e.Cancel OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
-            Dim isNew = Rows(e.RowIndex).IsNewRow OrElse e.RowIndex = _newRow
+            Dim isNew = IsNewRecordLine(e.RowIndex) OrElse e.RowIndex = _newRow OrElse IsAdding(e.RowIndex)
             If RootTable.AllowEdit = InheritableBoolean.False AndAlso Not isNew Then e.Cancel = True : Exit Sub
             Dim a As New EditingCellEventArgs(ColumnOf(e.ColumnIndex), Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
             RaiseEvent EditingCell(Me, a)
@@ -322,22 +343,37 @@ Namespace Janus.Windows.GridEX
                 RaiseEvent CellValueChanged(Me, New ColumnActionEventArgs(ColumnOf(CurrentCellAddress.X)))
             End If
         End Sub
-        ''' <summary>Turns the editor's text into the column's type, then lets UpdatingCell change or refuse it.</summary>
-        Protected Overrides Sub OnCellParsing(ByVal e As DataGridViewCellParsingEventArgs)
-            MyBase.OnCellParsing(e)
-            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
+        ''' <summary>
+        ''' Turns the editor's text into the column's type and lets UpdatingCell change or refuse it;
+        ''' what it decides is stored when the edit ends.
+        ''' </summary>
+        Protected Overrides Sub OnCellValidating(ByVal e As DataGridViewCellValidatingEventArgs)
+            MyBase.OnCellValidating(e)
+            _pending = Nothing
+            If e.Cancel OrElse Not IsCurrentCellInEditMode OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
             Dim c = ColumnOf(e.ColumnIndex)
-            Dim v As Object = e.Value
-            If Not e.ParsingApplied Then
-                Dim lv = If(TypeOf v Is String, c.ListValue(CStr(v)), Nothing)
-                v = ToValue(If(lv, v), e.DesiredType)
-            End If
+            Dim t = If(Columns(e.ColumnIndex).ValueType, GetType(Object))
+            Dim v As Object = e.FormattedValue
+            Dim lv = If(TypeOf v Is String, c.ListValue(CStr(v)), Nothing)
+            v = ToValue(If(lv, v), t)
             Dim old = Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             Dim a As New UpdatingCellEventArgs(c, v, old)
             RaiseEvent UpdatingCell(Me, a)
-            e.Value = If(a.Cancel, old, ToValue(a.Value, e.DesiredType))
-            If e.Value Is Nothing Then e.Value = DBNull.Value
-            e.ParsingApplied = True
+            If a.Cancel Then
+                _pending = New Object() {e.RowIndex, e.ColumnIndex, old, _dirtyRow, _placeholder, _adding}
+            ElseIf Not Object.Equals(a.Value, v) Then
+                _pending = New Object() {e.RowIndex, e.ColumnIndex, ToValue(a.Value, t)}
+            End If
+        End Sub
+        Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
+            Dim p = _pending
+            _pending = Nothing
+            If p IsNot Nothing AndAlso p(0) = e.RowIndex AndAlso p(1) = e.ColumnIndex AndAlso e.RowIndex < Rows.Count Then
+                Rows(e.RowIndex).Cells(e.ColumnIndex).Value = If(p(2), DBNull.Value)
+                ' A refused value leaves the record as unchanged as it was.
+                If p.Length > 3 Then _dirtyRow = p(3) : _placeholder = p(4) : _adding = p(5)
+            End If
+            MyBase.OnCellEndEdit(e)
         End Sub
         ''' <summary>A value in the given type when it converts; an empty text or Nothing is DBNull.</summary>
         Friend Shared Function ToValue(ByVal v As Object, ByVal t As Type) As Object
@@ -448,19 +484,31 @@ Namespace Janus.Windows.GridEX
 #Region "Records"
         Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnCellValueChanged(e)
-            If e.RowIndex >= 0 AndAlso e.RowIndex = CurrentCellAddress.Y Then _dirtyRow = e.RowIndex
+            If e.RowIndex < 0 OrElse e.RowIndex <> CurrentCellAddress.Y Then Exit Sub
+            _dirtyRow = e.RowIndex
+            If IsNewRecordLine(e.RowIndex) AndAlso _placeholder IsNot Nothing Then _adding = _placeholder : _placeholder = Nothing
         End Sub
-        ''' <summary>A changed record being left raises AddingRecord (new) or UpdatingRecord; Cancel keeps it current.</summary>
-        Protected Overrides Sub OnRowValidating(ByVal e As DataGridViewCellCancelEventArgs)
-            MyBase.OnRowValidating(e)
-            If e.Cancel OrElse _inRecordEvent OrElse e.RowIndex < 0 OrElse e.RowIndex >= Rows.Count Then Exit Sub
-            If Rows(e.RowIndex).IsNewRow Then Exit Sub
-            If e.RowIndex <> _dirtyRow AndAlso Not (e.RowIndex = CurrentCellAddress.Y AndAlso IsCurrentRowDirty) Then Exit Sub
+        ''' <summary>Leaving a changed record stores it first; a refused record keeps the grid on it.</summary>
+        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            If rowIndex <> CurrentCellAddress.Y AndAlso CurrentCellAddress.Y >= 0 AndAlso Not _inRecordEvent Then
+                If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return False
+                If Not CommitRecord() Then Return False
+            End If
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        End Function
+        ''' <summary>Focus leaving the grid stores the changed record too.</summary>
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            If _custom Is Nothing AndAlso (Not IsCurrentCellInEditMode OrElse EndEdit()) Then CommitRecord()
+            MyBase.OnLeave(e)
+        End Sub
+        ''' <summary>Raises AddingRecord (a new record) or UpdatingRecord for a changed current record.</summary>
+        Private Function CommitRecord() As Boolean
+            Dim r = CurrentCellAddress.Y
+            If _inRecordEvent OrElse r < 0 OrElse r >= Rows.Count OrElse r <> _dirtyRow OrElse Rows(r).IsNewRow Then Return True
             Dim a As New CancelEventArgs
             _inRecordEvent = True
             Try
-                Dim rv = TryCast(Rows(e.RowIndex).DataBoundItem, DataRowView)
-                If e.RowIndex = _newRow OrElse (rv IsNot Nothing AndAlso rv.IsNew) Then
+                If r = _newRow OrElse IsAdding(r) Then
                     RaiseEvent AddingRecord(Me, a)
                 Else
                     RaiseEvent UpdatingRecord(Me, a)
@@ -468,13 +516,15 @@ Namespace Janus.Windows.GridEX
             Finally
                 _inRecordEvent = False
             End Try
-            e.Cancel = a.Cancel
-        End Sub
-        Protected Overrides Sub OnRowValidated(ByVal e As DataGridViewCellEventArgs)
-            MyBase.OnRowValidated(e)
-            If e.RowIndex = _dirtyRow Then _dirtyRow = -1
-            If e.RowIndex = _newRow Then _newRow = -1
-        End Sub
+            If a.Cancel Then Return False
+            _dirtyRow = -1 : _newRow = -1
+            If IsAdding(r) Then _adding = Nothing : SetAddNew()
+            Return True
+        End Function
+        Private Function IsAdding(ByVal r As Integer) As Boolean
+            Dim rv = TryCast(Rows(r).DataBoundItem, DataRowView)
+            Return rv IsNot Nothing AndAlso (rv.IsNew OrElse (_adding IsNot Nothing AndAlso rv.Row Is _adding))
+        End Function
 #End Region
 
 #Region "Keys"

@@ -19,7 +19,7 @@ Namespace Janus.Windows.GridEX
             End Get
             Set(ByVal value As InheritableBoolean)
                 _addNew = value
-                _grid.AllowUserToAddRows = (value = InheritableBoolean.True)
+                _grid.SetAddNew()
             End Set
         End Property
         ''' <summary>False refuses edits of existing records; a new record can still be typed.</summary>
@@ -211,7 +211,7 @@ Namespace Janus.Windows.GridEX
             Get
                 If RowIndex = GridEX.FilterRowIndex Then Return RowType.FilterRow
                 If RowIndex < 0 OrElse RowIndex >= _grid.Rows.Count Then Return RowType.Record
-                Return If(_grid.Rows(RowIndex).IsNewRow, RowType.NewRecord, RowType.Record)
+                Return If(_grid.IsNewRecordLine(RowIndex), RowType.NewRecord, RowType.Record)
             End Get
         End Property
         ''' <summary>The bound record (a DataRowView for a DataTable).</summary>
