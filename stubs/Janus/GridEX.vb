@@ -315,6 +315,8 @@ Namespace Janus.Windows.GridEX
             If t IsNot Nothing Then
                 RemoveHandler t.TextChanged, AddressOf EditorTextChanged
                 AddHandler t.TextChanged, AddressOf EditorTextChanged
+                RemoveHandler t.KeyDown, AddressOf EditorKeyDown
+                AddHandler t.KeyDown, AddressOf EditorKeyDown
                 Dim c = ColumnOf(CurrentCellAddress.X)
                 t.MaxLength = If(c.MaxLength > 0, c.MaxLength, 32767)
                 If c.EditType = EditType.CustomEdit Then
@@ -336,12 +338,11 @@ Namespace Janus.Windows.GridEX
             If t.Text <> before Then t.SelectionStart = t.Text.Length
         End Sub
         ''' <summary>A check box takes its new value at once, then CellValueChanged is raised.</summary>
-        Protected Overrides Sub OnCurrentCellDirtyStateChanged(ByVal e As EventArgs)
-            MyBase.OnCurrentCellDirtyStateChanged(e)
-            If IsCurrentCellDirty AndAlso TypeOf CurrentCell Is DataGridViewCheckBoxCell Then
-                CommitEdit(DataGridViewDataErrorContexts.Commit)
-                RaiseEvent CellValueChanged(Me, New ColumnActionEventArgs(ColumnOf(CurrentCellAddress.X)))
-            End If
+        Protected Overrides Sub OnCellContentClick(ByVal e As DataGridViewCellEventArgs)
+            MyBase.OnCellContentClick(e)
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf Rows(e.RowIndex).Cells(e.ColumnIndex) Is DataGridViewCheckBoxCell Then Exit Sub
+            If IsCurrentCellInEditMode Then EndEdit()
+            RaiseEvent CellValueChanged(Me, New ColumnActionEventArgs(ColumnOf(e.ColumnIndex)))
         End Sub
         ''' <summary>
         ''' Turns the editor's text into the column's type and lets UpdatingCell change or refuse it;
@@ -416,7 +417,6 @@ Namespace Janus.Windows.GridEX
                 If DirectCast(_customList.Items(i), GridEXValueListItem).Text = cur Then _customList.SelectedIndex = i
             Next
             HostEditor(_customList)
-            _customList.DroppedDown = True
         End Sub
         Private Sub HostEditor(ByVal ctl As Control)
             _custom = ctl
@@ -428,19 +428,10 @@ Namespace Janus.Windows.GridEX
             ctl.BringToFront()
             ctl.Focus()
             AddHandler ctl.Leave, AddressOf CustomLeave
-            AddHandler ctl.KeyDown, AddressOf CustomKeyDown
+            AddHandler ctl.KeyDown, AddressOf EditorKeyDown
         End Sub
         Private Sub CustomLeave(ByVal sender As Object, ByVal e As EventArgs)
             EndCustom(True)
-        End Sub
-        Private Sub CustomKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
-            Select Case e.KeyCode
-                Case Keys.Enter, Keys.Tab
-                    e.Handled = True : EndCustom(True)
-                    If EnterKeyBehavior = EnterKeyBehavior.NextCell Then MoveToNextCell()
-                Case Keys.Escape
-                    e.Handled = True : EndCustom(False)
-            End Select
         End Sub
         ''' <summary>
         ''' Puts the control back where it came from. A custom edit's value comes from EndCustomEdit,
@@ -451,7 +442,7 @@ Namespace Janus.Windows.GridEX
             If ctl Is Nothing Then Exit Sub
             _custom = Nothing
             RemoveHandler ctl.Leave, AddressOf CustomLeave
-            RemoveHandler ctl.KeyDown, AddressOf CustomKeyDown
+            RemoveHandler ctl.KeyDown, AddressOf EditorKeyDown
             Dim value As Object = Nothing
             If commit Then
                 If ctl Is _customList Then
@@ -528,12 +519,35 @@ Namespace Janus.Windows.GridEX
 #End Region
 
 #Region "Keys"
+        ''' <summary>An editor's keys where the runtime gives them to the editor rather than to the grid.</summary>
+        Private Sub EditorKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+            If EditorKey(e.KeyData) Then e.Handled = True : e.SuppressKeyPress = True
+        End Sub
         Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
-            If keyData = Keys.Enter AndAlso EnterKeyBehavior = EnterKeyBehavior.NextCell AndAlso _custom Is Nothing Then
+            Return EditorKey(keyData) OrElse (_custom Is Nothing AndAlso MyBase.ProcessDialogKey(keyData))
+        End Function
+        ''' <summary>
+        ''' While a custom edit is open, Enter or Tab ends it (then moves on when EnterKeyBehavior is
+        ''' NextCell), Escape drops it, and other keys are the control's own.
+        ''' </summary>
+        Private Function EditorKey(ByVal keyData As Keys) As Boolean
+            If _custom IsNot Nothing Then
+                Select Case keyData
+                    Case Keys.Enter, Keys.Tab
+                        EndCustom(True)
+                        If EnterKeyBehavior = EnterKeyBehavior.NextCell Then MoveToNextCell()
+                        Return True
+                    Case Keys.Escape
+                        EndCustom(False)
+                        Return True
+                End Select
+                Return False
+            End If
+            If keyData = Keys.Enter AndAlso EnterKeyBehavior = EnterKeyBehavior.NextCell Then
                 MoveToNextCell()
                 Return True
             End If
-            Return MyBase.ProcessDialogKey(keyData)
+            Return False
         End Function
         ''' <summary>Delete asks DeletingRecords once for all selected records before they go.</summary>
         Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
@@ -554,9 +568,11 @@ Namespace Janus.Windows.GridEX
             If CurrentCell Is Nothing Then Exit Sub
             If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Exit Sub
             Dim r = CurrentCellAddress.Y
-            Dim nc = Columns.GetNextColumn(Columns(CurrentCellAddress.X), DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+            Dim shown = (From c As DataGridViewColumn In Columns Where c.Visible Order By c.DisplayIndex).ToList()
+            Dim i = shown.IndexOf(Columns(CurrentCellAddress.X))
+            Dim nc = If(i + 1 < shown.Count, shown(i + 1), Nothing)
             If nc Is Nothing Then
-                nc = Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                nc = shown.FirstOrDefault()
                 r += 1
             End If
             If nc Is Nothing OrElse r >= Rows.Count Then Exit Sub
