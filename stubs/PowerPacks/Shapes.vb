@@ -3,36 +3,35 @@ Imports System.Drawing.Drawing2D
 
 Namespace Microsoft.VisualBasic.PowerPacks
     ''' <summary>
-    ''' Draws its shapes on its parent's surface. Only the shapes' outlines belong to the control, so
-    ''' the controls beside it show and take clicks everywhere else.
+    ''' Draws its shapes on its parent's surface, behind the parent's controls; the container itself
+    ''' stays hidden so it covers none of them.
     ''' </summary>
     Public Class ShapeContainer
         Inherits System.Windows.Forms.UserControl
+        Private _host As Control
         Public ReadOnly Property Shapes As ShapeCollection
         Public Sub New()
             Shapes = New ShapeCollection(Me)
-            SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint, True)
-            BackColor = Color.Transparent
+            Visible = False
         End Sub
         Friend Sub ShapesChanged()
-            Dim rg As New Region(Rectangle.Empty)
-            For Each s As Shape In Shapes
-                If s.Visible Then
-                    Using p = s.Outline(), pen As New Pen(Color.Black, s.BorderWidth + 2)
-                        p.Widen(pen)
-                        rg.Union(p)
-                    End Using
-                End If
-            Next
-            Region = rg
-            Invalidate()
+            If _host IsNot Nothing Then _host.Invalidate()
         End Sub
-        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-            MyBase.OnPaint(e)
+        Protected Overrides Sub OnParentChanged(ByVal e As EventArgs)
+            MyBase.OnParentChanged(e)
+            If _host IsNot Nothing Then RemoveHandler _host.Paint, AddressOf HostPaint
+            _host = Parent
+            If _host IsNot Nothing Then AddHandler _host.Paint, AddressOf HostPaint
+            ShapesChanged()
+        End Sub
+        Private Sub HostPaint(ByVal sender As Object, ByVal e As PaintEventArgs)
+            Dim state = e.Graphics.Save()
             e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
+            e.Graphics.TranslateTransform(Left, Top)
             For Each s As Shape In Shapes
                 If s.Visible Then s.Draw(e.Graphics)
             Next
+            e.Graphics.Restore(state)
         End Sub
     End Class
 
