@@ -322,7 +322,7 @@ L0:
             CodeTolid = TableCode
             CodeAnbarTolid = DGW.Rows(fx).Cells(1).Value
             NumTolid = Val(DGW.Rows(fx).Cells(4).Value)
-            If Not Mdl_A_Mojodi(Me, NumTolid, (Mojudi_TMP) - (Mojudi_DTL), Code_Kala, CodeAnbarTolid, CodeTolid, Z_Date1.Text) Then
+            If Not Mdl_A_Mojodi(Me, NumTolid, (Mojudi_TMP) - (Mojudi_DTL), Code_Kala, CodeAnbarTolid, CodeTolid, Z_Date1.Text, False) Then
                 E_Error.MDL_MsgBox(Name_TMP_Data & "" & Chr(13) & Chr(10) & Mojudi_TMP & "" & Chr(13) & Chr(10) & Mojudi_DTL & "" & Chr(13) & Chr(10) & CodeTolid & "" & Chr(13) & Chr(10) & CodeAnbarTolid & "" & Chr(13) & Chr(10) & Code_Kala & "" & Chr(13) & Chr(10) & NumTolid, CType(1, ESH.Error.ESH_Error.Noe_Msgbox))
                 Return False
             End If
