@@ -258,7 +258,7 @@ CREATE VIEW [dbo].[A_Mojody_List] AS
 SELECT b.ID_FF, a.Date_F, a.Code_AN, a.Code_F, b.Code_K, b.Num_F * b.Zarib AS Num_F, b.Noe_FF, a.Noe_F, 'F' AS Kind, a.Noe_F AS Noe, a.Sharh_F,
  CASE WHEN b.Noe_FF > 0 THEN b.Num_F * b.Zarib ELSE 0 END AS Num_V, CASE WHEN b.Noe_FF < 0 THEN b.Num_F * b.Zarib ELSE 0 END AS Num_S, b.ID_FF AS Code_FF, a.BGN AS XBGN,
  CASE WHEN b.Noe_FF > 0 THEN b.Price ELSE 0 END AS Price_V, CASE WHEN b.Noe_FF < 0 THEN b.Price ELSE 0 END AS Price_S, a.BGM,
- CASE WHEN b.Noe_FF > 0 THEN b.Price_M ELSE 0 END AS Price_VR, CASE WHEN b.Noe_FF < 0 THEN b.Price_M ELSE 0 END AS Price_SR
+ CASE WHEN b.Noe_FF > 0 THEN CONVERT(bigint, b.Price_M) ELSE 0 END AS Price_VR, CASE WHEN b.Noe_FF < 0 THEN CONVERT(bigint, b.Price_M) ELSE 0 END AS Price_SR
  FROM A_Faktor a INNER JOIN A_Faktor_DTL b ON a.Code_F = b.Code_F
 UNION ALL
 SELECT b.ID_FT, a.Date_T, b.Code_AN, a.Code_T, b.Code_K, b.Num_F, -1, a.Noe_F, 'TD', a.Noe_F, a.Sharh_T, 0, b.Num_F, b.ID_FT, a.BGN, 0, 0, a.BGM, 0, 0

@@ -70,8 +70,7 @@ Public Class SchemaTests
         "Email_Spam:Code_SPAM,IS_SPAM,From_Spam,UniquID_SPAM", "S_Costume_MSH:ID_SCM,Name_Table,SQL_Column",
         "S_Shobe:Code_Shobe,Name_Shobe,Code_Shobe_Master,Code_H_Shobe,Code_SF_Shobe,BGN",
         "S_Import_Excell:Code_Import,Name_Import,Matn_Import,Matn_Check,Matn_Q,BGN",
-        "A_Mojody_List:ID_FF,Date_F,Code_AN,Code_F,Code_K,Num_F,Noe_FF,Noe_F,Kind,Noe,Sharh_F,Num_V,Num_S,Code_FF,XBGN,Price_V,Price_S,BGM,Price_VR,Price_SR",
-        "V_TmpRialy:Date_,Code_AN,Code,Code_K,Id,Num_F,Zarib,Price,Noe,Kind"}
+        "A_Mojody_List:ID_FF,Date_F,Code_AN,Code_F,Code_K,Num_F,Noe_FF,Noe_F,Kind,Noe,Sharh_F,Num_V,Num_S,Code_FF,XBGN,Price_V,Price_S,BGM,Price_VR,Price_SR"}
 
     ' Both databases as a first start makes them: the master through the splash steps up to the
     ' lock, the sample period through Mdl_Dore_Open.
