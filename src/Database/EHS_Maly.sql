@@ -179,7 +179,7 @@ CREATE TABLE [dbo].[K_Noe]([Code_K_Noe] [tinyint] NOT NULL,[Name_K_Noe] [varchar
  CONSTRAINT [PK_K_Noe] PRIMARY KEY CLUSTERED ([Code_K_Noe] ASC) ON [PRIMARY]) ON [PRIMARY]
 GO
 CREATE TABLE [dbo].[K_Setting]([Sharh_C_Sodor] [varchar](100) NULL,[Sharh_C_Pass] [varchar](100) NULL,[Sharh_C_Mafghod] [varchar](100) NULL,[Sharh_C_Barghasht] [varchar](100) NULL,
- [Sharh_V_Daryaft] [varchar](100) NULL,[Sharh_V_Vosol] [varchar](100) NULL,[Sharh_V_Mafghod] [varchar](100) NULL,[Sharh_V_Barghasht] [varchar](100) NULL,
+ [Sharh_V_Daryaft] [varchar](100) NULL,[Sharh_V_Vosol] [varchar](100) NULL,[Sharh_V_Mafghod] [varchar](100) NULL,[Sharh_V_Barghasht] [varchar](100) NULL,[Sharh_V_Kharj] [varchar](100) NULL,[Sharh_V_Hesab] [varchar](100) NULL,
  [Sharh_D_Naghd] [varchar](100) NULL,[Sharh_P_Naghd] [varchar](100) NULL,[Sharh_VR_Fish] [varchar](100) NULL) ON [PRIMARY]
 GO
 CREATE TABLE [dbo].[K_HBank]([Code_HB] [int] NOT NULL,[Num_HB] [varchar](50) NOT NULL,[Code_K_Bank] [int] NOT NULL,[Shobe_HB] [varchar](50) NULL,[Add_HB] [varchar](200) NULL,[SMS_HB] [varchar](50) NULL,[Parametr_HB] [varchar](50) NULL,
@@ -481,6 +481,6 @@ Insert into K_Noe (Code_K_Noe,Name_K_Noe) values (131,'وصولي نزد بان�
 Insert into K_Noe (Code_K_Noe,Name_K_Noe) values (133,'مفقودي نزد بانك')
 Insert into K_Noe (Code_K_Noe,Name_K_Noe) values (134,'برگشتي نزد بانك')
 GO
-Insert into K_Setting (Sharh_C_Sodor,Sharh_C_Pass,Sharh_C_Mafghod,Sharh_C_Barghasht,Sharh_V_Daryaft,Sharh_V_Vosol,Sharh_V_Mafghod,Sharh_V_Barghasht,Sharh_D_Naghd,Sharh_P_Naghd,Sharh_VR_Fish)
- values ('صدور چك شماره @CODE@','پاس چك شماره @CODE@','مفقودي چك شماره @CODE@','برگشت چك شماره @CODE@','دريافت چك شماره @CODE@','وصول چك شماره @CODE@','مفقودي چك دريافتي شماره @CODE@','برگشت چك دريافتي شماره @CODE@','دريافت نقد شماره @CODE@','پرداخت نقد شماره @CODE@','واريز فيش شماره @CODE@')
+Insert into K_Setting (Sharh_C_Sodor,Sharh_C_Pass,Sharh_C_Mafghod,Sharh_C_Barghasht,Sharh_V_Daryaft,Sharh_V_Vosol,Sharh_V_Mafghod,Sharh_V_Barghasht,Sharh_V_Kharj,Sharh_V_Hesab,Sharh_D_Naghd,Sharh_P_Naghd,Sharh_VR_Fish)
+ values ('صدور چك شماره @CODE@','پاس چك شماره @CODE@','مفقودي چك شماره @CODE@','برگشت چك شماره @CODE@','دريافت چك شماره @CODE@','وصول چك شماره @CODE@','مفقودي چك دريافتي شماره @CODE@','برگشت چك دريافتي شماره @CODE@','انتقال چك دريافتي شماره @CODE@','واگذاري چك شماره @CODE@ به بانك','دريافت نقد شماره @CODE@','پرداخت نقد شماره @CODE@','واريز فيش شماره @CODE@')
 GO

@@ -44,7 +44,7 @@ Public Class SchemaTests
         "A_Tabdil:Code_TB,Date_TB,SN_TB,Code_AN,Code_AN2,Level_U,Sharh_TB,Code_User,ID_SYS,Noe_F,BGN,BGM,Code_Shobe", "A_Tabdil_DTL:ID_FTB,Code_TB,Code_K,Num_F,Price_M",
         "A_Rialy:ID_A_Ri,Code_AN,Date_Ri,Code_User,Code_Shobe", "A_Price_List:ID_Price,Code_K,Price_1,Price_2,Price_3,Date_AZ,Date_Ta,Code_User,BGN,Date_Update",
         "K_Bank:Code_K_Bank,Name_K_Bank", "K_Noe:Code_K_Noe,Name_K_Noe,Color_K_Noe",
-        "K_Setting:Sharh_C_Sodor,Sharh_C_Pass,Sharh_C_Mafghod,Sharh_C_Barghasht,Sharh_V_Daryaft,Sharh_V_Vosol,Sharh_V_Mafghod,Sharh_V_Barghasht,Sharh_D_Naghd,Sharh_P_Naghd,Sharh_VR_Fish,Sharh_P_Posht,Sharh_I_Internet,Sharh_C_Ebtal",
+        "K_Setting:Sharh_C_Sodor,Sharh_C_Pass,Sharh_C_Mafghod,Sharh_C_Barghasht,Sharh_V_Daryaft,Sharh_V_Vosol,Sharh_V_Mafghod,Sharh_V_Barghasht,Sharh_V_Kharj,Sharh_V_Hesab,Sharh_D_Naghd,Sharh_P_Naghd,Sharh_VR_Fish,Sharh_P_Posht,Sharh_I_Internet,Sharh_C_Ebtal",
         "K_HBank:Code_HB,Num_HB,Code_K_Bank,Shobe_HB,Add_HB,SMS_HB,Parametr_HB,Code_H_MJ,Code_SF_MJ,Code_H_AP,Code_SF_AP,Code_H_AD,Code_SF_AD,Code_H_EN,Code_SF_EN,BGN,Code_H_K,Code_SF_K,Code_H_PG,Code_SF_PG,Code_H_DG,Code_SF_DG,Code_Shobe,SN_Cart,SN_Shaba",
         "K_Sandogh:Code_HS,Onvan_HS,Name_HS,Min_Price,Max_Price,Code_H_SMJ,Code_SF_SMJ,Code_H_SAD,Code_SF_SAD,Code_H_SEN,Code_SF_SEN,BGN,Code_H_DG,Code_SF_DG,Code_Shobe",
         "K_Daste:Code_KD,Code_HB,Min_Code,Max_Code,BGN,Code_Shobe",
