@@ -17,6 +17,7 @@ Partial Public Class MdiMainForm
         Mdl_GraphicLoad(Me, Me.Name)
         Mdi_Dore()
         Load_Report_Short()
+        Short_Load()
     End Sub
 
     ''' <summary>

@@ -28,7 +28,7 @@ Module MdlsShorcut
 #Enable Warning BC42105 ' Function doesn't return a value on all code paths
         Dim XStr As String = Nothing
         E_Data.Sql_Command(Meform, "delete from User_ShortCut Where Code_User = '" & cUser & "'", True)
-        If Not E_Data.Sql_Command(Meform, XStr, True) Then Exit Function
+        If Not MdiMainForm.Short_Save_Rows(Meform, cUser) Then Exit Function
         MDL_Short_Save_Data = True
 
     End Function
