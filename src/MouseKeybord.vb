@@ -5,25 +5,15 @@
 Module MouseKeybord
     Private Mouse_Down_Point As Point
     Private Mouse_IS_Down As Boolean
-    ''' <summary>Lets through digits, editing keys and the characters of cOther only.</summary>
+    ''' <summary>The library's number keys, focus and hot keys (ESH.Tools.MouseKeybord) serve the program.</summary>
     Public Sub MDL_Num_Adad(ByVal e As KeyPressEventArgs, Optional ByVal cOther As String = "")
-        If Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar) Then Exit Sub
-        If InStr(cOther, e.KeyChar) > 0 Then Exit Sub
-        e.Handled = True
+        ESH.Tools.MouseKeybord.MDL_Num_Adad(e, cOther)
     End Sub
-    ''' <summary>Focuses the control when it is shown and enabled; True when it took the focus.</summary>
     Public Function Focus_(ByVal xObj As Object) As Boolean
-        If xObj Is Nothing Then Return False
-        If Not (xObj.Visible And xObj.Enabled) Then Return False
-        Return xObj.Focus()
+        Return ESH.Tools.MouseKeybord.Focus_(xObj)
     End Function
-    ''' <summary>Escape closes the form (not the main window).</summary>
     Public Sub MDL_Hot_key(ByVal sender As Object, ByVal e As KeyEventArgs)
-        If e.KeyCode <> Keys.Escape Then Exit Sub
-        Dim xForm As Form = IIf(TypeOf sender Is Form, sender, sender.FindForm)
-        If xForm Is Nothing OrElse xForm.IsMdiContainer Then Exit Sub
-        e.Handled = True
-        xForm.Close()
+        ESH.Tools.MouseKeybord.MDL_Hot_key(sender, e)
     End Sub
     ''' <summary>0 the normal pointer, else the wait pointer.</summary>
     Public Sub Mdl_Mouse_Pointer(ByVal Noe As Integer)

@@ -4,13 +4,9 @@ Imports Sarresid.MdlsPoblic
 ''' <summary>The program's own pickers: Z_SH finds a record by its code; Z_Date takes only Persian dates.</summary>
 Public Class OwnControlsTests
 
-    ''' <summary>A period's database as Mdl_Dore_Open opens it, with a small table of stores.</summary>
+    ''' <summary>The sample period, with a small table of stores.</summary>
     Private Shared Sub Open_Period()
-        If E_Data Is Nothing Then
-            E_Data = New ESH.Data.Databank("EHS_Maly_Own_Test", ESH_SData.db_UserName, ESH_SData.db_Password, ESH_Public, E_Error, 30)
-            Assert.True(E_Data.Dir_Server(ID_Server))
-            Assert.True(E_Data.Database_Open("EHS_Maly_Own_Test", "EHS_Maly", "\Maly\Own\"))
-        End If
+        Behind_Lock.Open()
         E_Data.Sql_Command(Nothing, "IF OBJECT_ID('Own_Anbar') IS NOT NULL DROP TABLE Own_Anbar", True)
         Assert.True(E_Data.Sql_Command(Nothing, "Create Table Own_Anbar (Code_AN int NOT NULL, Name_AN varchar(50) NULL, BGN tinyint NOT NULL)", True))
         Assert.True(E_Data.Sql_Command(Nothing, "Insert Into Own_Anbar Values(7,N'انبار مركزي',1)", True))

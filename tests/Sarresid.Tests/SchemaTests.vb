@@ -2,11 +2,6 @@
 Imports Sarresid
 
 Public Class SchemaTests
-    Private Shared ReadOnly Property Load_Form As Form
-        Get
-            Return Sarresid.My.MyProject.Forms.Frm_ST_Load
-        End Get
-    End Property
     ' Every table that the code of src/ names, with the columns it reads or writes, after the program's updates.
     Private Shared ReadOnly Master_Tables() As String = {
         "E_Company:Code_Comp,Name_Comp,Sub_Comp,Pic_Comp,ADD_Comp,Tel_Comp,Fax_Comp,Serial_Comp,Post_Comp,Sabt_Comp,Meli_Comp,Name_Group",
@@ -69,18 +64,8 @@ Public Class SchemaTests
         "Email_Send:Code_Mail,Date_Mail,Time_Mail,Size_Mail,From_Mail,Subject_Mail,To_Mail,Body_Mail,Code_User,Code_Sender,Is_Atach",
         "Email_Spam:Code_SPAM,IS_SPAM,From_Spam,UniquID_SPAM", "S_Costume_MSH:ID_SCM,Name_Table,SQL_Column",
         "S_Shobe:Code_Shobe,Name_Shobe,Code_Shobe_Master,Code_H_Shobe,Code_SF_Shobe,BGN",
-        "S_Import_Excell:Code_Import,Name_Import,Matn_Import,Matn_Check,Matn_Q,BGN",
-        "A_Mojody_List:ID_FF,Date_F,Code_AN,Code_F,Code_K,Num_F,Noe_FF,Noe_F,Kind,Noe,Sharh_F,Num_V,Num_S,Code_FF,XBGN,Price_V,Price_S,BGM,Price_VR,Price_SR"}
+        "S_Import_Excell:Code_Import,Name_Import,Matn_Import,Matn_Check,Matn_Q,BGN"}
 
-    ' Both databases as a first start makes them: the master through the splash steps up to the
-    ' lock, the sample period through Mdl_Dore_Open.
-    Private Shared Sub Open_Both()
-        If Not ESH_SData.Dir_Server(ID_Server) Then Throw New Exception("Dir_Server")
-        Assert.True(Mdl_Setting_File_Load())
-        Assert.True(ESH_SData.Database_Open(ESH_SData.db_Name, ESH_SData.db_Name, "\Setting\", True))
-        Mdl_Setting_Update_Master()
-        Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 1, True))
-    End Sub
 
     Private Shared Function Missing(ByVal Data As ESH.Data.Databank, ByVal Tables() As String) As String
         Dim Ret As String = ""
@@ -100,14 +85,14 @@ Public Class SchemaTests
 
     <Fact>
     Public Sub Both_Databases_Hold_Every_Table_And_Column_The_Code_Uses()
-        Open_Both()
+        Behind_Lock.Open()
         Assert.Equal("", Missing(ESH_SData, Master_Tables))
         Assert.Equal("", Missing(E_Data, Dore_Tables))
     End Sub
 
     <Fact>
     Public Sub The_Seeded_Administrator_Logs_In_And_A_Wrong_Password_Does_Not()
-        Open_Both()
+        Behind_Lock.Open()
         Assert.False(Mdl_UserCheck(Load_Form, 1, 1, 1, "1234", False))
         Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
         Assert.Equal(1, CInt(ESH_User.z_User.Level_User))

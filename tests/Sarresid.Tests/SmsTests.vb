@@ -4,15 +4,11 @@ Imports Sarresid.MdlsPoblic
 ''' <summary>The program's send path (Mdls_SMS): to whom a message goes and how it shows in the sent list.</summary>
 Public Class SmsTests
 
-    ''' <summary>A period's database as Mdl_Dore_Open opens it, with one account that has a mobile.</summary>
+    ''' <summary>The sample period, with one account that has a mobile.</summary>
     Private Shared Sub Open_Period()
-        If E_Data Is Nothing Then
-            E_Data = New ESH.Data.Databank("EHS_Maly_Sms_Test", ESH_SData.db_UserName, ESH_SData.db_Password, ESH_Public, E_Error, 30)
-            Assert.True(E_Data.Dir_Server(ID_Server))
-            Assert.True(E_Data.Database_Open("EHS_Maly_Sms_Test", "EHS_Maly", "\Maly\Sms\"))
-        End If
+        Behind_Lock.Open()
         Assert.True(E_Data.Sql_Command(Nothing, "Delete From H_Sarfasl Where Code_SF = 4712", True))
-        Assert.True(E_Data.Sql_Command(Nothing, "Insert Into H_Sarfasl (Code_SF,Name_SF,IS_SFM,Mobile_SF) Values(4712,N'حساب پيامك',0,'09351112233')", True))
+        Assert.True(E_Data.Sql_Command(Nothing, "Insert Into H_Sarfasl (Code_SF,Name_SF,IS_SFM,Mobile_SF,SF_SMS_Name,Serial_SF) Values(4712,N'حساب پيامك',0,'09351112233','','')", True))
     End Sub
 
     ''' <summary>The row of the sent list (as the menu opens it for that kind of message) that holds the text.</summary>

@@ -123,7 +123,7 @@ Namespace ESH.Public
                 Using xAes As Aes = Mdl_Aes(If(cKey, "")), xDec As ICryptoTransform = xAes.CreateDecryptor()
                     Return xDec.TransformFinalBlock(xByte, 0, xByte.Length)
                 End Using
-            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is CryptographicException
+            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is CryptographicException OrElse TypeOf ex Is ArgumentException
                 Return Nothing
             End Try
         End Function
