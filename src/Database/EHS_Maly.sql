@@ -5,7 +5,7 @@ CREATE TABLE [dbo].[User_Setting]([Code_User] [int] NOT NULL,[Name_User] [varcha
  [EN_H] [varchar](250) NULL,[EN_A] [varchar](250) NULL,[EN_K] [varchar](250) NULL,[PLW] [varchar](250) NULL,[LVU] [varchar](50) NULL,[Pic_User] [image] NULL,[EN_M] [varchar](250) NULL,
  CONSTRAINT [PK_User_Setting] PRIMARY KEY CLUSTERED ([Code_User] ASC) ON [PRIMARY]) ON [PRIMARY]
 GO
-CREATE TABLE [dbo].[User_ShortCut]([ID_SC] [int] IDENTITY(1,1) NOT NULL,[Code_User] [int] NOT NULL,[Name_SC] [varchar](50) NOT NULL,[Noe_SC] [smallint] NOT NULL,
+CREATE TABLE [dbo].[User_ShortCut]([ID_SC] [int] IDENTITY(1,1) NOT NULL,[Code_User] [int] NOT NULL,[Name_SC] [varchar](50) NOT NULL,[Noe_SC] [smallint] NOT NULL,[Caption_SC] [varchar](100) NOT NULL,[Color_SC] [int] NOT NULL,[Top_SC] [int] NOT NULL,[Left_SC] [int] NOT NULL,[Width_SC] [int] NOT NULL,[Height_SC] [int] NOT NULL,
  CONSTRAINT [PK_User_ShortCut] PRIMARY KEY CLUSTERED ([ID_SC] ASC) ON [PRIMARY]) ON [PRIMARY]
 GO
 ALTER TABLE [dbo].[User_ShortCut]  WITH CHECK ADD  CONSTRAINT [FK_User_ShortCut_User_Setting] FOREIGN KEY([Code_User]) REFERENCES [dbo].[User_Setting] ([Code_User]) ON UPDATE CASCADE ON DELETE CASCADE
