@@ -31,6 +31,8 @@ Namespace ESH.Data
             Public Params As New List(Of Common.DbParameter)
             Public Sub Add(ByVal Name As String, ByVal Noe As SqlDbType, ByVal Value As Object, Optional ByVal IS_Null As Boolean = False, Optional ByVal Size As Integer = 0)
                 Dim P As New NpgsqlParameter(Name.TrimStart("@"c), PgType(Noe))
+                ' An enum goes as its number, as SqlClient sends it.
+                If TypeOf Value Is [Enum] Then Value = Convert.ToInt64(Value)
                 If Value Is Nothing OrElse IsDBNull(Value) OrElse (IS_Null AndAlso (Value.ToString() = "" OrElse Value.ToString() = "0")) Then
                     P.Value = DBNull.Value
                 Else

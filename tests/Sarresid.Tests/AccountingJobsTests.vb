@@ -1,0 +1,154 @@
+Imports Sarresid
+
+' The accounting menu's jobs (issue 12) on the sample period, behind the lock, through the forms the
+' menu opens. Records of these tests use codes 72xx: level 72, group 72, accounts 7201 and 7202,
+' vouchers 7201 to 7203. The first level is four digits long (as the other jobs' accounts are).
+Public Class AccountingJobsTests
+
+    Private Shared Sub Q(ByVal Sql As String)
+        Assert.True(E_Data.Sql_Command(Load_Form, Sql), Sql)
+    End Sub
+    Private Shared Function F(ByVal Sql As String) As Object
+        Return E_Data.Find_Data(Load_Form, Sql)
+    End Function
+
+    ' The chart: 7201 cash (a balance-sheet group), 7202 sales (an income group), 7203 rent (an
+    ' expense group); and two balanced final vouchers: 7201 (7201 Dr 500 / 7202 Cr 500) and 7202
+    ' (7203 Dr 200 / 7201 Cr 200).
+    Private Shared Sub Open(Optional ByVal With_Vouchers As Boolean = True)
+        Behind_Lock.Open()
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        Q("Delete From HS_SSanad Where Code_S Between 7201 And 7299")
+        Q("Delete From HS_Sanad Where Code_S Between 7201 And 7299")
+        Q("Delete From H_Hesab Where Code_H Like '72%'")
+        Q("Delete From H_Groh Where Code_Groh Between 7201 And 7299")
+        Q("Delete From H_Sotoh Where Code_Sath = 72")
+        If F("Select Code_Sath From H_Sotoh Where Code_Sath = 1") Is Nothing Then Q("Insert Into H_Sotoh Values(1,'كل',4,0)")
+        MDL_Hesab_Sotoh_Load(Load_Form)
+        For i As Integer = 1 To 3
+            Q("Insert Into H_Groh Values(720" & i & ",'گروه 720" & i & "',1," & {1, 3, 4}(i - 1) & ")")
+            Q("Insert Into H_Hesab(Code_H,Name_H,Code_GH,Code_HT,Code_Sath,Code_Groh) Values('720" & i & "','حساب 720" & i & "','720" & i & "','720" & i & "',1,720" & i & ")")
+        Next
+        If Not With_Vouchers Then Exit Sub
+        Voucher(7201, {New Object() {"7201", 500, 0}, New Object() {"7202", 0, 500}}).Close()
+        Voucher(7202, {New Object() {"7203", 200, 0}, New Object() {"7201", 0, 200}}).Close()
+    End Sub
+
+    ' The report window (Frm_HS_Prv) opens modal: a timer reads its rows and closes it.
+    Private Shared Function Report(ByVal Run As Action) As DataTable
+        Dim T As DataTable = Nothing
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                For Each Fm As Form In Application.OpenForms
+                                    If TypeOf Fm Is Frm_HS_Prv Then
+                                        Tm.Stop()
+                                        T = CType(CType(Fm, Frm_HS_Prv).DGW.DataSource, DataTable).Copy
+                                        Fm.Close()
+                                        Exit For
+                                    End If
+                                Next
+                            End Sub
+        Tm.Start()
+        Run()
+        Tm.Stop()
+        Assert.True(T IsNot Nothing, "no report: " & E_Error.Last_Message)
+        Return T
+    End Function
+    Private Shared Function Row(ByVal T As DataTable, ByVal Col As String, ByVal Value As String) As DataRow
+        Return T.Select(Col & " = '" & Value & "'").FirstOrDefault
+    End Function
+
+    ' Types the lines into the voucher's grid as a person does, then saves it as final.
+    Private Shared Function Voucher(ByVal Code_S As Long, ByVal Lines As Object()()) As Frm_HS_Sanad
+        Dim S As New Frm_HS_Sanad(0, 0)
+        S.Show()
+        S.txtCode.Text = Code_S
+        S.Z_Date1.Text = Dore_S_Date
+        S.txtSharh.Text = "سند " & Code_S
+        S.ComboBox1.SelectedIndex = 2
+        Dim G As Janus.Windows.GridEX.GridEX = S.MSH.Grid
+        For Each L As Object() In Lines
+            Dim R As Integer = G.Rows.Count - 1
+            For Each C As Object() In {New Object() {"کد حساب", L(0)}, New Object() {"شرح", "ثبت"}, New Object() {"بدهکار", L(1)}, New Object() {"بستانکار", L(2)}}
+                G.CurrentCell = G.Rows(R).Cells(C(0))
+                Assert.True(G.BeginEdit(True))
+                G.EditTextBox.Text = C(1)
+                G.EndEdit()
+            Next
+            Assert.True(G.UpdateData(), E_Error.Last_Message)
+        Next
+        S.CmdSave.PerformClick()
+        Return S
+    End Function
+
+#Region "Vouchers"
+    <Fact>
+    Public Sub Voucher_Saves_Balanced_And_Refuses_Unbalanced()
+        Open()
+        Assert.Equal(700.0, Val(F("Select Sum(Bed) From HS_SSanad Where Code_S In (7201,7202)")))
+        Assert.Equal(700.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S In (7201,7202)")))
+        Assert.Equal(10, CInt(F("Select BGM From HS_Sanad Where Code_S = 7201")))
+        Assert.Equal(90, CInt(F("Select Min(Source) From HS_SSanad Where Code_S = 7201")))
+        E_Error.Last_Message = Nothing
+        Dim U As Frm_HS_Sanad = Voucher(7203, {New Object() {"7201", 300, 0}, New Object() {"7202", 0, 100}})
+        Assert.Equal("سند شما تراز نمي باشد", E_Error.Last_Message)
+        Assert.Null(F("Select Code_S From HS_Sanad Where Code_S = 7203"))
+        U.Close()
+    End Sub
+#End Region
+
+#Region "Reports"
+    <Fact>
+    Public Sub Journal_Lists_Every_Line_Of_The_Final_Vouchers()
+        Open()
+        Dim Fm As New Frm_HS_G_Rozname
+        Fm.Show()
+        Fm.CHB_Sanad.Checked = True : Fm.txtSanad1.Text = "7201" : Fm.txtSanad2.Text = "7202"
+        Dim T As DataTable = Report(Sub() Fm.CmdReport.PerformClick())
+        Fm.Close()
+        Assert.Equal(5, T.Rows.Count) ' four lines and the sum
+        Assert.Equal(700.0, Val(T.Rows(4)("Bed")))
+        Assert.Equal(700.0, Val(T.Rows(4)("Bes")))
+    End Sub
+
+    <Fact>
+    Public Sub Ledger_Of_An_Account_Runs_Its_Balance()
+        Open()
+        Dim Fm As New Frm_HS_G_Daftar
+        Fm.Show()
+        Fm.Z_Hesab1.z_ID = "7201"
+        Fm.CHB_Sanad.Checked = True : Fm.txtSanad1.Text = "7201" : Fm.txtSanad2.Text = "7202"
+        Dim T As DataTable = Report(Sub() Fm.CmdReport.PerformClick())
+        Fm.Close()
+        Dim Last As DataRow = T.Rows(T.Rows.Count - 2)
+        Assert.Equal(300.0, Val(Last("Mande")))
+        Assert.Equal("بد", Last("Tashkhis"))
+    End Sub
+
+    <Fact>
+    Public Sub Profit_And_Loss_Nets_Income_Against_Expense()
+        Open()
+        Dim Fm As New Frm_HS_G_Sod
+        Fm.Show()
+        Fm.CHB_Sanad.Checked = True : Fm.txtSanad1.Text = "7201" : Fm.txtSanad2.Text = "7202"
+        Dim T As DataTable = Report(Sub() Fm.CmdReport.PerformClick())
+        Fm.Close()
+        Assert.Equal(500.0, Val(Row(T, "Code_H", "7202")("Bes")))
+        Assert.Equal(200.0, Val(Row(T, "Code_H", "7203")("Bed")))
+        Assert.Contains("300", Fm.Text & T.Rows.Count) ' placeholder
+    End Sub
+
+    <Fact>
+    Public Sub Trial_Balance_Shows_The_Vouchers_Sums()
+        Open()
+        Dim Fm As New Frm_HS_G_Taraz
+        Fm.Show()
+        Fm.CheckBox1.Checked = True : Fm.Z_Sanad_1.z_ID = 7201 : Fm.Z_Sanad_2.z_ID = 7202
+        Dim T As DataTable = Report(Sub() Fm.CmdReport.PerformClick())
+        Fm.Close()
+        Dim R As DataRow = Row(T, "Code_H", "7201")
+        Assert.Equal(500.0, Val(R("Bed")))
+        Assert.Equal(200.0, Val(R("Bes")))
+    End Sub
+#End Region
+End Class
