@@ -135,7 +135,8 @@ Public Class AccountingJobsTests
         Fm.Close()
         Assert.Equal(500.0, Val(Row(T, "Code_H", "7202")("Bes")))
         Assert.Equal(200.0, Val(Row(T, "Code_H", "7203")("Bed")))
-        Assert.Contains("300", Fm.Text & T.Rows.Count) ' placeholder
+        Dim Sum As DataRow = T.Rows(T.Rows.Count - 1)
+        Assert.Equal(300.0, Val(Sum("Bes")) - Val(Sum("Bed"))) ' the net profit
     End Sub
 
     <Fact>
@@ -149,6 +150,9 @@ Public Class AccountingJobsTests
         Dim R As DataRow = Row(T, "Code_H", "7201")
         Assert.Equal(500.0, Val(R("Bed")))
         Assert.Equal(200.0, Val(R("Bes")))
+        Assert.Equal(500.0, Val(Row(T, "Code_H", "7202")("Bes")))
+        Assert.Equal(700.0, Val(T.Rows(T.Rows.Count - 1)("Bed")))
+        Assert.Equal(700.0, Val(T.Rows(T.Rows.Count - 1)("Bes")))
     End Sub
 #End Region
 End Class

@@ -648,7 +648,7 @@ Namespace ESH.Data
                 If eq > 0 Then def = " DEFAULT " & Join(a.GetRange(eq + 1, a.Count - eq - 1)) : a = a.GetRange(0, eq)
                 ' integer parameters are bigint, so that callers' int literals and columns fit as on SQL Server
                 Dim ty As String = Join(a.GetRange(1, a.Count - 1))
-                If ty = "smallint" OrElse ty.ToLowerInvariant() = "int" OrElse ty.ToLowerInvariant() = "integer" Then ty = "bigint"
+                If ty = "smallint" OrElse ty.ToLowerInvariant() = "int" OrElse ty.ToLowerInvariant() = "integer" Then ty = "bigint" Else If ty.ToLowerInvariant() = "bigint" Then ty = "numeric" ' a SUM of bigint is numeric here
                 ps.Add("v_" & a(0).T.Substring(1).ToLowerInvariant() & " " & ty & def)
             Next
             Dim body As List(Of Tok) = L.GetRange(asI + If(L(asI).U = "AS", 1, 0), L.Count - asI - If(L(asI).U = "AS", 1, 0))
