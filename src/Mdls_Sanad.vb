@@ -347,11 +347,10 @@ Optional IS_PR As Boolean = False, Optional IS_HZ As Boolean = False, Optional B
 
   xTable = "HS_S_SA"
 
-  Daxx.SelectCommand = New SqlClient.SqlCommand("Select S.Code_S as [كد سند], S.Date_S as [تاريخ سند], S.Sharh_S as [شرح سند], SUM(SS.Bed)  as [جمع بدهكار], SUM(SS.Bes)  as [جمع بستانكار], dbo.HS_Noe_Sanad(S.BGM) as [وضعيت], dbo.HS_Noe_Send(S.Source) as [منبع], dbo.HS_Noe_Level(S.Level_U) as [سطح كاربر],S.Code_User as [کد کاربر] 
+  E_Data.Open_Data(Meform, Dsx, "Select S.Code_S as [كد سند], S.Date_S as [تاريخ سند], S.Sharh_S as [شرح سند], SUM(SS.Bed)  as [جمع بدهكار], SUM(SS.Bes)  as [جمع بستانكار], dbo.HS_Noe_Sanad(S.BGM) as [وضعيت], dbo.HS_Noe_Send(S.Source) as [منبع], dbo.HS_Noe_Level(S.Level_U) as [سطح كاربر],S.Code_User as [کد کاربر] 
             ,S.Date_Update as [تاریخ آخرین تغییرات]
-            FROM dbo.HS_Sanad AS S INNER JOIN dbo.HS_SSanad AS SS ON S.Code_S = SS.Code_S Where Sharh_S  <> '' " & SQL_String & " GROUP BY S.Code_S, S.Date_S, S.Sharh_S, S.BGM, S.Source, S.Level_U,S.Code_User,S.Date_Update ", E_Data.Con)
+            FROM dbo.HS_Sanad AS S INNER JOIN dbo.HS_SSanad AS SS ON S.Code_S = SS.Code_S Where Sharh_S  <> '' " & SQL_String & " GROUP BY S.Code_S, S.Date_S, S.Sharh_S, S.BGM, S.Source, S.Level_U,S.Code_User,S.Date_Update ", , "سند")
 
-  Daxx.Fill(Dsx, "سند")
   Return Mdl_Reprot_Load(Meform, Dsx, xTable, "سند حسابداري")
  End Function
 

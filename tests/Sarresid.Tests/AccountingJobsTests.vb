@@ -34,15 +34,18 @@ Public Class AccountingJobsTests
         Voucher(7202, {New Object() {"7203", 200, 0}, New Object() {"7201", 0, 200}}).Close()
     End Sub
 
-    ' The report window (Frm_HS_Prv) opens modal: a timer reads its rows and closes it.
-    Private Shared Function Report(ByVal Run As Action) As DataTable
+    ' The report window (Frm_HS_Prv, or the report form named Name) opens modal: a timer reads the
+    ' rows of its last grid and closes it.
+    Private Shared Function Report(ByVal Run As Action, Optional ByVal Name As String = Nothing) As DataTable
         Dim T As DataTable = Nothing
         Dim Tm As New Timer With {.Interval = 50}
         AddHandler Tm.Tick, Sub()
                                 For Each Fm As Form In Application.OpenForms
-                                    If TypeOf Fm Is Frm_HS_Prv Then
+                                    If TypeOf Fm Is Frm_HS_Prv Or Fm.Name = Name Then
                                         Tm.Stop()
-                                        T = CType(CType(Fm, Frm_HS_Prv).DGW.DataSource, DataTable).Copy
+                                        For Each G As DataGridView In Grids(Fm)
+                                            T = CType(G.DataSource, DataTable).Copy
+                                        Next
                                         Fm.Close()
                                         Exit For
                                     End If
@@ -53,6 +56,13 @@ Public Class AccountingJobsTests
         Tm.Stop()
         Assert.True(T IsNot Nothing, "no report: " & E_Error.Last_Message)
         Return T
+    End Function
+    Private Shared Function Grids(ByVal C As Control) As IEnumerable(Of DataGridView)
+        Dim L As New List(Of DataGridView)
+        For Each X As Control In C.Controls
+            If TypeOf X Is DataGridView Then L.Add(X) Else L.AddRange(Grids(X))
+        Next
+        Return L
     End Function
     Private Shared Function Row(ByVal T As DataTable, ByVal Col As String, ByVal Value As String) As DataRow
         Return T.Select(Col & " = '" & Value & "'").FirstOrDefault
@@ -81,6 +91,36 @@ Public Class AccountingJobsTests
         Return S
     End Function
 
+#Region "Chart of accounts"
+    <Fact>
+    Public Sub Level_Group_And_Account_Save_Through_Their_Forms()
+        Open(False)
+        Dim L As New Frm_H_Sotoh
+        L.Show()
+        L.TextBox1.Text = "72" : L.TextBox2.Text = "سطح 72" : L.TextBox3.Text = "2"
+        L.CmdSave.PerformClick()
+        L.Close()
+        Assert.Equal(2, CInt(F("Select Len_Sath From H_Sotoh Where Code_Sath = 72")))
+        Q("Delete From H_Sotoh Where Code_Sath = 72")
+        Dim G As New Frm_H_Groh
+        G.Show()
+        G.TextBox1.Text = "7204" : G.TextBox2.Text = "گروه 7204"
+        G.ComboBox1.SelectedIndex = 0 : G.ComboBox2.SelectedIndex = 2 ' income
+        G.CmdSave.PerformClick()
+        G.Close()
+        Assert.Equal(3, CInt(F("Select Noe_Taraz From H_Groh Where Code_Groh = 7204")))
+        Dim H As New Frm_H_Hesab_New With {.Code_Sath = 1, .MaxLen = 4}
+        H.Show()
+        H.TextBox3.Text = "7204" : H.TextBox4.Text = "فروش 7204" : H.Z_SH1.z_ID = 7204
+        H.CmdSave.PerformClick()
+        Assert.Equal(7204, CInt(F("Select Code_Groh From H_Hesab Where Code_H = '7204'")))
+        Assert.Equal("3", Trim(F("Select dbo.H_Noe_G_Taraz('7204')")))
+        H.Close()
+        Q("Delete From H_Hesab Where Code_H = '7204'")
+        Q("Delete From H_Groh Where Code_Groh = 7204")
+    End Sub
+#End Region
+
 #Region "Vouchers"
     <Fact>
     Public Sub Voucher_Saves_Balanced_And_Refuses_Unbalanced()
@@ -94,6 +134,40 @@ Public Class AccountingJobsTests
         Assert.Equal("سند شما تراز نمي باشد", E_Error.Last_Message)
         Assert.Null(F("Select Code_S From HS_Sanad Where Code_S = 7203"))
         U.Close()
+    End Sub
+    <Fact>
+    Public Sub Copy_Print_And_Make_Permanent()
+        Open()
+        Dim C As New Frm_HS_Copy
+        C.Show()
+        C.Z_SH1.z_ID = 7201 : C.txtCode.Text = "7203" : C.txtSharh.Text = "كپي" : C.Z_Date1.Text = Dore_S_Date
+        C.ComboBox1.SelectedIndex = 0 ' personal
+        C.CmdSave.PerformClick()
+        C.Close()
+        Assert.Equal(500.0, Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7203")))
+        Dim P As New Frm_HS_Daem(Frm_HS_Daem.Noe_PDS.Print)
+        P.Show()
+        P.txtSanad1.Text = "7201" : P.txtSanad2.Text = "7203"
+        Dim T As DataTable = Report(Sub() P.CmdSave.PerformClick(), "HS_S_SA")
+        P.Close()
+        Assert.Equal(3, T.Rows.Count)
+        ' 7203 is not final: the range is refused as a whole.
+        Dim D As New Frm_HS_Daem(Frm_HS_Daem.Noe_PDS.Daem)
+        D.Show()
+        D.txtSanad1.Text = "7201" : D.txtSanad2.Text = "7203"
+        D.CmdSave.PerformClick()
+        Assert.Equal("در اين محدوده سند قطعي نشده وجود دارد", E_Error.Last_Message)
+        D.txtSanad2.Text = "7202"
+        E_Error.Answer = MsgBoxResult.Yes
+        D.CmdSave.PerformClick()
+        E_Error.Answer = MsgBoxResult.Ok
+        D.Close()
+        Assert.Equal(20, CInt(F("Select Min(BGM) From HS_Sanad Where Code_S In (7201,7202)")))
+        ' A permanent voucher opens read-only.
+        Dim S As New Frm_HS_Sanad(7201, 0)
+        S.Show()
+        Assert.False(S.CmdSave.Visible)
+        S.Close()
     End Sub
 #End Region
 
