@@ -133,7 +133,7 @@ L0:     E_Error.Error_Box(Err, Me, "L_Data_" & Me.Text, True, "")
             SQL += " Where Code_K =" & TableCode
         Else
             SQL = "Insert into A_T_Kala (Code_K,Name_K,SN_K,Name_KE,Matn,Min_K,Max_K,Had_K,Code_VH,Code_AT,Code_A_KNoe,Code_A_Groh,BGN,Price_Pish,Price_Pish_2,Price_Pish_3,Code_User) values("
-            SQL += Val(txtCode.Text)
+            SQL &= Val(txtCode.Text)
             SQL += ",'" & Replace(txtName.Text.Trim, "'", "''") & "'"
             SQL += ",'" & Replace(txtSN.Text.Trim, "'", "''") & "'"
             SQL += ",'" & Replace(txtName_E.Text.Trim, "'", "''") & "'"

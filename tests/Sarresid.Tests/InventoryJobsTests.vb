@@ -24,9 +24,31 @@ Public Class InventoryJobsTests
         IO.File.AppendAllText("/tmp/inv/out.txt", S & vbLf)
     End Sub
 
+    ' A modal dialog the form opens is answered from a timer that runs inside its modal loop.
+    Private Shared Sub On_Modal(Of T As Form)(ByVal Act As Action(Of T))
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                Dim F As T = Application.OpenForms.OfType(Of T).LastOrDefault
+                                If F Is Nothing OrElse Not F.Modal Then Exit Sub
+                                Tm.Stop()
+                                Try
+                                    Act(F)
+                                Finally
+                                    F.Close()
+                                End Try
+                            End Sub
+        Tm.Start()
+    End Sub
+
     ' The accounts, unit and kind the definitions point at.
     Private Shared Sub Seed()
         Behind_Lock.Open()
+        ' The rights a login of the administrator gives.
+        With ESH_User.z_User
+            .User_New = True : .User_Edit = True : .User_Delete = True
+            .Sanad_New = True : .Sanad_Edit = True : .Sanad_Delete = True : .Sanad_View = True
+        End With
+        Exec("Update A_Setting Set Len_Kala = 0")
         For Each H As String In {"5401", "5402", "5403"}
             Exec("Delete From H_Hesab Where Code_H = @p0", H)
             Exec("Insert Into H_Hesab(Code_H,Name_H,Code_GH,Code_HT,Code_Sath) Values(@p0,@p1,@p0,@p0,1)", H, "حساب " & H)
@@ -89,5 +111,42 @@ Public Class InventoryJobsTests
             K.Close()
         Next
         Log(Q("Select * From A_T_Kala"))
+        Dim ST As New Frm_A_Setting
+        ST.Show()
+        ST.CmdSave.PerformClick()
+        Log("setting: " & E_Error.Last_Message)
+        ST.Close()
+        Exec("Update A_Setting Set Code_H_K = @p0, Code_H_F = @p0", "5402")
+        ' purchase
+        Dim FK As New Frm_A_Faktor()
+        FK.TableCode = 0 : FK.TableName = "11"
+        FK.Show()
+        Log("faktor load: " & E_Error.Last_Message & " code " & FK.txtCode.Text)
+        E_Error.Last_Message = ""
+        FK.CmdSave.PerformClick()
+        Log("faktor no line: " & E_Error.Last_Message & " rows " & FK.DGW.RowCount)
+        For Each C As Integer In {5401, 5402}
+            On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                         S.Z_S_Anbar.z_ID = C
+                                         S.Z_S_Kala.z_ID = C
+                                         S.txtNUM.Text = "0"
+                                         E_Error.Last_Message = ""
+                                         S.CmdSave.PerformClick()
+                                         Log("line zero: " & E_Error.Last_Message)
+                                         S.txtNUM.Text = "10"
+                                         S.Price_Vahed.z_Price = 1000
+                                         S.CmdSave.PerformClick()
+                                         Log("line save: " & E_Error.Last_Message)
+                                     End Sub)
+            FK.CmdSNew.PerformClick()
+        Next
+        Log("rows " & FK.DGW.RowCount)
+        FK.Z_S_Hesab.z_ID = "5402"
+        E_Error.Last_Message = ""
+        FK.CmdSave.PerformClick()
+        Log("faktor save: " & E_Error.Last_Message)
+        FK.Close()
+        Log(Q("Select * From A_Faktor"))
+        Log(Q("Select * From A_Faktor_DTL"))
     End Sub
 End Class

@@ -1,4 +1,4 @@
-' Stand-in for ESH.Data (SQL Server access): turns the program's T-SQL into PostgreSQL, in one place.
+﻿' Stand-in for ESH.Data (SQL Server access): turns the program's T-SQL into PostgreSQL, in one place.
 Imports System.Text
 Imports System.Text.RegularExpressions
 
@@ -202,6 +202,14 @@ Namespace ESH.Data
         ' CONVERT(type, expr [, style]) becomes cast or to_char.
         Private Shared Function ConvertCalls(ByVal L As List(Of Tok)) As List(Of Tok)
             For i As Integer = L.Count - 2 To 0 Step -1
+                ' ISNULL(x, 'text') takes x's type in T-SQL and is then read as text: x is cast to text.
+                If L(i).T = "coalesce" AndAlso L(i + 1).T = "(" Then
+                    Dim args As List(Of List(Of Tok)) = SplitArgs(L, i + 2, SkipParens(L, i + 1) - 1)
+                    If args.Count = 2 AndAlso args(1).Exists(Function(x) x.K = TK.Str) AndAlso Not args(0).Exists(Function(x) x.K = TK.Str) Then
+                        L.InsertRange(i + 2 + args(0).Count, {New Tok(TK.Word, "as"), New Tok(TK.Word, "text"), New Tok(TK.Sym, ")")})
+                        L.InsertRange(i + 2, {New Tok(TK.Word, "cast"), New Tok(TK.Sym, "(")})
+                    End If
+                End If
                 If L(i).U = "CONVERT" AndAlso L(i + 1).T = "(" Then
                     Dim e As Integer = SkipParens(L, i + 1) - 1
                     Dim args As List(Of List(Of Tok)) = SplitArgs(L, i + 2, e)
