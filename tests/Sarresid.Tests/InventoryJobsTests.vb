@@ -9,21 +9,6 @@ Public Class InventoryJobsTests
         Next
         Return E_Data.ExecuteNonquery(Nothing, Sql, CommandType.Text, P.Params, True, 0)
     End Function
-    Private Shared Function Q(ByVal S As String) As String
-        Dim DS As New DataSet
-        If Not E_Data.Open_Data(Nothing, DS, S, Nothing, "DB") Then Return "FAIL " & E_Error.Last_Message
-        Dim R As New System.Text.StringBuilder
-        For Each C As DataColumn In DS.Tables(0).Columns : R.Append(C.ColumnName & "|") : Next
-        R.AppendLine()
-        For Each Row As DataRow In DS.Tables(0).Rows
-            R.AppendLine(String.Join("|", Row.ItemArray.Select(Function(x) x.ToString)))
-        Next
-        Return R.ToString
-    End Function
-    Private Shared Sub Log(ByVal S As String)
-        IO.File.AppendAllText("/tmp/inv/out.txt", S & vbLf)
-    End Sub
-
     ' A modal dialog the form opens is answered from a timer that runs inside its modal loop.
     Private Shared Sub On_Modal(Of T As Form)(ByVal Act As Action(Of T))
         Dim Tm As New Timer With {.Interval = 50}
@@ -46,6 +31,7 @@ Public Class InventoryJobsTests
         ' The rights a login of the administrator gives.
         With ESH_User.z_User
             .User_New = True : .User_Edit = True : .User_Delete = True
+            .Code_User = Val(E_Data.Find_Data(Nothing, "Select Min(Code_User) From User_Setting"))
             .Sanad_New = True : .Sanad_Edit = True : .Sanad_Delete = True : .Sanad_View = True
         End With
         Exec("Update A_Setting Set Len_Kala = 0")
@@ -63,90 +49,87 @@ Public Class InventoryJobsTests
         Exec("Insert Into A_T_Groh(Code_A_Groh,Name_A_Groh,Code_A_GH,NG) Values(@p0,@p1,0,@p2)", 54, "گروه 54", "0-54")
     End Sub
 
+    Private Shared Sub Save_Anbar(ByVal C As Integer, ByVal Masol As Integer)
+        Exec("Delete From A_T_Anbar Where Code_AN = @p0", C)
+        Dim F As New Frm_A_T_Anbar
+        F.Show()
+        F.txtCode.Text = C : F.txtName.Text = "انبار " & C : F.Z_Select1.z_ID = Masol
+        F.CmdSave.PerformClick()
+        F.Close()
+    End Sub
+    Private Shared Sub Save_Kala(ByVal C As Integer)
+        Exec("Delete From A_T_Kala Where Code_K = @p0", C)
+        Dim K As New Frm_A_T_Kala(54)
+        K.Show()
+        K.txtCode.Text = C : K.txtName.Text = "كالا " & C
+        K.Z_S_Vahed.z_ID = 54 : K.Z_S_Hesab.z_ID = 54 : K.Z_S_Noe.z_ID = 54
+        K.CmdSave.PerformClick()
+        K.Close()
+    End Sub
+
+    ' Definitions menu: warehouses need their keeper, goods classes their accounts; goods are stored.
     <Fact>
-    Public Sub Scratch()
-        IO.File.WriteAllText("/tmp/inv/out.txt", "")
+    Public Sub Warehouse_Needs_Its_Keeper_Then_Is_Stored()
         Seed()
-        Log("seed: " & E_Error.Last_Message)
-        ' warehouse
-        For Each C As Integer In {5401, 5402}
-            Exec("Delete From A_T_Anbar Where Code_AN = @p0", C)
-            Dim F As New Frm_A_T_Anbar
-            F.Show()
-            Log("anbar load code " & F.txtCode.Text)
-            F.txtCode.Text = C
-            F.txtName.Text = "انبار " & C
-            F.Z_Select1.z_ID = 54
-            E_Error.Last_Message = ""
-            F.CmdSave.PerformClick()
-            Log("anbar save: " & E_Error.Last_Message)
-            F.Close()
-        Next
-        Log(Q("Select * From A_T_Anbar"))
-        ' class
-        Exec("Delete From A_T_Hesab Where Code_AT = @p0", 54)
+        E_Error.Last_Message = ""
+        Save_Anbar(5401, 0)
+        Assert.Contains("مسئول انبار", E_Error.Last_Message)
+        Assert.Null(E_Data.Find_Data(Nothing, "Select Name_AN From A_T_Anbar Where Code_AN = 5401"))
+        Save_Anbar(5401, 54) : Save_Anbar(5402, 54)
+        Assert.Equal("انبار 5402", E_Data.Find_Data(Nothing, "Select Name_AN From A_T_Anbar Where Code_AN = 5402"))
+    End Sub
+
+    <Fact>
+    Public Sub Goods_Class_Needs_Its_Accounts()
+        Seed()
+        Exec("Delete From A_T_Hesab Where Code_AT = @p0", 5499)
         Dim H As New Frm_A_T_Hesab
         H.Show()
-        H.txtCode.Text = 54 : H.txtName.Text = "كالاي 54"
+        H.txtCode.Text = 5499 : H.txtName.Text = "كالاي 5499"
         E_Error.Last_Message = ""
         H.CmdSave.PerformClick()
-        Log("hesab empty: " & E_Error.Last_Message)
+        Assert.Contains(H.Z_Hesab1.z_Caption.Trim, E_Error.Last_Message)
         For Each Z In {H.Z_Hesab1, H.Z_Hesab2, H.Z_Hesab3, H.Z_Hesab6, H.Z_Hesab7} : Z.z_ID = "5401" : Next
-        E_Error.Last_Message = ""
         H.CmdSave.PerformClick()
-        Log("hesab save: " & E_Error.Last_Message)
         H.Close()
-        Log(Q("Select * From A_T_Hesab"))
-        ' goods
-        For Each C As Integer In {5401, 5402}
-            Exec("Delete From A_T_Kala Where Code_K = @p0", C)
-            Dim K As New Frm_A_T_Kala(54)
-            K.Show()
-            Log("kala load code " & K.txtCode.Text & " " & E_Error.Last_Message)
-            K.txtCode.Text = C : K.txtName.Text = "كالا " & C
-            K.Z_S_Vahed.z_ID = 54 : K.Z_S_Hesab.z_ID = 54 : K.Z_S_Noe.z_ID = 54
-            E_Error.Last_Message = ""
-            K.CmdSave.PerformClick()
-            Log("kala save: " & E_Error.Last_Message)
-            K.Close()
-        Next
-        Log(Q("Select * From A_T_Kala"))
-        Dim ST As New Frm_A_Setting
-        ST.Show()
-        ST.CmdSave.PerformClick()
-        Log("setting: " & E_Error.Last_Message)
-        ST.Close()
-        Exec("Update A_Setting Set Code_H_K = @p0, Code_H_F = @p0", "5402")
-        ' purchase
+        Assert.Equal("5401", E_Data.Find_Data(Nothing, "Select Code_H_MJ From A_T_Hesab Where Code_AT = 5499"))
+    End Sub
+
+    <Fact>
+    Public Sub Goods_Are_Stored_With_Unit_Class_And_Group()
+        Seed()
+        Save_Kala(5401)
+        Assert.Equal("54", E_Data.Find_Data(Nothing, "Select Code_A_Groh From A_T_Kala Where Code_K = 5401") & "")
+    End Sub
+
+    ' Purchase invoice: a line of quantity zero is refused; an invoice without lines is not saved;
+    ' the next invoice number is read from the last one (ISNULL over a number and a text).
+    <Fact>
+    Public Sub Purchase_Invoice_Refuses_Zero_Quantity_And_Saves_No_Empty_Invoice()
+        Seed()
+        Save_Anbar(5401, 54) : Save_Kala(5401)
+        Mdls_Anbar.MDL_A_FSetting() : Mdls_Anbar.A_Is_Editble = True
         Dim FK As New Frm_A_Faktor()
-        FK.TableCode = 0 : FK.TableName = "11"
+        FK.TableCode = 0 : FK.TableName = CInt(Zen_Noe_Faktor.F_Kharid)
         FK.Show()
-        Log("faktor load: " & E_Error.Last_Message & " code " & FK.txtCode.Text)
-        E_Error.Last_Message = ""
-        FK.CmdSave.PerformClick()
-        Log("faktor no line: " & E_Error.Last_Message & " rows " & FK.DGW.RowCount)
-        For Each C As Integer In {5401, 5402}
-            On_Modal(Of Frm_A_F_Sabt)(Sub(S)
-                                         S.Z_S_Anbar.z_ID = C
-                                         S.Z_S_Kala.z_ID = C
-                                         S.txtNUM.Text = "0"
-                                         E_Error.Last_Message = ""
-                                         S.CmdSave.PerformClick()
-                                         Log("line zero: " & E_Error.Last_Message)
-                                         S.txtNUM.Text = "10"
-                                         S.Price_Vahed.z_Price = 1000
-                                         S.CmdSave.PerformClick()
-                                         Log("line save: " & E_Error.Last_Message)
-                                     End Sub)
-            FK.CmdSNew.PerformClick()
-        Next
-        Log("rows " & FK.DGW.RowCount)
+        Assert.True(Val(FK.txtCode.Text) >= 1)
+        Dim Before As String = E_Data.Find_Data(Nothing, "Select Count(*) From A_Faktor") & ""
         FK.Z_S_Hesab.z_ID = "5402"
-        E_Error.Last_Message = ""
         FK.CmdSave.PerformClick()
-        Log("faktor save: " & E_Error.Last_Message)
+        Assert.Equal(Before, E_Data.Find_Data(Nothing, "Select Count(*) From A_Faktor") & "")
+        Dim Zero As String = Nothing
+        On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                     S.Z_S_Anbar.z_ID = 5401 : S.Z_S_Kala.z_ID = 5401 : S.txtNUM.Text = "0"
+                                     E_Error.Last_Message = ""
+                                     S.CmdSave.PerformClick()
+                                     Zero = E_Error.Last_Message
+                                     S.txtNUM.Text = "10" : S.Price_Vahed.z_Price = 1000
+                                     S.CmdSave.PerformClick()
+                                 End Sub)
+        FK.CmdSNew.PerformClick()
+        Assert.Contains("مقدار", Zero)
+        Assert.Equal(1, FK.DGW.RowCount)
+        FK.CmdExit.PerformClick()
         FK.Close()
-        Log(Q("Select * From A_Faktor"))
-        Log(Q("Select * From A_Faktor_DTL"))
     End Sub
 End Class
