@@ -1,4 +1,4 @@
-﻿''' <summary>
+''' <summary>
 ''' The common box of the program's pickers (Z_SH, Z_Select, Z_Hesab, Z_Sarfasl): a caption, a code
 ''' typed in or picked from the kind's own list ("..." or F2), and the name found for that code.
 ''' z_ID is the code as typed; Text is the name, empty (= Nothing) while no record has that code.
@@ -23,13 +23,6 @@ Public MustInherit Class Z_Base
         Set(ByVal value As String)
             lblName.Text = value
         End Set
-    End Property
-    ' Mono's window creation takes the caption from Text, which is Nothing while no name is found.
-    Protected Overrides ReadOnly Property CreateParams() As CreateParams
-        Get
-            CreateParams = MyBase.CreateParams
-            If CreateParams.Caption Is Nothing Then CreateParams.Caption = ""
-        End Get
     End Property
     Protected Property Code_Text() As String
         Get
