@@ -64,7 +64,7 @@ GO
 -- Frm_A_T_Anbar inserts by position: code, name, keeper, kind, note, BGN, a text column, and the
 -- branch that Mdl_Setting_Update_Dore_98 adds.
 CREATE TABLE [dbo].[A_T_Anbar]([Code_AN] [int] NOT NULL,[Name_AN] [varchar](50) NOT NULL,[Code_A_Masol] [int] NULL,[Noe_Anbar] [tinyint] NOT NULL,[Matn] [varchar](200) NULL,[BGN] [tinyint] NOT NULL,
- [Tel_AN] [varchar](50) NULL,
+ [Tel_AN] [varchar](50) NULL,[Date_BGN] [varchar](10) NULL,
  CONSTRAINT [PK_A_T_Anbar] PRIMARY KEY CLUSTERED ([Code_AN] ASC) ON [PRIMARY]) ON [PRIMARY]
 GO
 CREATE TABLE [dbo].[A_T_Groh]([Code_A_Groh] [int] NOT NULL,[Name_A_Groh] [varchar](50) NOT NULL,[Code_A_GH] [int] NOT NULL,[NG] [varchar](200) NOT NULL,
@@ -234,7 +234,7 @@ GO
 ALTER TABLE [dbo].[K_Variz]  WITH CHECK ADD  CONSTRAINT [FK_K_Variz_K_HBank] FOREIGN KEY([Code_HB]) REFERENCES [dbo].[K_HBank] ([Code_HB]) ON UPDATE CASCADE
 GO
 CREATE TABLE [dbo].[K_V_Check]([Code_VC] [int] NOT NULL,[Code_HBV] [varchar](50) NOT NULL,[Code_K_Bank] [int] NOT NULL,[Shobe] [varchar](50) NOT NULL,[Modat] [tinyint] NOT NULL,[Date_V] [varchar](10) NOT NULL,
- [Price] [bigint] NOT NULL,[Babat] [varchar](100) NOT NULL,[Code_HS] [varchar](25) NULL,[Date_S] [varchar](10) NOT NULL,[Atf] [varchar](50) NULL,[Code_Pr] [smallint] NULL,[Code_Hz] [smallint] NULL,
+ [Price] [bigint] NOT NULL,[Babat] [varchar](100) NOT NULL,[Code_HS] [varchar](25) NULL,[Date_S] [varchar](10) NOT NULL,[Atf] [int] NULL,[Code_Pr] [smallint] NULL,[Code_Hz] [smallint] NULL,
  [BGN] [tinyint] NOT NULL,[Code_KS] [int] NOT NULL,[Code_FKS] [int] NULL,[Code_K_Noe] [tinyint] NOT NULL,
  CONSTRAINT [PK_K_V_Check] PRIMARY KEY CLUSTERED ([Code_VC] ASC) ON [PRIMARY]) ON [PRIMARY]
 GO

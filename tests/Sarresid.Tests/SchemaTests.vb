@@ -22,7 +22,7 @@ Public Class SchemaTests
         "HS_Setting:zn_Hs_Shakhsi,zn_Hs_Movaghat,zn_Hs_Ghatie,zn_Hs_Daem,zUser_Admin,zUser_ModirMaly,zUser_Hesabdar,zUser_Karbar,NotTaraz,IS_Barge,Sanad_Start,Sanad_End,IS_Sanad_List,Noe_Sanad_Auto",
         "HS_Tankhah:Code_TN,Date_TN,Sharh_TN,Code_User,Date_Update,BGN", "HS_Tankhah_Dtl:ID_TND,Code_TN,Date_TND,Sharh_TND,Price_TND",
         "HS_Open:Code_S,Code_User,Date_Update",
-        "A_Masol:Code_A_Masol,Name_A_Masol", "A_T_Anbar:Code_AN,Name_AN,Code_A_Masol,Noe_Anbar,Matn,BGN,Code_Shobe",
+        "A_Masol:Code_A_Masol,Name_A_Masol", "A_T_Anbar:Code_AN,Name_AN,Code_A_Masol,Noe_Anbar,Matn,BGN,Code_Shobe,Date_BGN",
         "A_T_Groh:Code_A_Groh,Name_A_Groh,Code_A_GH,NG", "A_T_Kaka_Noe:Code_A_KNoe,Name_A_KNoe", "A_Vahed:Code_VH,Name_VH",
         "A_T_Hesab:Code_AT,Name_AT,Noe_AT,Code_H_MJ,Code_SF_MJ,Code_H_F,Code_SF_F,Code_H_Baha,Code_SF_Baha,Code_H_EMa,Code_SF_EMa,Code_H_ED,Code_SF_ED,BGN,Code_H_BK,Code_SF_BK,Code_H_BF,Code_SF_BF",
         "A_T_Kala:Code_K,Name_K,SN_K,Name_KE,Matn,Min_K,Max_K,Had_K,Code_VH,Code_AT,Code_A_KNoe,Code_A_Groh,BGN,Price_Pish,Price_Pish_2,Price_Pish_3,Code_User",
