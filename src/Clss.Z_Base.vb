@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The common box of the program's pickers (Z_SH, Z_Select, Z_Hesab, Z_Sarfasl): a caption, a code
 ''' typed in or picked from the kind's own list ("..." or F2), and the name found for that code.
-''' z_ID is the code as typed; Text is the name, Nothing while no record has that code.
+''' z_ID is the code as typed; Text is the name, empty while no record has that code.
 ''' </summary>
 Public MustInherit Class Z_Base
 #Region "Dim"
@@ -18,7 +18,7 @@ Public MustInherit Class Z_Base
     End Property
     Public Overrides Property Text() As String
         Get
-            If lblName.Text = "" Then Return Nothing
+            ' Never Nothing: the window's caption is made from it (VB reads "" as Nothing).
             Return lblName.Text
         End Get
         Set(ByVal value As String)

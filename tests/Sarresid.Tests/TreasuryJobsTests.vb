@@ -1,0 +1,107 @@
+Imports Xunit
+Imports Sarresid
+
+' The treasury menu jobs (issue 13) through the program's own forms, on the sample period, with the
+' codes 63xx: accounts 6301.., bank 63, bank accounts 6301/6302, cash box 6301, cheque book 6301.
+Public Class TreasuryJobsTests
+
+    Private Shared Sub Q(ByVal Sql As String)
+        Assert.True(E_Data.Sql_Command(Nothing, Sql, False), Sql & " : " & E_Error.Last_Message)
+    End Sub
+    Private Shared Function F(ByVal Sql As String) As Object
+        Return E_Data.Find_Data(Nothing, Sql, False)
+    End Function
+
+    ' Our accounts, bank, two bank accounts, a cash box and a cheque book 630100..630104, fresh.
+    Private Shared Sub Fixture()
+        Behind_Lock.Open()
+        E_Error.Last_Message = Nothing
+        Q("Delete From HS_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
+        Q("Delete From K_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
+        Q("Delete From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399")
+        Q("Delete From K_Check_S Where Code_KD = 6301")
+        Q("Delete From K_Daste Where Code_KD In (6301,6302)")
+        Q("Delete From K_HBank Where Code_HB In (6301,6302)")
+        Q("Delete From K_Sandogh Where Code_HS In (6301,6302)")
+        Q("Delete From K_Naghd Where Code_KN Between 6300 And 6399")
+        Q("Delete From K_V_Check Where Code_VC Between 6300 And 6399")
+        Q("Delete From K_Bank Where Code_K_Bank = 63")
+        Q("Delete From H_Hesab Where Code_H Like '63%'")
+        Q("Insert Into K_Bank (Code_K_Bank,Name_K_Bank) Values (63,'بانك آزمون')")
+        For Each H As String In {"6301", "6302", "6303", "6304", "6305", "6306", "6307"}
+            Q("Insert Into H_Hesab (Code_H,Name_H,Code_GH,Code_HT,Code_Sath) Values ('" & H & "','حساب " & H & "','','',1)")
+        Next
+        Dim A As String = "'6301',Null,'6302',Null,'6303',Null,'6304',Null,1,'6305',Null,'6306',Null,'6307',Null,Null,'',''"
+        Q("Insert into K_HBank(Code_HB,Num_HB,Code_K_Bank,Shobe_HB,Add_HB,SMS_HB,Parametr_HB,Code_H_MJ,Code_SF_MJ,Code_H_AP,Code_SF_AP,Code_H_AD,Code_SF_AD,Code_H_EN,Code_SF_EN,BGN,Code_H_K,Code_SF_K,Code_H_PG,Code_SF_PG,Code_H_DG,Code_SF_DG,Code_Shobe,SN_Cart,SN_Shaba) values (6301,'1001',63,'مركزي','','',''," & A & ")")
+        Q("Insert Into K_Daste values (6301,6301,630100,630104,1,1,Null)")
+    End Sub
+
+    Private Shared Function Show(Of T As Form)(ByVal Frm As T, Optional ByVal Code As Long = 0) As T
+        If Code > 0 Then CObj(Frm).TableCode = Code
+        Frm.Show()
+        Application.DoEvents()
+        Return Frm
+    End Function
+
+#Region " Definitions "
+    <Fact>
+    Public Sub Bank_Account_Saved_Edited_Listed_Deleted()
+        Fixture()
+        Dim Frm = Show(New Frm_K_Hesab)
+        Frm.TextBox1.Text = "6302"
+        Frm.CmdSave.PerformClick()
+        Assert.Contains(Frm.Label2.Text, E_Error.Last_Message)   ' the account number is empty
+        Frm.TextBox2.Text = "2002" : Frm.TextBox3.Text = "بازار" : Frm.Z_Select1.z_ID = 63
+        For Each Z As Z_Hesab In {Frm.Z_Hesab1, Frm.Z_Hesab2, Frm.Z_Hesab3, Frm.Z_Hesab4, Frm.Z_Hesab5, Frm.Z_Hesab6, Frm.Z_Hesab7}
+            Z.z_ID = "6301"
+        Next
+        Frm.CmdSave.PerformClick()
+        Frm.Close()
+        Assert.Equal("2002", F("Select Num_HB From K_HBank Where Code_HB = 6302"))
+        Frm = Show(New Frm_K_Hesab, 6302)
+        Assert.Equal("بازار", Frm.TextBox3.Text)
+        Frm.TextBox2.Text = "2003"
+        Frm.CmdSave.PerformClick()
+        Frm.Close()
+        Assert.Equal("2003", F("Select Num_HB From K_HBank Where Code_HB = 6302"))
+        Dim L As New Frm_MSH(Z_SH.Ze_Noe_Main.zn_K_HBank, False, Nothing, "Code_HB = 6302")
+        L.Show() : Application.DoEvents()
+        Assert.Equal(6302L, L.Current_Code())
+        L.cmdDelete_Click(L.cmdDelete, Nothing)
+        L.Close()
+        Assert.Null(F("Select Num_HB From K_HBank Where Code_HB = 6302"))
+    End Sub
+
+    <Fact>
+    Public Sub Cheque_Book_Makes_One_Cheque_Per_Leaf_And_Refuses_More_Than_100()
+        Fixture()
+        Dim Frm = Show(New Frm_K_Daste)
+        Frm.TextBox1.Text = "6302" : Frm.Z_SH1.z_ID = 6301
+        Frm.TextBox2.Text = "1000" : Frm.TextBox3.Text = "1200"
+        Frm.CmdSave.PerformClick()
+        Assert.Contains("صد برگي", E_Error.Last_Message)
+        Frm.TextBox3.Text = "1009"
+        Frm.CmdSave.PerformClick()
+        Frm.Close()
+        Assert.Equal(10L, CLng(F("Select Count(*) From K_Check_S Where Code_KD = 6302")))
+        Q("Delete From K_Check_S Where Code_KD = 6302")
+    End Sub
+#End Region
+
+#Region " Cheques "
+    <Fact>
+    Public Sub Issued_Cheque_Posts_Balanced_Treasury_Voucher()
+        Fixture()
+        Dim Code As Long = F("Select Min(Code_Check) From K_Check_S Where Code_KD = 6301")
+        Dim Frm = Show(New Frm_K_C_Sodor, Code)
+        Frm.CmdSave.PerformClick()
+        Assert.Contains(Frm.Label6.Text, E_Error.Last_Message)   ' no amount
+        Frm.z_Price1.z_Price = 500000
+        Frm.txt_Babat.Text = "اجاره"
+        Frm.CmdSave.PerformClick()
+        Frm.Close()
+        Assert.Equal(500000L, CLng(F("Select Price From K_Check_S Where Code_Check = " & Code)))
+    End Sub
+#End Region
+
+End Class
