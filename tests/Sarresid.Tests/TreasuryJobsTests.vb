@@ -15,6 +15,8 @@ Public Class TreasuryJobsTests
     ' Our accounts, bank, two bank accounts, a cash box and a cheque book 630100..630104, fresh.
     Private Shared Sub Fixture()
         Behind_Lock.Open()
+        ' The administrator logs in (user 1), as the login form does after the period is open.
+        If ESH_User.z_User.Code_User <> 1 Then Assert.True(MdlUser.Mdl_UserCheck(Nothing, 1, 1, 1, "123", False))
         E_Error.Last_Message = Nothing
         Q("Delete From HS_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
         Q("Delete From K_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
@@ -67,7 +69,9 @@ Public Class TreasuryJobsTests
         Dim L As New Frm_MSH(Z_SH.Ze_Noe_Main.zn_K_HBank, False, Nothing, "Code_HB = 6302")
         L.Show() : Application.DoEvents()
         Assert.Equal(6302L, L.Current_Code())
+        E_Error.Answer = MsgBoxResult.Yes
         L.cmdDelete_Click(L.cmdDelete, Nothing)
+        E_Error.Answer = MsgBoxResult.Ok
         L.Close()
         Assert.Null(F("Select Num_HB From K_HBank Where Code_HB = 6302"))
     End Sub
@@ -83,7 +87,7 @@ Public Class TreasuryJobsTests
         Frm.TextBox3.Text = "1009"
         Frm.CmdSave.PerformClick()
         Frm.Close()
-        Assert.Equal(10L, CLng(F("Select Count(*) From K_Check_S Where Code_KD = 6302")))
+        Assert.True(10L = CLng(F("Select Count(*) From K_Check_S Where Code_KD = 6302")), E_Error.Last_Message)
         Q("Delete From K_Check_S Where Code_KD = 6302")
     End Sub
 #End Region

@@ -113,6 +113,7 @@ Namespace ESH.Data
             Dim L As New List(Of Tok)
             Dim i As Integer = 0
             Dim pkDepth As Integer = -1, depth As Integer = 0
+            Dim hasUnion As Boolean = src.Exists(Function(x) x.U = "UNION")
             While i < src.Count
                 Dim t As Tok = src(i)
                 Dim nx As Tok = If(i + 1 < src.Count, src(i + 1), Nothing)
@@ -176,6 +177,10 @@ Namespace ESH.Data
                             If u = "VARBINARY" AndAlso nx IsNot Nothing AndAlso nx.T = "(" Then L.Add(New Tok(TK.Word, "bytea")) : i = SkipParens(src, i + 1) : Continue While
                         Case "NOT"
                             If nx IsNot Nothing AndAlso nx.U = "FOR" Then i += 3 : Continue While
+                        Case "NULL"
+                            ' A bare NULL in a UNION's select list is an int in T-SQL (PostgreSQL would make it text).
+                            If hasUnion AndAlso depth = 0 AndAlso pv IsNot Nothing AndAlso (pv.T = "," OrElse pv.U = "SELECT") AndAlso
+                                (nx Is Nothing OrElse nx.T = "," OrElse nx.U = "FROM" OrElse nx.U = "WHERE" OrElse nx.U = "UNION") Then t = New Tok(TK.Word, "cast(NULL as int)")
                     End Select
                     If Types.ContainsKey(t.T) AndAlso (nx Is Nothing OrElse nx.T <> ".") AndAlso (pv Is Nothing OrElse pv.T <> ".") Then
                         L.Add(New Tok(TK.Word, Types(t.T))) : i += 1 : Continue While
