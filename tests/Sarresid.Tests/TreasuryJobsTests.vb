@@ -21,7 +21,7 @@ Public Class TreasuryJobsTests
         Q("Delete From HS_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
         Q("Delete From K_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
         Q("Delete From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399")
-        Q("Delete From K_Check_S Where Code_KD = 6301")
+        Q("Delete From K_Check_S Where Code_KD In (6301,6302)")
         Q("Delete From K_Daste Where Code_KD In (6301,6302)")
         Q("Delete From K_HBank Where Code_HB In (6301,6302)")
         Q("Delete From K_Sandogh Where Code_HS In (6301,6302)")
@@ -36,6 +36,10 @@ Public Class TreasuryJobsTests
         Dim A As String = "'6301',Null,'6302',Null,'6303',Null,'6304',Null,1,'6305',Null,'6306',Null,'6307',Null,Null,'',''"
         Q("Insert into K_HBank(Code_HB,Num_HB,Code_K_Bank,Shobe_HB,Add_HB,SMS_HB,Parametr_HB,Code_H_MJ,Code_SF_MJ,Code_H_AP,Code_SF_AP,Code_H_AD,Code_SF_AD,Code_H_EN,Code_SF_EN,BGN,Code_H_K,Code_SF_K,Code_H_PG,Code_SF_PG,Code_H_DG,Code_SF_DG,Code_Shobe,SN_Cart,SN_Shaba) values (6301,'1001',63,'مركزي','','',''," & A & ")")
         Q("Insert Into K_Daste values (6301,6301,630100,630104,1,1,Null)")
+        Dim CS As Long = E_Data.Max_Data(Nothing, "K_Check_S", "Code_Check", 1)
+        For i As Integer = 0 To 4
+            Q("Insert Into K_Check_S (Code_K_Noe,Price,BGN,Code_Check,Code_KD,SN_Check) Values (1,0,1," & CS + i & ",6301," & 630100 + i & ")")
+        Next
     End Sub
 
     Private Shared Function Show(Of T As Form)(ByVal Frm As T, Optional ByVal Code As Long = 0) As T
@@ -43,6 +47,38 @@ Public Class TreasuryJobsTests
         Frm.Show()
         Application.DoEvents()
         Return Frm
+    End Function
+
+    ' A person at a modal dialog the job opens: each dialog of kind D that appears is answered once.
+    Private Shared Sub With_Dialog(Of D As Form)(ByVal Answer As Action(Of D), ByVal Run As Action)
+        Dim Done As New List(Of Form)
+        Dim T As New Timer With {.Interval = 50}
+        AddHandler T.Tick, Sub()
+                               For Each X As Form In Application.OpenForms
+                                   If TypeOf X Is D AndAlso X.Visible AndAlso Not Done.Contains(X) Then Done.Add(X) : Answer(X) : Exit For
+                               Next
+                           End Sub
+        T.Start()
+        Run()
+        T.Dispose()
+    End Sub
+    ' A voucher line through the grid's own "new line" dialog: the account picked, the amount and
+    ' text the dialog proposes accepted.
+    Private Shared Sub Line(ByVal Multi As Z_Multi, ByVal Code_H As String)
+        With_Dialog(Of Frm_K_Sabt_New)(Sub(X)
+                                           X.Z_Hesab1.z_ID = Code_H
+                                           X.CmdSave.PerformClick()
+                                       End Sub, Sub() Multi.CmdSNew_Click(Multi.CmdSNew, Nothing))
+    End Sub
+    ' Saves the treasury form, accepting the accounting voucher it proposes (Frm_HS_Auto).
+    Private Shared Sub Save(ByVal Cmd As Button)
+        With_Dialog(Of Frm_HS_Auto)(Sub(X) X.CmdSave.PerformClick(), Sub() Cmd.PerformClick())
+    End Sub
+    ' The accounting voucher posted for a treasury voucher: its debit and credit totals.
+    Private Shared Function Posted(ByVal Code_KS As Long) As Long()
+        Dim B As Object = F("Select Sum(Bed) From HS_SSanad Where Code_KS = " & Code_KS)
+        Dim C As Object = F("Select Sum(Bes) From HS_SSanad Where Code_KS = " & Code_KS)
+        Return New Long() {Val(B & ""), Val(C & "")}
     End Function
 
 #Region " Definitions "
@@ -103,8 +139,15 @@ Public Class TreasuryJobsTests
         Frm.z_Price1.z_Price = 500000
         Frm.txt_Babat.Text = "اجاره"
         Frm.CmdSave.PerformClick()
+        Assert.Contains("تراز", E_Error.Last_Message)            ' no debit line yet
+        Line(Frm.Z_Multi1, "6305")
+        Save(Frm.CmdSave)
         Frm.Close()
-        Assert.Equal(500000L, CLng(F("Select Price From K_Check_S Where Code_Check = " & Code)))
+        Assert.True(500000L = CLng(F("Select Price From K_Check_S Where Code_Check = " & Code)), E_Error.Last_Message)
+        Dim KS As Long = F("Select Code_KS From K_Check_S Where Code_Check = " & Code)
+        Assert.Equal(500000L, CLng(F("Select Sum(Bed) From K_SSanad Where Code_KS = " & KS)))
+        Assert.Equal(500000L, CLng(F("Select Sum(Bes) From K_SSanad Where Code_KS = " & KS)))
+        Assert.Equal(New Long() {500000, 500000}, Posted(KS))
     End Sub
 #End Region
 
