@@ -34,12 +34,13 @@ Public Class Z_SH
         zn_KH_Khadamat
         zn_KH_T_DTL
         zn_K_Check_S
-        zn_K_D_Naghd
+        ' The cash kinds are stored as their K_Noe codes (Code_K_Noe of K_Naghd and K_Sanad).
+        zn_K_D_Naghd = 31
         zn_K_Daste
         zn_K_HBank
         zn_K_Internet
-        zn_K_P_Naghd
-        zn_K_Posht
+        zn_K_P_Naghd = 30
+        zn_K_Posht = 45
         zn_K_Sandogh
         zn_K_V_Check
         zn_K_Variz

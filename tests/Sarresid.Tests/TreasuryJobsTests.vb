@@ -24,8 +24,8 @@ Public Class TreasuryJobsTests
         Q("Delete From K_Check_S Where Code_KD In (6301,6302)")
         Q("Delete From K_Daste Where Code_KD In (6301,6302)")
         Q("Delete From K_HBank Where Code_HB In (6301,6302)")
-        Q("Delete From K_Sandogh Where Code_HS In (6301,6302)")
         Q("Delete From K_Naghd Where Code_KN Between 6300 And 6399")
+        Q("Delete From K_Sandogh Where Code_HS In (6301,6302)")
         Q("Delete From K_V_Check Where Code_VC Between 6300 And 6399")
         Q("Delete From K_Bank Where Code_K_Bank = 63")
         Q("Delete From H_Hesab Where Code_H Like '63%'")
@@ -125,6 +125,40 @@ Public Class TreasuryJobsTests
         Frm.Close()
         Assert.True(10L = CLng(F("Select Count(*) From K_Check_S Where Code_KD = 6302")), E_Error.Last_Message)
         Q("Delete From K_Check_S Where Code_KD = 6302")
+    End Sub
+#End Region
+
+#Region " Cash "
+    ' A cash box made in its form, then a receipt into it and a payment out of it: each balanced
+    ' treasury voucher posts the same accounting voucher.
+    <Fact>
+    Public Sub Cash_Box_Then_Receipt_And_Payment_Post_Vouchers()
+        Fixture()
+        Dim S = Show(New Frm_K_Sandogh)
+        S.TextBox1.Text = "6301" : S.TextBox2.Text = "صندوق آزمون"
+        S.CmdSave.PerformClick()
+        Assert.Contains(S.Z_Hesab1.z_Caption.Trim, E_Error.Last_Message)   ' no cash account
+        S.Z_Hesab1.z_ID = "6301" : S.Z_Hesab2.z_ID = "6302" : S.Z_Hesab3.z_ID = "6303"
+        S.CmdSave.PerformClick()
+        S.Close()
+        Assert.Equal("صندوق آزمون", F("Select Onvan_HS From K_Sandogh Where Code_HS = 6301") & "")
+        For Each Noe As Z_SH.Ze_Noe_Main In {Z_SH.Ze_Noe_Main.zn_K_D_Naghd, Z_SH.Ze_Noe_Main.zn_K_P_Naghd}
+            Dim Code As Long = If(Noe = Z_SH.Ze_Noe_Main.zn_K_D_Naghd, 6301, 6302)
+            Dim N As New Frm_K_Naghd
+            N.TableName = CStr(CInt(Noe))       ' as the list (Frm_MSH) hands it on
+            Show(N)
+            N.txtCode.Text = Code : N.Z_SH1.z_ID = 6301 : N.txt_Babat.Text = "آزمون"
+            N.CmdSave.PerformClick()
+            Assert.Contains(N.Label6.Text.Trim, E_Error.Last_Message)   ' no amount
+            N.txtCode.Text = Code : N.z_Price1.z_Price = 200000
+            Line(N.Z_Multi1, "6304")
+            Save(N.CmdSave)
+            N.Close()
+            Dim KS As Long = Val(F("Select Code_KS From K_Naghd Where Code_KN = " & Code) & "")
+            Assert.True(KS > 0, E_Error.Last_Message)
+            Assert.Equal(CInt(Noe), CInt(F("Select Code_K_Noe From K_Naghd Where Code_KN = " & Code)))
+            Assert.Equal(New Long() {200000, 200000}, Posted(KS))
+        Next
     End Sub
 #End Region
 
