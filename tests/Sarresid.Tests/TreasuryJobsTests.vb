@@ -25,6 +25,7 @@ Public Class TreasuryJobsTests
         Q("Delete From K_Daste Where Code_KD In (6301,6302)")
         Q("Delete From K_HBank Where Code_HB In (6301,6302)")
         Q("Delete From K_Naghd Where Code_KN Between 6300 And 6399")
+        Q("Delete From K_V_Check Where Code_VC Between 6300 And 6399")
         Q("Delete From K_Sandogh Where Code_HS In (6301,6302)")
         Q("Delete From K_V_Check Where Code_VC Between 6300 And 6399")
         Q("Delete From K_Bank Where Code_K_Bank = 63")
@@ -182,6 +183,28 @@ Public Class TreasuryJobsTests
         Assert.Equal(500000L, CLng(F("Select Sum(Bed) From K_SSanad Where Code_KS = " & KS)))
         Assert.Equal(500000L, CLng(F("Select Sum(Bes) From K_SSanad Where Code_KS = " & KS)))
         Assert.Equal(New Long() {500000, 500000}, Posted(KS))
+    End Sub
+
+    ' A received cheque into a cash box: a second cheque with the same serial is refused, the
+    ' first posts a balanced voucher.
+    <Fact>
+    Public Sub Received_Cheque_Refuses_A_Repeated_Serial_And_Posts_Its_Voucher()
+        Fixture()
+        Q("Insert into K_Sandogh (Code_HS,Onvan_HS,Name_HS,Min_Price,Max_Price,Code_H_SMJ,Code_SF_SMJ,Code_H_SAD,Code_SF_SAD,Code_H_SEN,Code_SF_SEN,BGN,Code_H_DG,Code_SF_DG,Code_Shobe) values (6302,'صندوق چك','',0,0,'6301',Null,'6302',Null,'6303',Null,1,Null,Null,Null)")
+        For Each Code As Long In {6301, 6302}
+            Dim V = Show(New Frm_K_V_Check)
+            V.txtCode.Text = Code : V.txt_Hesab.Text = "778899" : V.Z_Bank.z_ID = 63 : V.txt_Serial.Text = "6301001"
+            V.Z_Sandogh.z_ID = 6302 : V.txt_Babat.Text = "فروش"
+            V.z_Price1.z_Price = 300000
+            Line(V.Z_Multi1, "6306")
+            Save(V.CmdSave)
+            V.Close()
+        Next
+        Assert.Null(F("Select Code_VC From K_V_Check Where Code_VC = 6302"))
+        Assert.True(E_Error.Last_Message <> "", "the repeated serial is refused")
+        Dim KS As Long = Val(F("Select Code_KS From K_V_Check Where Code_VC = 6301") & "")
+        Assert.True(KS > 0, E_Error.Last_Message)
+        Assert.Equal(New Long() {300000, 300000}, Posted(KS))
     End Sub
 #End Region
 
