@@ -27,7 +27,7 @@ Public Class OwnControlsTests
 
         ' Store 8 is left out by Z_SQL: the code stays as typed, with no name.
         Z.z_ID = 8
-        Assert.Null(Z.Text)
+        Assert.Equal("", Z.Text)
         Assert.Equal("8", Z.z_ID)
         Assert.Equal(2, Changes)
 
