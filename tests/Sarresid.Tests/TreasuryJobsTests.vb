@@ -1,0 +1,211 @@
+Imports Xunit
+Imports Sarresid
+
+' The treasury menu jobs (issue 13) through the program's own forms, on the sample period, with the
+' codes 63xx: accounts 6301.., bank 63, bank accounts 6301/6302, cash box 6301, cheque book 6301.
+Public Class TreasuryJobsTests
+
+    Private Shared Sub Q(ByVal Sql As String)
+        Assert.True(E_Data.Sql_Command(Nothing, Sql, False), Sql & " : " & E_Error.Last_Message)
+    End Sub
+    Private Shared Function F(ByVal Sql As String) As Object
+        Return E_Data.Find_Data(Nothing, Sql, False)
+    End Function
+
+    ' Our accounts, bank, two bank accounts, a cash box and a cheque book 630100..630104, fresh.
+    Private Shared Sub Fixture()
+        Behind_Lock.Open()
+        ' The administrator logs in (user 1), as the login form does after the period is open.
+        If ESH_User.z_User.Code_User <> 1 Then Assert.True(MdlUser.Mdl_UserCheck(Nothing, 1, 1, 1, "123", False))
+        E_Error.Last_Message = Nothing
+        Q("Delete From HS_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
+        Q("Delete From K_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
+        Q("Delete From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399")
+        Q("Delete From K_Check_S Where Code_KD In (6301,6302)")
+        Q("Delete From K_Daste Where Code_KD In (6301,6302)")
+        Q("Delete From K_HBank Where Code_HB In (6301,6302)")
+        Q("Delete From K_Naghd Where Code_KN Between 6300 And 6399")
+        Q("Delete From K_V_Check Where Code_VC Between 6300 And 6399")
+        Q("Delete From K_Sandogh Where Code_HS In (6301,6302)")
+        Q("Delete From K_V_Check Where Code_VC Between 6300 And 6399")
+        Q("Delete From K_Bank Where Code_K_Bank = 63")
+        Q("Delete From H_Hesab Where Code_H Like '63%'")
+        Q("Insert Into K_Bank (Code_K_Bank,Name_K_Bank) Values (63,'بانك آزمون')")
+        For Each H As String In {"6301", "6302", "6303", "6304", "6305", "6306", "6307"}
+            Q("Insert Into H_Hesab (Code_H,Name_H,Code_GH,Code_HT,Code_Sath) Values ('" & H & "','حساب " & H & "','','',1)")
+        Next
+        Dim A As String = "'6301',Null,'6302',Null,'6303',Null,'6304',Null,1,'6305',Null,'6306',Null,'6307',Null,Null,'',''"
+        Q("Insert into K_HBank(Code_HB,Num_HB,Code_K_Bank,Shobe_HB,Add_HB,SMS_HB,Parametr_HB,Code_H_MJ,Code_SF_MJ,Code_H_AP,Code_SF_AP,Code_H_AD,Code_SF_AD,Code_H_EN,Code_SF_EN,BGN,Code_H_K,Code_SF_K,Code_H_PG,Code_SF_PG,Code_H_DG,Code_SF_DG,Code_Shobe,SN_Cart,SN_Shaba) values (6301,'1001',63,'مركزي','','',''," & A & ")")
+        Q("Insert Into K_Daste values (6301,6301,630100,630104,1,1,Null)")
+        Dim CS As Long = E_Data.Max_Data(Nothing, "K_Check_S", "Code_Check", 1)
+        For i As Integer = 0 To 4
+            Q("Insert Into K_Check_S (Code_K_Noe,Price,BGN,Code_Check,Code_KD,SN_Check) Values (1,0,1," & CS + i & ",6301," & 630100 + i & ")")
+        Next
+    End Sub
+
+    Private Shared Function Show(Of T As Form)(ByVal Frm As T, Optional ByVal Code As Long = 0) As T
+        If Code > 0 Then CObj(Frm).TableCode = Code
+        Frm.Show()
+        Application.DoEvents()
+        Return Frm
+    End Function
+
+    ' A person at a modal dialog the job opens: each dialog of kind D that appears is answered once.
+    Private Shared Sub With_Dialog(Of D As Form)(ByVal Answer As Action(Of D), ByVal Run As Action)
+        Dim Done As New List(Of Form)
+        Dim T As New Timer With {.Interval = 50}
+        AddHandler T.Tick, Sub()
+                               For Each X As Form In Application.OpenForms
+                                   If TypeOf X Is D AndAlso X.Visible AndAlso Not Done.Contains(X) Then Done.Add(X) : Answer(X) : Exit For
+                               Next
+                           End Sub
+        T.Start()
+        Run()
+        T.Dispose()
+    End Sub
+    ' A voucher line through the grid's own "new line" dialog: the account picked, the amount and
+    ' text the dialog proposes accepted.
+    Private Shared Sub Line(ByVal Multi As Z_Multi, ByVal Code_H As String)
+        With_Dialog(Of Frm_K_Sabt_New)(Sub(X)
+                                           X.Z_Hesab1.z_ID = Code_H
+                                           X.CmdSave.PerformClick()
+                                       End Sub, Sub() Multi.CmdSNew_Click(Multi.CmdSNew, Nothing))
+    End Sub
+    ' Saves the treasury form, accepting the accounting voucher it proposes (Frm_HS_Auto).
+    Private Shared Sub Save(ByVal Cmd As Button)
+        With_Dialog(Of Frm_HS_Auto)(Sub(X) X.CmdSave.PerformClick(), Sub() Cmd.PerformClick())
+    End Sub
+    ' The accounting voucher posted for a treasury voucher: its debit and credit totals.
+    Private Shared Function Posted(ByVal Code_KS As Long) As Long()
+        Dim B As Object = F("Select Sum(Bed) From HS_SSanad Where Code_KS = " & Code_KS)
+        Dim C As Object = F("Select Sum(Bes) From HS_SSanad Where Code_KS = " & Code_KS)
+        Return New Long() {Val(B & ""), Val(C & "")}
+    End Function
+
+#Region " Definitions "
+    <Fact>
+    Public Sub Bank_Account_Saved_Edited_Listed_Deleted()
+        Fixture()
+        Dim Frm = Show(New Frm_K_Hesab)
+        Frm.TextBox1.Text = "6302"
+        Frm.CmdSave.PerformClick()
+        Assert.Contains(Frm.Label2.Text, E_Error.Last_Message)   ' the account number is empty
+        Frm.TextBox2.Text = "2002" : Frm.TextBox3.Text = "بازار" : Frm.Z_Select1.z_ID = 63
+        For Each Z As Z_Hesab In {Frm.Z_Hesab1, Frm.Z_Hesab2, Frm.Z_Hesab3, Frm.Z_Hesab4, Frm.Z_Hesab5, Frm.Z_Hesab6, Frm.Z_Hesab7}
+            Z.z_ID = "6301"
+        Next
+        Frm.CmdSave.PerformClick()
+        Frm.Close()
+        Assert.Equal("2002", F("Select Num_HB From K_HBank Where Code_HB = 6302"))
+        Frm = Show(New Frm_K_Hesab, 6302)
+        Assert.Equal("بازار", Frm.TextBox3.Text)
+        Frm.TextBox2.Text = "2003"
+        Frm.CmdSave.PerformClick()
+        Frm.Close()
+        Assert.Equal("2003", F("Select Num_HB From K_HBank Where Code_HB = 6302"))
+        Dim L As New Frm_MSH(Z_SH.Ze_Noe_Main.zn_K_HBank, False, Nothing, "Code_HB = 6302")
+        L.Show() : Application.DoEvents()
+        Assert.Equal(6302L, L.Current_Code())
+        E_Error.Answer = MsgBoxResult.Yes
+        L.cmdDelete_Click(L.cmdDelete, Nothing)
+        E_Error.Answer = MsgBoxResult.Ok
+        L.Close()
+        Assert.Null(F("Select Num_HB From K_HBank Where Code_HB = 6302"))
+    End Sub
+
+    <Fact>
+    Public Sub Cheque_Book_Makes_One_Cheque_Per_Leaf_And_Refuses_More_Than_100()
+        Fixture()
+        Dim Frm = Show(New Frm_K_Daste)
+        Frm.TextBox1.Text = "6302" : Frm.Z_SH1.z_ID = 6301
+        Frm.TextBox2.Text = "1000" : Frm.TextBox3.Text = "1200"
+        Frm.CmdSave.PerformClick()
+        Assert.Contains("صد برگي", E_Error.Last_Message)
+        Frm.TextBox3.Text = "1009"
+        Frm.CmdSave.PerformClick()
+        Frm.Close()
+        Assert.True(10L = CLng(F("Select Count(*) From K_Check_S Where Code_KD = 6302")), E_Error.Last_Message)
+        Q("Delete From K_Check_S Where Code_KD = 6302")
+    End Sub
+#End Region
+
+#Region " Cash "
+    ' A cash box made in its form, then a receipt into it and a payment out of it: each balanced
+    ' treasury voucher posts the same accounting voucher.
+    <Fact>
+    Public Sub Cash_Box_Then_Receipt_And_Payment_Post_Vouchers()
+        Fixture()
+        Dim S = Show(New Frm_K_Sandogh)
+        S.TextBox1.Text = "6301" : S.TextBox2.Text = "صندوق آزمون"
+        S.CmdSave.PerformClick()
+        Assert.Contains(S.Z_Hesab1.z_Caption.Trim, E_Error.Last_Message)   ' no cash account
+        S.Z_Hesab1.z_ID = "6301" : S.Z_Hesab2.z_ID = "6302" : S.Z_Hesab3.z_ID = "6303"
+        S.CmdSave.PerformClick()
+        S.Close()
+        Assert.Equal("صندوق آزمون", F("Select Onvan_HS From K_Sandogh Where Code_HS = 6301") & "")
+        For Each Noe As Z_SH.Ze_Noe_Main In {Z_SH.Ze_Noe_Main.zn_K_D_Naghd, Z_SH.Ze_Noe_Main.zn_K_P_Naghd}
+            Dim Code As Long = If(Noe = Z_SH.Ze_Noe_Main.zn_K_D_Naghd, 6301, 6302)
+            Dim N As New Frm_K_Naghd
+            N.TableName = CStr(CInt(Noe))       ' as the list (Frm_MSH) hands it on
+            Show(N)
+            N.txtCode.Text = Code : N.Z_SH1.z_ID = 6301 : N.txt_Babat.Text = "آزمون"
+            N.CmdSave.PerformClick()
+            Assert.Contains(N.Label6.Text.Trim, E_Error.Last_Message)   ' no amount
+            N.txtCode.Text = Code : N.z_Price1.z_Price = 200000
+            Line(N.Z_Multi1, "6304")
+            Save(N.CmdSave)
+            N.Close()
+            Dim KS As Long = Val(F("Select Code_KS From K_Naghd Where Code_KN = " & Code) & "")
+            Assert.True(KS > 0, E_Error.Last_Message)
+            Assert.Equal(CInt(Noe), CInt(F("Select Code_K_Noe From K_Naghd Where Code_KN = " & Code)))
+            Assert.Equal(New Long() {200000, 200000}, Posted(KS))
+        Next
+    End Sub
+#End Region
+
+#Region " Cheques "
+    <Fact>
+    Public Sub Issued_Cheque_Posts_Balanced_Treasury_Voucher()
+        Fixture()
+        Dim Code As Long = F("Select Min(Code_Check) From K_Check_S Where Code_KD = 6301")
+        Dim Frm = Show(New Frm_K_C_Sodor, Code)
+        Frm.CmdSave.PerformClick()
+        Assert.Contains(Frm.Label6.Text, E_Error.Last_Message)   ' no amount
+        Frm.z_Price1.z_Price = 500000
+        Frm.txt_Babat.Text = "اجاره"
+        Frm.CmdSave.PerformClick()
+        Assert.Contains("تراز", E_Error.Last_Message)            ' no debit line yet
+        Line(Frm.Z_Multi1, "6305")
+        Save(Frm.CmdSave)
+        Frm.Close()
+        Assert.True(500000L = CLng(F("Select Price From K_Check_S Where Code_Check = " & Code)), E_Error.Last_Message)
+        Dim KS As Long = F("Select Code_KS From K_Check_S Where Code_Check = " & Code)
+        Assert.Equal(500000L, CLng(F("Select Sum(Bed) From K_SSanad Where Code_KS = " & KS)))
+        Assert.Equal(500000L, CLng(F("Select Sum(Bes) From K_SSanad Where Code_KS = " & KS)))
+        Assert.Equal(New Long() {500000, 500000}, Posted(KS))
+    End Sub
+
+    ' A received cheque into a cash box: a second cheque with the same serial is refused, the
+    ' first posts a balanced voucher.
+    <Fact>
+    Public Sub Received_Cheque_Refuses_A_Repeated_Serial_And_Posts_Its_Voucher()
+        Fixture()
+        Q("Insert into K_Sandogh (Code_HS,Onvan_HS,Name_HS,Min_Price,Max_Price,Code_H_SMJ,Code_SF_SMJ,Code_H_SAD,Code_SF_SAD,Code_H_SEN,Code_SF_SEN,BGN,Code_H_DG,Code_SF_DG,Code_Shobe) values (6302,'صندوق چك','',0,0,'6301',Null,'6302',Null,'6303',Null,1,Null,Null,Null)")
+        For Each Code As Long In {6301, 6302}
+            Dim V = Show(New Frm_K_V_Check)
+            V.txtCode.Text = Code : V.txt_Hesab.Text = "778899" : V.Z_Bank.z_ID = 63 : V.txt_Serial.Text = "6301001"
+            V.Z_Sandogh.z_ID = 6302 : V.txt_Babat.Text = "فروش"
+            V.z_Price1.z_Price = 300000
+            Line(V.Z_Multi1, "6306")
+            Save(V.CmdSave)
+            V.Close()
+        Next
+        Assert.Null(F("Select Code_VC From K_V_Check Where Code_VC = 6302"))
+        Assert.True(E_Error.Last_Message <> "", "the repeated serial is refused")
+        Dim KS As Long = Val(F("Select Code_KS From K_V_Check Where Code_VC = 6301") & "")
+        Assert.True(KS > 0, E_Error.Last_Message)
+        Assert.Equal(New Long() {300000, 300000}, Posted(KS))
+    End Sub
+#End Region
+
+End Class
