@@ -51,7 +51,7 @@ Public Class Frm_ST_Dore
             Exit Sub
         End If
         ' A clash is any period of the same company whose start date lies inside the new range.
-        If ESH_SData.Find_Data(Me, "Select Code_Dore From E_Dore Where Code_Comp = " & Val(Z_SH_Company.z_ID) & " And Date_S Between '" & Z_Date1.Text.Replace("'", "''") & "' And '" & Z_Date2.Text.Replace("'", "''") & "'") Then
+        If EditMode = False AndAlso ESH_SData.Find_Data(Me, "Select Code_Dore From E_Dore Where Code_Comp = " & Val(Z_SH_Company.z_ID) & " And Date_S Between '" & Z_Date1.Text.Replace("'", "''") & "' And '" & Z_Date2.Text.Replace("'", "''") & "'") Then
             E_Error.MDL_MsgBox("تاريخ دوره انتخابي شما با دوره هاي ديگر تداخل دارد")
             Exit Sub
         End If

@@ -1,0 +1,143 @@
+Imports Sarresid
+
+' The jobs of the system menu (issue 11) through the forms and modules the menu opens, on codes 81xx.
+Public Class SystemJobsTests
+
+    Private Shared Function Count(ByVal DB As ESH.Data.Databank, ByVal Sql As String) As Integer
+        Return CInt(Val(DB.Find_Data(Nothing, Sql) & ""))
+    End Function
+
+    ' A list (Frm_MSH) on the kind's table, the row with Code current, then Delete answered Yes.
+    Private Shared Sub Delete_From_List(ByVal Noe As Z_SH.Ze_Noe_Main, ByVal Key As String, ByVal Code As Long)
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        Dim L As New Frm_MSH(Noe, False, Nothing, Nothing)
+        L.Show()
+        For Each R As DataGridViewRow In L.DGW.Rows
+            If Val(R.Cells(Key).Value & "") = Code Then L.DGW.CurrentCell = R.Cells(Key)
+        Next
+        Assert.Equal(Code, L.Current_Code())
+        E_Error.Answer = MsgBoxResult.Yes
+        L.cmdDelete_Click(Nothing, Nothing)
+        E_Error.Answer = MsgBoxResult.Ok
+        L.Close()
+    End Sub
+
+#Region "Companies, periods, branches"
+    <Fact>
+    Public Sub Company_Saved_Edited_Listed_And_Deleted()
+        Behind_Lock.Open()
+        ESH_SData.Sql_Command(Nothing, "Delete From E_Company Where Code_Comp In (8101,8102)")
+        For Each C As Integer In {8101, 8102}
+            Dim F As New Frm_ST_Company
+            F.Show()
+            F.txtcode.Text = C : F.txtname.Text = "شركت " & C : F.txTel.Text = "021"
+            F.CmdSave_Click(Nothing, Nothing)
+            Assert.Equal(DialogResult.Yes, F.DialogResult)
+            F.Close()
+        Next
+        Assert.Equal(2, Count(ESH_SData, "Select Count(*) From E_Company Where Code_Comp In (8101,8102)"))
+        ' Edit: the loaded record is updated under its own code.
+        Dim E As New Frm_ST_Company With {.TableCode = 8102}
+        E.Show()
+        Assert.Equal("شركت 8102", E.txtname.Text)
+        Assert.False(E.txtcode.Enabled)
+        E.txtname.Text = "شركت دوم"
+        E.CmdSave_Click(Nothing, Nothing)
+        E.Close()
+        Assert.Equal("شركت دوم", ESH_SData.Find_Data(Nothing, "Select Name_Comp From E_Company Where Code_Comp = 8102"))
+        ' An empty name is refused with the program's message; nothing is written.
+        Dim N As New Frm_ST_Company
+        N.Show()
+        N.txtcode.Text = 8103 : N.txtname.Text = ""
+        E_Error.Last_Message = ""
+        N.CmdSave_Click(Nothing, Nothing)
+        Assert.NotEqual("", E_Error.Last_Message)
+        Assert.Equal(0, Count(ESH_SData, "Select Count(*) From E_Company Where Code_Comp = 8103"))
+        ' A duplicate code is refused by the database and the program says so.
+        N.txtcode.Text = 8101 : N.txtname.Text = "تكراري"
+        E_Error.Last_Message = ""
+        N.CmdSave_Click(Nothing, Nothing)
+        Assert.NotEqual(DialogResult.Yes, N.DialogResult)
+        Assert.NotEqual("", E_Error.Last_Message)
+        N.Close()
+        Delete_From_List(Z_SH.Ze_Noe_Main.zn_ST_Company, "Code_Comp", 8101)
+        Assert.Equal(0, Count(ESH_SData, "Select Count(*) From E_Company Where Code_Comp = 8101"))
+        ESH_SData.Sql_Command(Nothing, "Delete From E_Company Where Code_Comp In (8101,8102)")
+    End Sub
+
+    <Fact>
+    Public Sub Branch_Saved_Edited_Listed_And_Deleted()
+        Behind_Lock.Open()
+        E_Data.Sql_Command(Nothing, "Delete From S_Shobe Where Code_Shobe In (8101,8102)")
+        For Each C As Integer In {8101, 8102}
+            Dim F As New Frm_S_Shobe
+            F.Show()
+            F.txtCode.Text = C : F.txtName.Text = "شعبه " & C
+            F.CmdSave_Click(Nothing, Nothing)
+            Assert.Equal(DialogResult.Yes, F.DialogResult)
+            F.Close()
+        Next
+        Assert.Equal(2, Count(E_Data, "Select Count(*) From S_Shobe Where Code_Shobe In (8101,8102)"))
+        Dim E As New Frm_S_Shobe With {.TableCode = 8102}
+        E.Show()
+        Assert.Equal("شعبه 8102", E.txtName.Text)
+        E.txtName.Text = "شعبه دوم"
+        E.CmdSave_Click(Nothing, Nothing)
+        E.Close()
+        Assert.Equal("شعبه دوم", E_Data.Find_Data(Nothing, "Select Name_Shobe From S_Shobe Where Code_Shobe = 8102"))
+        Dim N As New Frm_S_Shobe
+        N.Show()
+        N.txtCode.Text = 8103 : N.txtName.Text = ""
+        E_Error.Last_Message = ""
+        N.CmdSave_Click(Nothing, Nothing)
+        Assert.Contains(N.Label2.Text.Trim, E_Error.Last_Message)
+        N.Close()
+        Delete_From_List(Z_SH.Ze_Noe_Main.zn_S_Shobe, "Code_Shobe", 8101)
+        Assert.Equal(1, Count(E_Data, "Select Count(*) From S_Shobe Where Code_Shobe In (8101,8102)"))
+        E_Data.Sql_Command(Nothing, "Delete From S_Shobe Where Code_Shobe In (8101,8102)")
+    End Sub
+
+    <Fact>
+    Public Sub New_Period_Is_Stored_And_Gets_Its_Own_Database_On_First_Open()
+        Behind_Lock.Open()
+        ESH_SData.Sql_Command(Nothing, "Delete From E_Dore Where Code_Dore In (8101,8102)")
+        ESH_SData.Sql_Command(Nothing, "Drop Schema If Exists EHS_Maly_1_8101 Cascade")
+        Dim F As New Frm_ST_Dore
+        F.Show()
+        F.TextBox1.Text = 8101 : F.TextBox2.Text = "دوره 8101"
+        F.Z_SH_Company.z_ID = 1
+        F.Z_Date1.Text = "1481/01/01" : F.Z_Date2.Text = "1481/12/29"
+        F.CmdSave_Click(Nothing, Nothing)
+        Assert.Equal(DialogResult.Yes, F.DialogResult)
+        F.Close()
+        Assert.Equal("دوره 8101", ESH_SData.Find_Data(Nothing, "Select Name_Dore From E_Dore Where Code_Dore = 8101"))
+        ' A second period whose start lies inside the first is refused with the program's message.
+        Dim G As New Frm_ST_Dore
+        G.Show()
+        G.TextBox1.Text = 8102 : G.TextBox2.Text = "دوره 8102"
+        G.Z_SH_Company.z_ID = 1
+        G.Z_Date1.Text = "1481/01/01" : G.Z_Date2.Text = "1481/06/29"
+        G.CmdSave_Click(Nothing, Nothing)
+        Assert.Equal("تاريخ دوره انتخابي شما با دوره هاي ديگر تداخل دارد", E_Error.Last_Message)
+        G.Close()
+        ' Edit the name; then the first open builds the period's database from the template.
+        Dim E As New Frm_ST_Dore With {.TableCode = 8101}
+        E.Show()
+        E.TextBox2.Text = "دوره ويرايش"
+        E.CmdSave_Click(Nothing, Nothing)
+        E.Close()
+        Assert.Equal("دوره ويرايش", ESH_SData.Find_Data(Nothing, "Select Name_Dore From E_Dore Where Code_Dore = 8101"))
+        Dim Keep As ESH.Data.Databank = E_Data
+        Try
+            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 8101, True))
+            Assert.Equal(1, Count(E_Data, "Select Count(*) From User_Setting Where Code_User = 1"))
+        Finally
+            E_Data = Keep
+            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 1, True))
+        End Try
+        Delete_From_List(Z_SH.Ze_Noe_Main.zn_ST_Dore, "Code_Dore", 8101)
+        Assert.Equal(0, Count(ESH_SData, "Select Count(*) From E_Dore Where Code_Dore = 8101"))
+    End Sub
+#End Region
+
+End Class
