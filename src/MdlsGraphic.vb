@@ -296,35 +296,25 @@ Module MdlsGraphic
         On Error GoTo Hag
         ' The command starts with the count text, but it runs only after CommandText is switched
         ' to the update.
-        Dim cmd As New SqlClient.SqlCommand(strcheck, ESH_SData.Con)
+        Dim cmd As Object = ESH_SData.Con.CreateCommand() : cmd.CommandText = strcheck
         cmd.Parameters.AddWithValue("@keyfield", keyfield)
         cmd.Parameters.Clear()
 
         ' @imagefield must stay first, because it is set by index below.
-        cmd.Parameters.AddRange(New SqlClient.SqlParameter() _
-        { _
-            New SqlClient.SqlParameter("@imagefield", 
-                                       SqlDbType.VarBinary, 0, _
-                                       ParameterDirection.Input, True, 0, 0, 
-                                       Nothing, 
-                                       DataRowVersion.Current, Nothing), _
-            New SqlClient.SqlParameter("@keyfield", 
-                                       SqlDbType.Int, 0, _
-                                       ParameterDirection.Input, False, 0, 0, 
-                                       Nothing, 
-                                       DataRowVersion.Current, keyfield)})
+        Dim P As New ESH.Data.Databank.ESH_ParametrCollection : P.Add("@imagefield", SqlDbType.VarBinary, Nothing, True) : P.Add("@keyfield", SqlDbType.Int, keyfield)
+        cmd.Parameters.AddRange(P.Params.ToArray())
 
         If imagefield Is Nothing Then
             ' Nothing writes DBNull, clearing the stored picture.
-            cmd.Parameters(0).Value = DBNull.Value
+            cmd.Parameters.Item(0).Value = DBNull.Value
         Else
             Using mstream As New IO.MemoryStream()
                 ' Every image is re-encoded as JPEG, so transparency is lost.
                 imagefield.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
-                cmd.Parameters(0).Value = mstream.ToArray()
+                cmd.Parameters.Item(0).Value = mstream.ToArray()
             End Using
         End If
-        cmd.CommandText = strupdate
+        cmd.CommandText = ESH_SData.Translate(strupdate)
         ' False when no row has the key. After an error, the message box is shown and the function
         ' also returns False.
         Return (cmd.ExecuteNonQuery() > 0)

@@ -31,11 +31,13 @@ Public Class SystemJobsTests
             Dim F As New Frm_ST_Company
             F.Show()
             F.txtcode.Text = C : F.txtname.Text = "شركت " & C : F.txTel.Text = "021"
+            If C = 8101 Then F.Z_Pic1.Image = New Bitmap(8, 8) ' the logo goes in by MDL_SaveImage
             F.CmdSave_Click(Nothing, Nothing)
             Assert.Equal(DialogResult.Yes, F.DialogResult)
             F.Close()
         Next
         Assert.Equal(2, Count(ESH_SData, "Select Count(*) From E_Company Where Code_Comp In (8101,8102)"))
+        Assert.Equal(1, Count(ESH_SData, "Select Count(*) From E_Company Where Code_Comp In (8101,8102) And Pic_Comp Is Not Null"))
         ' Edit: the loaded record is updated under its own code.
         Dim E As New Frm_ST_Company With {.TableCode = 8102}
         E.Show()
@@ -138,6 +140,132 @@ Public Class SystemJobsTests
         Delete_From_List(Z_SH.Ze_Noe_Main.zn_ST_Dore, "Code_Dore", 8101)
         Assert.Equal(0, Count(ESH_SData, "Select Count(*) From E_Dore Where Code_Dore = 8101"))
     End Sub
+#End Region
+
+#Region "Users, rights, password, login"
+    Private Shared Sub Save_User(ByVal Code As Integer, ByVal Pass As String, ByVal Pass2 As String, Optional ByVal Right As Integer = 0)
+        Dim F As New Frm_ST_User
+        F.Show()
+        F.TextBox1.Text = Code : F.TextBox2.Text = "كاربر " & Code
+        F.txtPass.Text = Pass : F.txtPass2.Text = Pass2
+        For Each C As CheckBox In F.TP_Hesab.Controls.OfType(Of CheckBox)()
+            If C.Name = "C" & Right Then C.Checked = True
+        Next
+        F.CmdSave_Click(Nothing, Nothing)
+        F.Close()
+    End Sub
+
+    <Fact>
+    Public Sub User_With_Rights_Saved_Logs_In_Edited_And_Deleted()
+        Behind_Lock.Open()
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        E_Data.Sql_Command(Nothing, "Delete From User_Setting Where Code_User In (8101,8102)")
+        Dim Right As Integer = ESH_User.Short_z_Obj(1).zID_Sc
+        Save_User(8101, "p81", "p81", Right)
+        Save_User(8102, "p82", "p82")
+        Assert.Equal(2, Count(E_Data, "Select Count(*) From User_Setting Where Code_User In (8101,8102)"))
+        ' A password unlike its repeat is refused with the program's message.
+        Save_User(8103, "x", "y")
+        Assert.Equal("كلمه عبور با تكرار آن يكسان نمي باشد", E_Error.Last_Message)
+        Assert.Equal(0, Count(E_Data, "Select Count(*) From User_Setting Where Code_User = 8103"))
+        ' The new user logs in with the password kept encrypted and gets the right that was ticked.
+        Assert.False(Mdl_UserCheck(Load_Form, 1, 1, 8101, "p82", False))
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 8101, "p81", False))
+        Assert.Contains(CStr(Right), ESH_User.SC_ZObU)
+        Assert.True(ESH_User.Mdl_User_FormS(ESH_User.Short_z_Obj(1).zName))
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        Dim E As New Frm_ST_User With {.TableCode = 8102}
+        E.Show()
+        Assert.Equal("p82", E.txtPass.Text)
+        E.TextBox2.Text = "كاربر دوم"
+        E.CmdSave_Click(Nothing, Nothing)
+        E.Close()
+        Assert.Equal("كاربر دوم", E_Data.Find_Data(Nothing, "Select Name_User From User_Setting Where Code_User = 8102"))
+        Delete_From_List(Z_SH.Ze_Noe_Main.zn_ST_User, "Code_User", 8102)
+        Assert.Equal(0, Count(E_Data, "Select Count(*) From User_Setting Where Code_User = 8102"))
+    End Sub
+
+    <Fact>
+    Public Sub Change_Password_Applies_To_The_Next_Login()
+        Behind_Lock.Open()
+        E_Data.Sql_Command(Nothing, "Delete From User_Setting Where Code_User = 8104")
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        Save_User(8104, "old", "old")
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 8104, "old", False))
+        Dim F As New Frm_ST_Pass
+        F.Show()
+        Assert.Equal("8104", F.txtCode.Text)
+        F.txtPass.Text = "new" : F.txtPass2.Text = "nwe"
+        F.CmdSave_Click(Nothing, Nothing)
+        Assert.Equal("كلمه عبور با تكرار آن يكسان نمي باشد", E_Error.Last_Message)
+        F.txtPass2.Text = "new"
+        F.CmdSave_Click(Nothing, Nothing)
+        Assert.Equal(DialogResult.Yes, F.DialogResult)
+        F.Close()
+        Assert.False(Mdl_UserCheck(Load_Form, 1, 1, 8104, "old", False))
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 8104, "new", False))
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        E_Data.Sql_Command(Nothing, "Delete From User_Setting Where Code_User = 8104")
+    End Sub
+
+    ' The login box counts failures (the third ends the program, not run here) and opens the main
+    ' window on the right password.
+    <Fact>
+    Public Sub Login_Counts_Failures_And_Opens_The_Main_Window()
+        Behind_Lock.Open()
+        Dim F As New Frm_Splash(True)
+        Dim OK As Reflection.MethodInfo = GetType(Frm_Splash).GetMethod("cmdOK_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        F.TextBoxUsername.Text = "1" : F.TextBoxPassword.Text = "999"
+        For I As Integer = 1 To 2
+            E_Error.Last_Message = ""
+            OK.Invoke(F, {Nothing, Nothing})
+            Assert.Equal("اطلاعات كاربري شما اشتباه است", E_Error.Last_Message)
+        Next
+        Assert.Equal(2, F.ErrTry)
+        F.TextBoxPassword.Text = "123"
+        OK.Invoke(F, {Nothing, Nothing})
+        Assert.Equal(2, F.ErrTry)
+        Assert.True(Sarresid.My.MyProject.Forms.MdiMainForm.Visible)
+        Assert.Equal(1L, CLng(ESH_User.z_User.Code_User))
+    End Sub
+
+    ' The report of users' work lists the log the program keeps of their saves. Its preview window
+    ' opens modal (and under Mono, with no printer, an error box over it): a timer reads the rows
+    ' it was given and closes both.
+    <Fact>
+    Public Sub User_Report_Lists_The_Logged_Work()
+        Behind_Lock.Open()
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        E_Data.Sql_Command(Nothing, "Delete From User_Opr Where Code_SU = '8105'")
+        AddHandler ESH_Public.User_Log_Event, AddressOf MdlUser.Sarresid_User_Log ' as the program's start does
+        ESH_Public.User_Log(4, "8105", "گزارش 8105")
+        RemoveHandler ESH_Public.User_Log_Event, AddressOf MdlUser.Sarresid_User_Log
+        Dim Rows As DataTable = Nothing
+        Dim T As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler T.Tick, Sub()
+                               For Each P As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If TypeOf P Is Frm_Prv Then Rows = CType(P, Frm_Prv).Report
+                                   If TypeOf P Is Frm_Prv Or P.Text = "Error" Then P.Close()
+                               Next
+                           End Sub
+        T.Start()
+        Dim F As New Frm_ST_G_User
+        F.Show()
+        F.CHB_Delete.Checked = True : F.TxTCode1.Text = "8105" : F.TxTCode2.Text = "8105"
+        F.CmdReport_Click(F.CmdReport, Nothing)
+        T.Stop()
+        F.Close()
+        Assert.NotNull(Rows)
+        Assert.Equal("گزارش 8105", Rows.Rows(0)("Matn_SU"))
+    End Sub
+
+    Private Shared Function All_Controls(ByVal C As Control) As List(Of Control)
+        Dim L As New List(Of Control)
+        For Each X As Control In C.Controls
+            L.Add(X) : L.AddRange(All_Controls(X))
+        Next
+        Return L
+    End Function
 #End Region
 
 End Class
