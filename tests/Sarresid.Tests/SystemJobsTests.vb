@@ -268,4 +268,77 @@ Public Class SystemJobsTests
     End Function
 #End Region
 
+#Region "Settings, backup and restore"
+    <Fact>
+    Public Sub Program_Settings_Are_Stored_And_Graphics_Follow()
+        Behind_Lock.Open()
+        Dim Was As Boolean = CBool(ESH_SData.Find_Data(Nothing, "Select Is_Graphic From Setting"))
+        Dim Wait As Boolean = CBool(ESH_SData.Find_Data(Nothing, "Select IS_Wait From Setting"))
+        Try
+            For Each G As Boolean In {Not Was, Was}
+                Dim F As New Frm_ST_Setting
+                F.Show()
+                Assert.Equal(Not G, F.Che_Graphic.Checked)
+                F.Che_Graphic.Checked = G : F.CHB_Wait.Checked = Not Wait
+                F.CmdSave_Click(Nothing, Nothing)
+                Assert.Equal(DialogResult.Yes, F.DialogResult)
+                F.Close()
+                Assert.Equal(G, CBool(ESH_SData.Find_Data(Nothing, "Select Is_Graphic From Setting")))
+                Assert.Equal(G, Graphic_Enabled)
+            Next
+        Finally
+            ESH_SData.Sql_Command(Nothing, "Update Setting Set Is_Graphic = " & If(Was, 1, 0) & ", IS_Wait = " & If(Wait, 1, 0))
+        End Try
+    End Sub
+
+    ' The backup settings: an empty folder is refused; a saved folder is the one the backup uses.
+    ' Then a period is written to a file and read back over later changes, as the menu's restore and
+    ' the command line's &R restore do.
+    <Fact>
+    Public Sub Backup_Settings_Backup_And_Restore_Of_A_Period()
+        Behind_Lock.Open()
+        Dim Dir As String = IO.Path.Combine(IO.Path.GetTempPath, "sys_back") & IO.Path.DirectorySeparatorChar
+        Dim Old As DataTable = New DataTable
+        ESH_SData.Open_Data(Nothing, Old, "Select Back_Dir,Back_Client,Back_Sub From Setting")
+        ESH_SData.Sql_Command(Nothing, "Delete From E_Dore Where Code_Dore = 8106")
+        ESH_SData.Sql_Command(Nothing, "Insert Into E_Dore (Code_Dore,Name_Dore,Code_Comp,Date_S,Date_E) Values (8106,'دوره 8106',1,'1486/01/01','1486/12/29')")
+        Try
+            Dim S As New Frm_ST_Back_UP_Setting
+            S.Show()
+            S.txtDir.Text = ""
+            S.CmdSave_Click(Nothing, Nothing)
+            Assert.Contains(S.Label1.Text.Trim, E_Error.Last_Message)
+            S.txtDir.Text = Dir : S.CHB_Client.Checked = True : S.CHB_Sub.Checked = False
+            S.CmdSave_Click(Nothing, Nothing)
+            Assert.Equal(DialogResult.OK, S.DialogResult)
+            Assert.Equal(Dir, ESH_Back.Back_UP_Dir)
+            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 8106, True))
+            E_Data.Sql_Command(Nothing, "Delete From S_Shobe Where Code_Shobe = 8106")
+            Dim B As New Frm_ST_Back_Up
+            B.Show()
+            Assert.Equal("دوره 8106", B.cmbDore.Text)
+            Dim File As String = B.txtDir.Text
+            Assert.StartsWith(Dir, File)
+            B.CmdSave_Click(Nothing, Nothing)
+            B.Close()
+            Assert.True(IO.File.Exists(File))
+            Dim P As New ESH.Data.Databank.ESH_ParametrCollection
+            P.Add("@Name", SqlDbType.VarChar, "بعد از پشتيبان")
+            Assert.True(E_Data.ExecuteNonquery(Nothing, "Insert Into S_Shobe (Code_Shobe,Name_Shobe,BGN) Values (8106,@Name,1)", CommandType.Text, P.Params))
+            Assert.True(ESH_Back.Restore_Database(Load_Form, Dore_DbName, File))
+            Assert.Equal(0, Count(E_Data, "Select Count(*) From S_Shobe Where Code_Shobe = 8106"))
+            Assert.Equal(1, Count(E_Data, "Select Count(*) From User_Setting Where Code_User = 1"))
+        Finally
+            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 1, True))
+            ESH_SData.Sql_Command(Nothing, "Delete From E_Dore Where Code_Dore = 8106")
+            Dim P As New ESH.Data.Databank.ESH_ParametrCollection
+            P.Add("@Dir", SqlDbType.VarChar, Old.Rows(0)("Back_Dir") & "")
+            P.Add("@Client", SqlDbType.Bit, Old.Rows(0)("Back_Client"))
+            P.Add("@Sub", SqlDbType.Bit, Old.Rows(0)("Back_Sub"))
+            ESH_SData.ExecuteNonquery(Nothing, "Update Setting Set Back_Dir=@Dir,Back_Client=@Client,Back_Sub=@Sub", CommandType.Text, P.Params)
+            MDL_Back_UP_Setting()
+        End Try
+    End Sub
+#End Region
+
 End Class
