@@ -341,4 +341,47 @@ Public Class SystemJobsTests
     End Sub
 #End Region
 
+#Region "Notes, SQL console"
+    ' A day's note is written on first save and rewritten on the next.
+    <Fact>
+    Public Sub Note_Of_A_Day_Saved_And_Edited()
+        Behind_Lock.Open()
+        E_Data.Sql_Command(Nothing, "Delete From K_Yaddasht Where Date_Y In ('1481/01/01','1481/01/02')")
+        For Each D As String In {"1481/01/01", "1481/01/02", "1481/01/02"}
+            Dim F As New Frm_K_Yaddasht With {.TableName = D}
+            F.Show()
+            F.txtMatn.Text = "يادداشت " & F.txtMatn.Text.Length
+            F.CmdSave_Click(Nothing, Nothing)
+            Assert.Equal(DialogResult.Yes, F.DialogResult)
+        Next
+        Assert.Equal("يادداشت 0", E_Data.Find_Data(Nothing, "Select Matn_Y From K_Yaddasht Where Date_Y = '1481/01/01'"))
+        Assert.Equal("يادداشت 9", E_Data.Find_Data(Nothing, "Select Matn_Y From K_Yaddasht Where Date_Y = '1481/01/02'"))
+        E_Data.Sql_Command(Nothing, "Delete From K_Yaddasht Where Date_Y In ('1481/01/01','1481/01/02')")
+    End Sub
+
+    ' The console runs a command (with the program's own word of success), lists a query, and shows
+    ' the database's refusal of a wrong statement.
+    <Fact>
+    Public Sub Sql_Console_Runs_Commands_Lists_Queries_And_Reports_Errors()
+        Behind_Lock.Open()
+        Dim F As New frm_ST_SQL(1)
+        F.Show()
+        F.txtSQL.Text = "Delete From S_Shobe Where Code_Shobe = 8107"
+        F.CmdRun_Click(Nothing, Nothing)
+        Assert.Equal("دستورات با موفقیت اجرا شد", E_Error.Last_Message)
+        F.txtSQL.Text = "Insert Into S_Shobe (Code_Shobe,Name_Shobe,BGN) Values (8107,N'شعبه 8107',1)"
+        F.CmdRun_Click(Nothing, Nothing)
+        F.txtSQL.Text = "Select Top 1 Name_Shobe From S_Shobe Where Code_Shobe = 8107"
+        F.CmdRun_Click(Nothing, Nothing)
+        Assert.Equal("شعبه 8107", CType(F.DGW.DataSource, DataTable).Rows(0)(0))
+        F.txtSQL.Text = "Insert Into S_Shobe (Code_Shobe,Name_Shobe,BGN) Values (8107,N'شعبه 8107',1)"
+        E_Error.Last_Message = ""
+        F.CmdRun_Click(Nothing, Nothing)
+        Assert.NotEqual("دستورات با موفقیت اجرا شد", E_Error.Last_Message)
+        Assert.NotEqual("", E_Error.Last_Message)
+        F.Close()
+        E_Data.Sql_Command(Nothing, "Delete From S_Shobe Where Code_Shobe = 8107")
+    End Sub
+#End Region
+
 End Class
