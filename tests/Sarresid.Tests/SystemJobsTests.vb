@@ -384,4 +384,32 @@ Public Class SystemJobsTests
     End Sub
 #End Region
 
+#Region "Shortcuts"
+    ' A user's shortcut buttons are written in his name and come back on his desktop, and only his.
+    <Fact>
+    Public Sub Shortcuts_Saved_For_A_User_Come_Back_On_His_Desktop()
+        Behind_Lock.Open()
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        E_Data.Sql_Command(Nothing, "Delete From User_Setting Where Code_User = 8108")
+        Save_User(8108, "s", "s")
+        Dim F As New Form
+        For Each K As String In {Z_SH.Ze_Noe_Main.zn_ST_Company.ToString, Z_SH.Ze_Noe_Main.zn_ST_Dore.ToString}
+            MDL_Short_Obj(F, New Button, New With {.Name = K, .cColor = Color.Gold, .cTop = 10, .cLeft = 20 + K.Length * 5, .Caption = "دكمه " & K, .cWidth = 90, .cHeight = 40, .Pic = CType(Nothing, Image)})
+        Next
+        Assert.True(MDL_Short_Save_Data(F, 8108))
+        Assert.True(MDL_Short_Save_Data(F, 8108)) ' saved again, not doubled
+        Assert.Equal(2, Count(E_Data, "Select Count(*) From User_ShortCut Where Code_User = 8108"))
+        Dim Mdi = Sarresid.My.MyProject.Forms.MdiMainForm
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 8108, "s", False))
+        Mdi.Short_Load()
+        Dim B As Control = Mdi.Controls(Z_SH.Ze_Noe_Main.zn_ST_Dore.ToString)
+        Assert.Equal("دكمه zn_ST_Dore", B.Text)
+        Assert.Equal(Color.Gold.ToArgb, B.BackColor.ToArgb)
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        Mdi.Short_Load()
+        Assert.False(Mdi.Controls.ContainsKey(Z_SH.Ze_Noe_Main.zn_ST_Dore.ToString) AndAlso Mdi.Controls(Z_SH.Ze_Noe_Main.zn_ST_Dore.ToString).Text = "دكمه zn_ST_Dore")
+        E_Data.Sql_Command(Nothing, "Delete From User_Setting Where Code_User = 8108")
+    End Sub
+#End Region
+
 End Class
