@@ -1,0 +1,232 @@
+Imports Sarresid
+
+' The accounting menu's jobs (issue 12) on the sample period, behind the lock, through the forms the
+' menu opens. Records of these tests use codes 72xx: level 72, group 72, accounts 7201 and 7202,
+' vouchers 7201 to 7203. The first level is four digits long (as the other jobs' accounts are).
+Public Class AccountingJobsTests
+
+    Private Shared Sub Q(ByVal Sql As String)
+        Assert.True(E_Data.Sql_Command(Load_Form, Sql), Sql)
+    End Sub
+    Private Shared Function F(ByVal Sql As String) As Object
+        Return E_Data.Find_Data(Load_Form, Sql)
+    End Function
+
+    ' The chart: 7201 cash (a balance-sheet group), 7202 sales (an income group), 7203 rent (an
+    ' expense group); and two balanced final vouchers: 7201 (7201 Dr 500 / 7202 Cr 500) and 7202
+    ' (7203 Dr 200 / 7201 Cr 200).
+    Private Shared Sub Open(Optional ByVal With_Vouchers As Boolean = True)
+        Behind_Lock.Open()
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        Q("Delete From HS_SSanad Where Code_S Between 7201 And 7299")
+        Q("Delete From HS_Sanad Where Code_S Between 7201 And 7299")
+        Q("Delete From H_Hesab Where Code_H Like '72%'")
+        Q("Delete From H_Groh Where Code_Groh Between 7201 And 7299")
+        Q("Delete From H_Sotoh Where Code_Sath = 72")
+        If F("Select Code_Sath From H_Sotoh Where Code_Sath = 1") Is Nothing Then Q("Insert Into H_Sotoh Values(1,'كل',4,0)")
+        MDL_Hesab_Sotoh_Load(Load_Form)
+        For i As Integer = 1 To 3
+            Q("Insert Into H_Groh Values(720" & i & ",'گروه 720" & i & "',1," & {1, 3, 4}(i - 1) & ")")
+            Q("Insert Into H_Hesab(Code_H,Name_H,Code_GH,Code_HT,Code_Sath,Code_Groh) Values('720" & i & "','حساب 720" & i & "','720" & i & "','720" & i & "',1,720" & i & ")")
+        Next
+        If Not With_Vouchers Then Exit Sub
+        Voucher(7201, {New Object() {"7201", 500, 0}, New Object() {"7202", 0, 500}}).Close()
+        Voucher(7202, {New Object() {"7203", 200, 0}, New Object() {"7201", 0, 200}}).Close()
+    End Sub
+
+    ' The report window (Frm_HS_Prv, or the report form named Name) opens modal: a timer reads the
+    ' rows of its last grid and closes it.
+    Private Shared Function Report(ByVal Run As Action, Optional ByVal Name As String = Nothing) As DataTable
+        Dim T As DataTable = Nothing
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                For Each Fm As Form In Application.OpenForms
+                                    If TypeOf Fm Is Frm_HS_Prv Or Fm.Name = Name Then
+                                        Tm.Stop()
+                                        For Each G As DataGridView In Grids(Fm)
+                                            T = CType(G.DataSource, DataTable).Copy
+                                        Next
+                                        Fm.Close()
+                                        Exit For
+                                    End If
+                                Next
+                            End Sub
+        Tm.Start()
+        Run()
+        Tm.Stop()
+        Assert.True(T IsNot Nothing, "no report: " & E_Error.Last_Message)
+        Return T
+    End Function
+    Private Shared Function Grids(ByVal C As Control) As IEnumerable(Of DataGridView)
+        Dim L As New List(Of DataGridView)
+        For Each X As Control In C.Controls
+            If TypeOf X Is DataGridView Then L.Add(X) Else L.AddRange(Grids(X))
+        Next
+        Return L
+    End Function
+    Private Shared Function Row(ByVal T As DataTable, ByVal Col As String, ByVal Value As String) As DataRow
+        Return T.Select(Col & " = '" & Value & "'").FirstOrDefault
+    End Function
+
+    ' Types the lines into the voucher's grid as a person does, then saves it as final.
+    Private Shared Function Voucher(ByVal Code_S As Long, ByVal Lines As Object()()) As Frm_HS_Sanad
+        Dim S As New Frm_HS_Sanad(0, 0)
+        S.Show()
+        S.txtCode.Text = Code_S
+        S.Z_Date1.Text = Dore_S_Date
+        S.txtSharh.Text = "سند " & Code_S
+        S.ComboBox1.SelectedIndex = 2
+        Dim G As Janus.Windows.GridEX.GridEX = S.MSH.Grid
+        For Each L As Object() In Lines
+            Dim R As Integer = G.Rows.Count - 1
+            For Each C As Object() In {New Object() {"کد حساب", L(0)}, New Object() {"شرح", "ثبت"}, New Object() {"بدهکار", L(1)}, New Object() {"بستانکار", L(2)}}
+                G.CurrentCell = G.Rows(R).Cells(C(0))
+                Assert.True(G.BeginEdit(True))
+                G.EditTextBox.Text = C(1)
+                G.EndEdit()
+            Next
+            Assert.True(G.UpdateData(), E_Error.Last_Message)
+        Next
+        S.CmdSave.PerformClick()
+        Return S
+    End Function
+
+#Region "Chart of accounts"
+    <Fact>
+    Public Sub Level_Group_And_Account_Save_Through_Their_Forms()
+        Open(False)
+        Dim L As New Frm_H_Sotoh
+        L.Show()
+        L.TextBox1.Text = "72" : L.TextBox2.Text = "سطح 72" : L.TextBox3.Text = "2"
+        L.CmdSave.PerformClick()
+        L.Close()
+        Assert.Equal(2, CInt(F("Select Len_Sath From H_Sotoh Where Code_Sath = 72")))
+        Q("Delete From H_Sotoh Where Code_Sath = 72")
+        Dim G As New Frm_H_Groh
+        G.Show()
+        G.TextBox1.Text = "7204" : G.TextBox2.Text = "گروه 7204"
+        G.ComboBox1.SelectedIndex = 0 : G.ComboBox2.SelectedIndex = 2 ' income
+        G.CmdSave.PerformClick()
+        G.Close()
+        Assert.Equal(3, CInt(F("Select Noe_Taraz From H_Groh Where Code_Groh = 7204")))
+        Dim H As New Frm_H_Hesab_New With {.Code_Sath = 1, .MaxLen = 4}
+        H.Show()
+        H.TextBox3.Text = "7204" : H.TextBox4.Text = "فروش 7204" : H.Z_SH1.z_ID = 7204
+        H.CmdSave.PerformClick()
+        Assert.Equal(7204, CInt(F("Select Code_Groh From H_Hesab Where Code_H = '7204'")))
+        Assert.Equal("3", Trim(F("Select dbo.H_Noe_G_Taraz('7204')")))
+        H.Close()
+        Q("Delete From H_Hesab Where Code_H = '7204'")
+        Q("Delete From H_Groh Where Code_Groh = 7204")
+    End Sub
+#End Region
+
+#Region "Vouchers"
+    <Fact>
+    Public Sub Voucher_Saves_Balanced_And_Refuses_Unbalanced()
+        Open()
+        Assert.Equal(700.0, Val(F("Select Sum(Bed) From HS_SSanad Where Code_S In (7201,7202)")))
+        Assert.Equal(700.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S In (7201,7202)")))
+        Assert.Equal(10, CInt(F("Select BGM From HS_Sanad Where Code_S = 7201")))
+        Assert.Equal(90, CInt(F("Select Min(Source) From HS_SSanad Where Code_S = 7201")))
+        E_Error.Last_Message = Nothing
+        Dim U As Frm_HS_Sanad = Voucher(7203, {New Object() {"7201", 300, 0}, New Object() {"7202", 0, 100}})
+        Assert.Equal("سند شما تراز نمي باشد", E_Error.Last_Message)
+        Assert.Null(F("Select Code_S From HS_Sanad Where Code_S = 7203"))
+        U.Close()
+    End Sub
+    <Fact>
+    Public Sub Copy_Print_And_Make_Permanent()
+        Open()
+        Dim C As New Frm_HS_Copy
+        C.Show()
+        C.Z_SH1.z_ID = 7201 : C.txtCode.Text = "7203" : C.txtSharh.Text = "كپي" : C.Z_Date1.Text = Dore_S_Date
+        C.ComboBox1.SelectedIndex = 0 ' personal
+        C.CmdSave.PerformClick()
+        C.Close()
+        Assert.Equal(500.0, Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7203")))
+        Dim P As New Frm_HS_Daem(Frm_HS_Daem.Noe_PDS.Print)
+        P.Show()
+        P.txtSanad1.Text = "7201" : P.txtSanad2.Text = "7203"
+        Dim T As DataTable = Report(Sub() P.CmdSave.PerformClick(), "HS_S_SA")
+        P.Close()
+        Assert.Equal(3, T.Rows.Count)
+        ' 7203 is not final: the range is refused as a whole.
+        Dim D As New Frm_HS_Daem(Frm_HS_Daem.Noe_PDS.Daem)
+        D.Show()
+        D.txtSanad1.Text = "7201" : D.txtSanad2.Text = "7203"
+        D.CmdSave.PerformClick()
+        Assert.Equal("در اين محدوده سند قطعي نشده وجود دارد", E_Error.Last_Message)
+        D.txtSanad2.Text = "7202"
+        E_Error.Answer = MsgBoxResult.Yes
+        D.CmdSave.PerformClick()
+        E_Error.Answer = MsgBoxResult.Ok
+        D.Close()
+        Assert.Equal(20, CInt(F("Select Min(BGM) From HS_Sanad Where Code_S In (7201,7202)")))
+        ' A permanent voucher opens read-only.
+        Dim S As New Frm_HS_Sanad(7201, 0)
+        S.Show()
+        Assert.False(S.CmdSave.Visible)
+        S.Close()
+    End Sub
+#End Region
+
+#Region "Reports"
+    <Fact>
+    Public Sub Journal_Lists_Every_Line_Of_The_Final_Vouchers()
+        Open()
+        Dim Fm As New Frm_HS_G_Rozname
+        Fm.Show()
+        Fm.CHB_Sanad.Checked = True : Fm.txtSanad1.Text = "7201" : Fm.txtSanad2.Text = "7202"
+        Dim T As DataTable = Report(Sub() Fm.CmdReport.PerformClick())
+        Fm.Close()
+        Assert.Equal(5, T.Rows.Count) ' four lines and the sum
+        Assert.Equal(700.0, Val(T.Rows(4)("Bed")))
+        Assert.Equal(700.0, Val(T.Rows(4)("Bes")))
+    End Sub
+
+    <Fact>
+    Public Sub Ledger_Of_An_Account_Runs_Its_Balance()
+        Open()
+        Dim Fm As New Frm_HS_G_Daftar
+        Fm.Show()
+        Fm.Z_Hesab1.z_ID = "7201"
+        Fm.CHB_Sanad.Checked = True : Fm.txtSanad1.Text = "7201" : Fm.txtSanad2.Text = "7202"
+        Dim T As DataTable = Report(Sub() Fm.CmdReport.PerformClick())
+        Fm.Close()
+        Dim Last As DataRow = T.Rows(T.Rows.Count - 2)
+        Assert.Equal(300.0, Val(Last("Mande")))
+        Assert.Equal("بد", Last("Tashkhis"))
+    End Sub
+
+    <Fact>
+    Public Sub Profit_And_Loss_Nets_Income_Against_Expense()
+        Open()
+        Dim Fm As New Frm_HS_G_Sod
+        Fm.Show()
+        Fm.CHB_Sanad.Checked = True : Fm.txtSanad1.Text = "7201" : Fm.txtSanad2.Text = "7202"
+        Dim T As DataTable = Report(Sub() Fm.CmdReport.PerformClick())
+        Fm.Close()
+        Assert.Equal(500.0, Val(Row(T, "Code_H", "7202")("Bes")))
+        Assert.Equal(200.0, Val(Row(T, "Code_H", "7203")("Bed")))
+        Dim Sum As DataRow = T.Rows(T.Rows.Count - 1)
+        Assert.Equal(300.0, Val(Sum("Bes")) - Val(Sum("Bed"))) ' the net profit
+    End Sub
+
+    <Fact>
+    Public Sub Trial_Balance_Shows_The_Vouchers_Sums()
+        Open()
+        Dim Fm As New Frm_HS_G_Taraz
+        Fm.Show()
+        Fm.CheckBox1.Checked = True : Fm.Z_Sanad_1.z_ID = 7201 : Fm.Z_Sanad_2.z_ID = 7202
+        Dim T As DataTable = Report(Sub() Fm.CmdReport.PerformClick())
+        Fm.Close()
+        Dim R As DataRow = Row(T, "Code_H", "7201")
+        Assert.Equal(500.0, Val(R("Bed")))
+        Assert.Equal(200.0, Val(R("Bes")))
+        Assert.Equal(500.0, Val(Row(T, "Code_H", "7202")("Bes")))
+        Assert.Equal(700.0, Val(T.Rows(T.Rows.Count - 1)("Bed")))
+        Assert.Equal(700.0, Val(T.Rows(T.Rows.Count - 1)("Bes")))
+    End Sub
+#End Region
+End Class

@@ -1,0 +1,135 @@
+Imports Sarresid
+
+' The inventory and services menu jobs (issue 14), through the forms the menus open. Codes 54xx.
+Public Class InventoryJobsTests
+    Private Shared Function Exec(ByVal Sql As String, ParamArray V As Object()) As Boolean
+        Dim P As New ESH.Data.Databank.ESH_ParametrCollection
+        For i As Integer = 0 To V.Length - 1
+            P.Add("@p" & i, If(TypeOf V(i) Is String, SqlDbType.VarChar, SqlDbType.Int), V(i))
+        Next
+        Return E_Data.ExecuteNonquery(Nothing, Sql, CommandType.Text, P.Params, True, 0)
+    End Function
+    ' A modal dialog the form opens is answered from a timer that runs inside its modal loop.
+    Private Shared Sub On_Modal(Of T As Form)(ByVal Act As Action(Of T))
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                Dim F As T = Application.OpenForms.OfType(Of T).LastOrDefault
+                                If F Is Nothing OrElse Not F.Modal Then Exit Sub
+                                Tm.Stop()
+                                Try
+                                    Act(F)
+                                Finally
+                                    F.Close()
+                                End Try
+                            End Sub
+        Tm.Start()
+    End Sub
+
+    ' The accounts, unit and kind the definitions point at.
+    Private Shared Sub Seed()
+        Behind_Lock.Open()
+        ' The rights a login of the administrator gives.
+        With ESH_User.z_User
+            .User_New = True : .User_Edit = True : .User_Delete = True
+            .Code_User = Val(E_Data.Find_Data(Nothing, "Select Min(Code_User) From User_Setting"))
+            .Sanad_New = True : .Sanad_Edit = True : .Sanad_Delete = True : .Sanad_View = True
+        End With
+        Exec("Update A_Setting Set Len_Kala = 0")
+        For Each H As String In {"5401", "5402", "5403"}
+            Exec("Delete From H_Hesab Where Code_H = @p0", H)
+            Exec("Insert Into H_Hesab(Code_H,Name_H,Code_GH,Code_HT,Code_Sath) Values(@p0,@p1,@p0,@p0,1)", H, "حساب " & H)
+        Next
+        Exec("Delete From A_Vahed Where Code_VH = @p0", 54)
+        Exec("Insert Into A_Vahed(Code_VH,Name_VH) Values(@p0,@p1)", 54, "عدد")
+        Exec("Delete From A_T_Kaka_Noe Where Code_A_KNoe = @p0", 54)
+        Exec("Insert Into A_T_Kaka_Noe(Code_A_KNoe,Name_A_KNoe) Values(@p0,@p1)", 54, "كالا")
+        Exec("Delete From A_Masol Where Code_A_Masol = @p0", 54)
+        Exec("Insert Into A_Masol(Code_A_Masol,Name_A_Masol) Values(@p0,@p1)", 54, "مسئول")
+        Exec("Delete From A_T_Groh Where Code_A_Groh = @p0", 54)
+        Exec("Insert Into A_T_Groh(Code_A_Groh,Name_A_Groh,Code_A_GH,NG) Values(@p0,@p1,0,@p2)", 54, "گروه 54", "0-54")
+    End Sub
+
+    Private Shared Sub Save_Anbar(ByVal C As Integer, ByVal Masol As Integer)
+        Exec("Delete From A_T_Anbar Where Code_AN = @p0", C)
+        Dim F As New Frm_A_T_Anbar
+        F.Show()
+        F.txtCode.Text = C : F.txtName.Text = "انبار " & C : F.Z_Select1.z_ID = Masol
+        F.CmdSave.PerformClick()
+        F.Close()
+    End Sub
+    Private Shared Sub Save_Kala(ByVal C As Integer)
+        Exec("Delete From A_T_Kala Where Code_K = @p0", C)
+        Dim K As New Frm_A_T_Kala(54)
+        K.Show()
+        K.txtCode.Text = C : K.txtName.Text = "كالا " & C
+        K.Z_S_Vahed.z_ID = 54 : K.Z_S_Hesab.z_ID = 54 : K.Z_S_Noe.z_ID = 54
+        K.CmdSave.PerformClick()
+        K.Close()
+    End Sub
+
+    ' Definitions menu: warehouses need their keeper, goods classes their accounts; goods are stored.
+    <Fact>
+    Public Sub Warehouse_Needs_Its_Keeper_Then_Is_Stored()
+        Seed()
+        E_Error.Last_Message = ""
+        Save_Anbar(5401, 0)
+        Assert.Contains("مسئول انبار", E_Error.Last_Message)
+        Assert.Null(E_Data.Find_Data(Nothing, "Select Name_AN From A_T_Anbar Where Code_AN = 5401"))
+        Save_Anbar(5401, 54) : Save_Anbar(5402, 54)
+        Assert.Equal("انبار 5402", E_Data.Find_Data(Nothing, "Select Name_AN From A_T_Anbar Where Code_AN = 5402"))
+    End Sub
+
+    <Fact>
+    Public Sub Goods_Class_Needs_Its_Accounts()
+        Seed()
+        Exec("Delete From A_T_Hesab Where Code_AT = @p0", 5499)
+        Dim H As New Frm_A_T_Hesab
+        H.Show()
+        H.txtCode.Text = 5499 : H.txtName.Text = "كالاي 5499"
+        E_Error.Last_Message = ""
+        H.CmdSave.PerformClick()
+        Assert.Contains(H.Z_Hesab1.z_Caption.Trim, E_Error.Last_Message)
+        For Each Z In {H.Z_Hesab1, H.Z_Hesab2, H.Z_Hesab3, H.Z_Hesab6, H.Z_Hesab7} : Z.z_ID = "5401" : Next
+        H.CmdSave.PerformClick()
+        H.Close()
+        Assert.Equal("5401", E_Data.Find_Data(Nothing, "Select Code_H_MJ From A_T_Hesab Where Code_AT = 5499"))
+    End Sub
+
+    <Fact>
+    Public Sub Goods_Are_Stored_With_Unit_Class_And_Group()
+        Seed()
+        Save_Kala(5401)
+        Assert.Equal("54", E_Data.Find_Data(Nothing, "Select Code_A_Groh From A_T_Kala Where Code_K = 5401") & "")
+    End Sub
+
+    ' Purchase invoice: a line of quantity zero is refused; an invoice without lines is not saved;
+    ' the next invoice number is read from the last one (ISNULL over a number and a text).
+    <Fact>
+    Public Sub Purchase_Invoice_Refuses_Zero_Quantity_And_Saves_No_Empty_Invoice()
+        Seed()
+        Save_Anbar(5401, 54) : Save_Kala(5401)
+        Mdls_Anbar.MDL_A_FSetting() : Mdls_Anbar.A_Is_Editble = True
+        Dim FK As New Frm_A_Faktor()
+        FK.TableCode = 0 : FK.TableName = CInt(Zen_Noe_Faktor.F_Kharid)
+        FK.Show()
+        Assert.True(Val(FK.txtCode.Text) >= 1)
+        Dim Before As String = E_Data.Find_Data(Nothing, "Select Count(*) From A_Faktor") & ""
+        FK.Z_S_Hesab.z_ID = "5402"
+        FK.CmdSave.PerformClick()
+        Assert.Equal(Before, E_Data.Find_Data(Nothing, "Select Count(*) From A_Faktor") & "")
+        Dim Zero As String = Nothing
+        On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                     S.Z_S_Anbar.z_ID = 5401 : S.Z_S_Kala.z_ID = 5401 : S.txtNUM.Text = "0"
+                                     E_Error.Last_Message = ""
+                                     S.CmdSave.PerformClick()
+                                     Zero = E_Error.Last_Message
+                                     S.txtNUM.Text = "10" : S.Price_Vahed.z_Price = 1000
+                                     S.CmdSave.PerformClick()
+                                 End Sub)
+        FK.CmdSNew.PerformClick()
+        Assert.Contains("مقدار", Zero)
+        Assert.Equal(1, FK.DGW.RowCount)
+        FK.CmdExit.PerformClick()
+        FK.Close()
+    End Sub
+End Class
