@@ -18,6 +18,7 @@ Public Class TreasuryJobsTests
         ' The administrator logs in (user 1), as the login form does after the period is open.
         If ESH_User.z_User.Code_User <> 1 Then Assert.True(MdlUser.Mdl_UserCheck(Nothing, 1, 1, 1, "123", False))
         E_Error.Last_Message = Nothing
+        Clean64()
         Q("Delete From HS_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
         Q("Delete From K_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
         Q("Delete From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399")
@@ -205,6 +206,83 @@ Public Class TreasuryJobsTests
         Dim KS As Long = Val(F("Select Code_KS From K_V_Check Where Code_VC = 6301") & "")
         Assert.True(KS > 0, E_Error.Last_Message)
         Assert.Equal(New Long() {300000, 300000}, Posted(KS))
+    End Sub
+#End Region
+
+#Region " Transfers (64xx) "
+    ' Our deposit, internet transfer and backing transfer vouchers 64xx, removed with what they posted.
+    Private Shared Sub Clean64()
+        Dim W As String = "Code_KS In (Select Code_KS From K_Variz Where Code_VR Between 6400 And 6499 Union Select Code_KS From K_Internet Where Code_KI Between 6400 And 6499 Union Select Code_KS From K_Poshtiban Where Code_PS Between 6400 And 6499)"
+        Q("Delete From HS_SSanad Where " & W)
+        Q("Delete From K_SSanad Where " & W)
+        Dim KS As New DataSet
+        E_Data.Open_Data(Nothing, KS, "Select Code_KS From K_Sanad Where " & W, Nothing, "DB")
+        Q("Update K_Sanad Set Code_KI = Null, Code_PS = Null Where " & W)
+        Q("Delete From K_Variz Where Code_VR Between 6400 And 6499")
+        Q("Delete From K_Internet Where Code_KI Between 6400 And 6499")
+        Q("Delete From K_Poshtiban Where Code_PS Between 6400 And 6499")
+        For Each R As DataRow In KS.Tables("DB").Rows
+            Q("Delete From K_Sanad Where Code_KS = " & R(0))
+        Next
+    End Sub
+
+    ' A bank voucher form (deposit, internet transfer) filled as a person does: number, bank account
+    ' 6301, text, amount, one grid line on account 6304, saved with its accounting voucher.
+    Private Shared Function Bank_Voucher(ByVal Frm As Form, ByVal Code As Long, ByVal Price As Long) As Form
+        Show(Frm)
+        Dim C = Function(N As String) As Object     ' the form's own (Friend) control
+                    Return Frm.GetType().GetProperty(N, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Frm)
+                End Function
+        C("txtCode").Text = Code : C("Z_SH1").z_ID = 6301 : C("txt_Babat").Text = "آزمون"
+        C("z_Price1").z_Price = Price
+        If Price > 0 Then Line(C("Z_Multi1"), "6304")
+        Save(C("CmdSave"))
+        Return Frm
+    End Function
+
+    ' A cash deposit into a bank account: an empty amount is refused; the deposit is saved, listed,
+    ' reopened, edited, and posts a balanced voucher with the bank account on the debit side.
+    <Fact>
+    Public Sub Cash_Deposit_Saved_Listed_Edited_And_Posts_Its_Voucher()
+        Fixture()
+        Dim V As Frm_K_Variz = Bank_Voucher(New Frm_K_Variz, 6401, 0)
+        Assert.Contains(V.Label6.Text.Trim, E_Error.Last_Message)   ' no amount
+        V.Close()
+        Bank_Voucher(New Frm_K_Variz, 6401, 400000).Close()
+        Dim KS As Long = Val(F("Select Code_KS From K_Variz Where Code_VR = 6401") & "")
+        Assert.True(KS > 0, E_Error.Last_Message)
+        Assert.Equal(New Long() {400000, 400000}, Posted(KS))
+        Assert.Equal("6301", F("Select Code_H From K_SSanad Where Is_Master = 1 And Bed = 400000 And Code_KS = " & KS) & "")
+        Dim L As New Frm_MSH(Z_SH.Ze_Noe_Main.zn_K_Variz, False, Nothing, "Code_VR = 6401")
+        L.Show() : Application.DoEvents()
+        Assert.Equal(6401L, L.Current_Code())
+        L.Close()
+        V = Show(New Frm_K_Variz, 6401)
+        Assert.Equal("آزمون", V.txt_Babat.Text)
+        V.txt_Babat.Text = "واريز نقد"
+        Save(V.CmdSave)
+        V.Close()
+        Assert.Equal("واريز نقد", F("Select Babat From K_Variz Where Code_VR = 6401") & "")
+        Assert.Equal(New Long() {400000, 400000}, Posted(KS))
+    End Sub
+
+    ' An internet transfer out of a bank account: saved and posted with the bank account on the
+    ' credit side; a second transfer under the same number is refused.
+    <Fact>
+    Public Sub Internet_Transfer_Posts_Its_Voucher_And_Refuses_A_Repeated_Number()
+        Fixture()
+        Bank_Voucher(New Frm_K_Internet, 6401, 250000).Close()
+        Dim KS As Long = Val(F("Select Code_KS From K_Internet Where Code_KI = 6401") & "")
+        Assert.True(KS > 0, E_Error.Last_Message)
+        Assert.Equal(New Long() {250000, 250000}, Posted(KS))
+        Assert.Equal("6301", F("Select Code_H From K_SSanad Where Is_Master = 1 And Bes = 250000 And Code_KS = " & KS) & "")
+        E_Error.Last_Message = Nothing
+        Bank_Voucher(New Frm_K_Internet, 6401, 100).Close()
+        Assert.Contains("تكراري", E_Error.Last_Message)
+        Assert.Equal(250000L, CLng(F("Select Price From K_Internet Where Code_KI = 6401")))
+        Dim Frm = Show(New Frm_K_Internet, 6401)
+        Assert.Equal("6301", Frm.Z_SH1.z_ID & "")
+        Frm.Close()
     End Sub
 #End Region
 
