@@ -136,9 +136,9 @@ L0:
             Exit Function
         End If
 
-        E_Data.Find_Dual_Data(Me, "SELECT Code_H_MJ, Code_SF_MJ FROM K_HBank Where Code_HB =" & Val(Me.Z_SH1.z_ID), Code_H, Code_SF)
-        E_Data.Find_Dual_Data(Me, "SELECT Code_H_K, Code_SF_K FROM K_HBank Where Code_HB =" & Val(Me.Z_SH1.z_ID), Code_H_K, Code_SF_K)
-        E_Data.Find_Dual_Data(Me, "SELECT Code_H_MJ, Code_SF_MJ FROM K_HBank Where Code_HB =" & Val(Me.Z_SH2.z_ID), Code_H_H, Code_SF_H)
+        Code_SF = E_Data.Find_Dual_Data(Me, "SELECT Code_H_MJ, Code_SF_MJ FROM K_HBank Where Code_HB =" & Val(Me.Z_SH1.z_ID), Code_H)
+        Code_SF_K = E_Data.Find_Dual_Data(Me, "SELECT Code_H_K, Code_SF_K FROM K_HBank Where Code_HB =" & Val(Me.Z_SH1.z_ID), Code_H_K)
+        Code_SF_H = E_Data.Find_Dual_Data(Me, "SELECT Code_H_MJ, Code_SF_MJ FROM K_HBank Where Code_HB =" & Val(Me.Z_SH2.z_ID), Code_H_H)
 
         ' A fee needs the fee ledger set on the backup bank. Without it, the fee debit line would
         ' have no account, so the save stops.
