@@ -314,4 +314,47 @@ Public Class TreasuryJobsTests
     End Sub
 #End Region
 
+#Region " Cheque operations (64xx) "
+    ' A cheque of our book issued for Price, with its voucher; its Code_Check.
+    Private Shared Function Issue(ByVal Nth As Integer, ByVal Price As Long) As Long
+        Dim Code As Long = F("Select Min(Code_Check) From K_Check_S Where Code_KD = 6301") + Nth
+        Dim Frm = Show(New Frm_K_C_Sodor, Code)
+        Frm.z_Price1.z_Price = Price : Frm.txt_Babat.Text = "اجاره"
+        Line(Frm.Z_Multi1, "6305")
+        Save(Frm.CmdSave)
+        Frm.Close()
+        Return Code
+    End Function
+
+    ' Cheque operations as MDL_K_Vosol opens them: a date outside the period is refused; passing
+    ' an issued cheque moves it from the cheques-payable side to the bank account, returning one
+    ' reverses its voucher; each posts a balanced voucher and marks the cheque.
+    <Fact>
+    Public Sub Issued_Cheques_Passed_And_Returned_Post_Their_Vouchers()
+        Fixture()
+        For Each Noe As mdls_Khazaneh.Zen_Noe_Check In {mdls_Khazaneh.Zen_Noe_Check.c_Pass, mdls_Khazaneh.Zen_Noe_Check.c_Barghasht}
+            Dim Code As Long = Issue(If(Noe = mdls_Khazaneh.Zen_Noe_Check.c_Pass, 0, 1), 500000)
+            Dim KS0 As Long = F("Select Code_KS From K_Check_S Where Code_Check = " & Code)
+            Dim V As New Frm_K_Vosol(Noe, 0, Nothing)
+            Show(V, Code)
+            Assert.Equal(500000L, CLng(V.z_Price1.z_Price))
+            V.Z_Date1.Text = "1300/01/01"
+            Save(V.CmdSave)
+            Assert.Contains("تاريخ", E_Error.Last_Message)
+            V.Z_Date1.Text = Dore_S_Date : V.txt_Matn.Text = "آزمون"
+            Save(V.CmdSave)
+            V.Close()
+            Assert.Equal(CInt(Noe), CInt(F("Select Code_K_Noe From K_Check_S Where Code_Check = " & Code)))
+            Dim KS As Long = F("Select Code_KS From K_Check_S Where Code_Check = " & Code)
+            Assert.NotEqual(KS0, KS)
+            Assert.Equal(New Long() {500000, 500000}, Posted(KS))
+            If Noe = mdls_Khazaneh.Zen_Noe_Check.c_Pass Then
+                Assert.Equal(500000L, CLng(F("Select Bes From K_SSanad Where Code_H = '6301' And Code_KS = " & KS)))
+            Else
+                Assert.Equal(500000L, CLng(F("Select Bes From K_SSanad Where Code_H = '6305' And Code_KS = " & KS)))
+            End If
+        Next
+    End Sub
+#End Region
+
 End Class
