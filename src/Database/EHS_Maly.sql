@@ -235,7 +235,7 @@ ALTER TABLE [dbo].[K_Variz]  WITH CHECK ADD  CONSTRAINT [FK_K_Variz_K_HBank] FOR
 GO
 CREATE TABLE [dbo].[K_V_Check]([Code_VC] [int] NOT NULL,[Code_HBV] [varchar](50) NOT NULL,[Code_K_Bank] [int] NOT NULL,[Shobe] [varchar](50) NOT NULL,[Modat] [tinyint] NOT NULL,[Date_V] [varchar](10) NOT NULL,
  [Price] [bigint] NOT NULL,[Babat] [varchar](100) NOT NULL,[Code_HS] [varchar](25) NULL,[Date_S] [varchar](10) NOT NULL,[Atf] [int] NULL,[Code_Pr] [smallint] NULL,[Code_Hz] [smallint] NULL,
- [BGN] [tinyint] NOT NULL,[Code_KS] [int] NOT NULL,[Code_FKS] [int] NULL,[Code_K_Noe] [tinyint] NOT NULL,
+ [BGN] [tinyint] NOT NULL,[Code_KS] [int] NOT NULL,[Code_FKS] [int] NULL,[Code_K_Noe] [tinyint] NOT NULL,[Code_HB] [int] NULL,
  CONSTRAINT [PK_K_V_Check] PRIMARY KEY CLUSTERED ([Code_VC] ASC) ON [PRIMARY]) ON [PRIMARY]
 GO
 ALTER TABLE [dbo].[K_V_Check]  WITH CHECK ADD  CONSTRAINT [FK_K_V_Check_K_Bank] FOREIGN KEY([Code_K_Bank]) REFERENCES [dbo].[K_Bank] ([Code_K_Bank]) ON UPDATE CASCADE

@@ -212,15 +212,18 @@ Public Class TreasuryJobsTests
 #Region " Transfers (64xx) "
     ' Our deposit, internet transfer and backing transfer vouchers 64xx, removed with what they posted.
     Private Shared Sub Clean64()
-        Dim W As String = "Code_KS In (Select Code_KS From K_Variz Where Code_VR Between 6400 And 6499 Union Select Code_KS From K_Internet Where Code_KI Between 6400 And 6499 Union Select Code_KS From K_Poshtiban Where Code_PS Between 6400 And 6499)"
+        Dim R64 As String = " Between 6400 And 6499"
+        Dim W As String = "Code_KS In (Select Code_KS From K_Sanad Where Code_VR" & R64 & " Or Code_KI" & R64 & " Or Code_PS" & R64 & " Or Code_VC" & R64 &
+            " Union Select Code_KS From K_Variz Where Code_VR" & R64 & " Union Select Code_KS From K_Internet Where Code_KI" & R64 &
+            " Union Select Code_KS From K_Poshtiban Where Code_PS" & R64 & " Union Select Code_KS From K_V_Check Where Code_VC" & R64 & ")"
         Q("Delete From HS_SSanad Where " & W)
         Q("Delete From K_SSanad Where " & W)
         Dim KS As New DataSet
         E_Data.Open_Data(Nothing, KS, "Select Code_KS From K_Sanad Where " & W, Nothing, "DB")
         Q("Update K_Sanad Set Code_KI = Null, Code_PS = Null Where " & W)
-        Q("Delete From K_Variz Where Code_VR Between 6400 And 6499")
-        Q("Delete From K_Internet Where Code_KI Between 6400 And 6499")
-        Q("Delete From K_Poshtiban Where Code_PS Between 6400 And 6499")
+        For Each T As String In {"K_Variz Where Code_VR", "K_Internet Where Code_KI", "K_Poshtiban Where Code_PS", "K_V_Check Where Code_VC"}
+            Q("Delete From " & T & R64)
+        Next
         For Each R As DataRow In KS.Tables("DB").Rows
             Q("Delete From K_Sanad Where Code_KS = " & R(0))
         Next
@@ -354,6 +357,41 @@ Public Class TreasuryJobsTests
                 Assert.Equal(500000L, CLng(F("Select Bes From K_SSanad Where Code_H = '6305' And Code_KS = " & KS)))
             End If
         Next
+    End Sub
+    ' A received cheque 64xx into cash box 6302, saved with its voucher as a person does.
+    Private Shared Sub Receive(ByVal Code As Long, ByVal Price As Long)
+        If F("Select Code_HS From K_Sandogh Where Code_HS = 6302") Is Nothing Then Q("Insert into K_Sandogh (Code_HS,Onvan_HS,Name_HS,Min_Price,Max_Price,Code_H_SMJ,Code_SF_SMJ,Code_H_SAD,Code_SF_SAD,Code_H_SEN,Code_SF_SEN,BGN,Code_H_DG,Code_SF_DG,Code_Shobe) values (6302,'صندوق چك','',0,0,'6301',Null,'6302',Null,'6303',Null,1,Null,Null,Null)")
+        Dim V = Show(New Frm_K_V_Check)
+        V.txtCode.Text = Code : V.txt_Hesab.Text = "778899" : V.Z_Bank.z_ID = 63 : V.txt_Serial.Text = CStr(Code * 1000 + 1)
+        V.Z_Sandogh.z_ID = 6302 : V.txt_Babat.Text = "فروش"
+        V.z_Price1.z_Price = Price
+        Line(V.Z_Multi1, "6306")
+        Save(V.CmdSave)
+        V.Close()
+        Assert.True(F("Select Code_VC From K_V_Check Where Code_VC = " & Code) IsNot Nothing, E_Error.Last_Message)
+    End Sub
+
+    ' A received cheque handed to the bank (V_Hesab) as its list opens Frm_K_V_Bank: without a bank
+    ' account it is refused; with one the cheque leaves the cash box for the bank's cheques-at-bank
+    ' ledger, and the cheque is marked.
+    <Fact>
+    Public Sub Received_Cheque_To_The_Bank_Posts_Its_Voucher()
+        Fixture()
+        Receive(6401, 300000)
+        Dim B As New Frm_K_V_Bank(False)
+        B.TableName = CStr(CInt(mdls_Khazaneh.Zen_Noe_Check.V_Hesab))
+        Show(B, 6401)
+        Assert.Equal(300000L, CLng(B.z_Price1.z_Price))
+        B.Z_Date_B.Text = Dore_S_Date
+        Save(B.CmdSave)
+        Assert.Contains(B.Z_SH1.z_Caption.Trim, E_Error.Last_Message)   ' no bank account
+        B.Z_SH1.z_ID = 6301
+        Save(B.CmdSave)
+        B.Close()
+        Assert.True(CInt(mdls_Khazaneh.Zen_Noe_Check.V_Hesab) = CInt(F("Select Code_K_Noe From K_V_Check Where Code_VC = 6401")), E_Error.Last_Message)
+        Dim KS As Long = F("Select Code_KS From K_V_Check Where Code_VC = 6401")
+        Assert.Equal(New Long() {300000, 300000}, Posted(KS))
+        Assert.Equal(300000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6303' And Code_KS = " & KS)))
     End Sub
 #End Region
 
