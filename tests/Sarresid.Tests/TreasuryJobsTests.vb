@@ -119,7 +119,10 @@ Public Class TreasuryJobsTests
         Fixture()
         Dim Frm = Show(New Frm_K_Daste)
         Frm.TextBox1.Text = "6302" : Frm.Z_SH1.z_ID = 6301
-        Frm.TextBox2.Text = "1000" : Frm.TextBox3.Text = "1200"
+        Frm.TextBox2.Text = "1000" : Frm.TextBox3.Text = "999"         ' the last leaf before the first
+        Frm.CmdSave.PerformClick()
+        Assert.Contains(Frm.Label3.Text.Trim, E_Error.Last_Message)
+        Frm.TextBox3.Text = "1200"
         Frm.CmdSave.PerformClick()
         Assert.Contains("صد برگي", E_Error.Last_Message)
         Frm.TextBox3.Text = "1009"
