@@ -132,4 +132,59 @@ Public Class InventoryJobsTests
         FK.CmdExit.PerformClick()
         FK.Close()
     End Sub
+
+    ' Purchase invoice (codes 55xx): saved with its voucher (the voucher dialog opens inside the
+    ' invoice's transaction and is answered as a person would), listed, edited and its line deleted.
+    Private Shared Function Purchase_Line(ByVal FK As Frm_A_Faktor, ByVal Kala As Integer, ByVal Num As Integer) As Boolean
+        On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                     S.Z_S_Anbar.z_ID = 5501 : S.Z_S_Kala.z_ID = Kala : S.txtNUM.Text = Num : S.Price_Vahed.z_Price = 1000
+                                     S.CmdSave.PerformClick()
+                                 End Sub)
+        FK.CmdSNew.PerformClick()
+        Return True
+    End Function
+    Private Shared Sub Save_With_Voucher(ByVal FK As Frm_A_Faktor)
+        On_Modal(Of Frm_HS_Auto)(Sub(A) A.CmdSave.PerformClick())
+        FK.CmdSave.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Purchase_Invoice_Is_Saved_With_Its_Voucher_Listed_Edited()
+        Seed()
+        Dim Code_F As Long = CLng(CInt(Zen_Noe_Faktor.F_Kharid) & "5501")
+        Exec("Delete From HS_SSanad Where Code_FA = @p0", Code_F)
+        Exec("Delete From A_Faktor_DTL Where Code_F = @p0", Code_F)
+        Exec("Delete From A_Faktor Where Code_F = @p0", Code_F)
+        Exec("Delete From A_T_Hesab Where Code_AT = @p0", 54)
+        Exec("Insert Into A_T_Hesab(Code_AT,Name_AT,Noe_AT,Code_H_MJ,Code_H_F,BGN) Values(@p0,@p1,0,@p2,@p2,1)", 54, "كالا 54", "5401")
+        Save_Anbar(5501, 54) : Save_Kala(5501) : Save_Kala(5502)
+        Mdls_Anbar.MDL_A_FSetting() : Mdls_Anbar.A_Is_Editble = True
+        Dim FK As New Frm_A_Faktor()
+        FK.TableCode = 0 : FK.TableName = CInt(Zen_Noe_Faktor.F_Kharid)
+        FK.Show()
+        FK.txtCode.Text = "5501" : FK.Z_S_Hesab.z_ID = "5402"
+        Purchase_Line(FK, 5501, 10) : Purchase_Line(FK, 5502, 4)
+        Save_With_Voucher(FK)
+        FK.Close()
+        Assert.Equal("14000", Val(E_Data.Find_Data(Nothing, "Select Price_Kol From A_Faktor Where Code_F = " & Code_F)).ToString)
+        Assert.Equal("14000", Val(E_Data.Find_Data(Nothing, "Select Sum(Bed) From HS_SSanad Where Code_FA = " & Code_F)).ToString)
+        Assert.Equal("5402", E_Data.Find_Data(Nothing, "Select Code_H From HS_SSanad Where Bes > 0 And Code_FA = " & Code_F) & "")
+        ' The list of purchase invoices shows it; editing drops the second line and the voucher follows.
+        Dim L As New Frm_A_MSH(Zen_Noe_Faktor.F_Kharid)
+        L.Show() : L.SMA()
+        Assert.Contains(Code_F, CType(L.DGW.DataSource, DataView).Cast(Of DataRowView).Select(Function(R) CLng(R("Code_F"))))
+        L.Close()
+        Dim FE As New Frm_A_Faktor()
+        FE.TableCode = Code_F : FE.TableName = CInt(Zen_Noe_Faktor.F_Kharid)
+        FE.Show()
+        Assert.Equal(2, FE.DGW.RowCount)
+        FE.DGW.CurrentCell = FE.DGW.Rows(1).Cells(1)
+        E_Error.Answer = MsgBoxResult.Yes
+        FE.CmdSDelete.PerformClick()
+        E_Error.Answer = MsgBoxResult.Ok
+        Assert.Equal(1, FE.DGW.RowCount)
+        Save_With_Voucher(FE)
+        FE.Close()
+        Assert.Equal("10000", Val(E_Data.Find_Data(Nothing, "Select Sum(Bed) From HS_SSanad Where Code_FA = " & Code_F)).ToString)
+    End Sub
 End Class

@@ -20,6 +20,7 @@ Namespace ESH.Data
         Private E_Error As ESH_Error
         Private xCon As NpgsqlConnection
         Private xTran As NpgsqlTransaction
+        Private xTran_Depth As Integer ' transactions begun inside the open one, as SQL Server nests them
 
         Public Sub New(ByVal Name As String, ByVal User As String, ByVal Password As String, ByVal cESH_Public As Poblic, ByVal cE_Error As ESH_Error, ByVal TimeOut As Integer)
             db_Name = Name : db_UserName = User : db_Password = Password
@@ -323,8 +324,10 @@ Namespace ESH.Data
             Return Sql_Command(Nothing, "DO $$ DECLARE r record; BEGIN FOR r IN SELECT viewname FROM pg_views WHERE schemaname = current_schema() AND viewname LIKE 'tmp\_%' LOOP EXECUTE 'DROP VIEW IF EXISTS ' || quote_ident(r.viewname) || ' CASCADE'; END LOOP; END $$", True)
         End Function
 
-        '------------------------------------------------------------------ transactions (one at a time, by name)
+        '------------------------------------------------------------------ transactions (by name; an inner one nests in the open one)
         Public Function Begin_Transaction(ByVal Name As String) As Boolean
+            If xTran IsNot Nothing AndAlso xTran.Connection IsNot Nothing Then xTran_Depth += 1 : Return True
+            xTran_Depth = 0
             Try
                 xTran = CType(Con, NpgsqlConnection).BeginTransaction()
                 Return True
@@ -335,6 +338,7 @@ Namespace ESH.Data
         End Function
 
         Public Function Commit_Transaction(ByVal Name As String) As Boolean
+            If xTran_Depth > 0 Then xTran_Depth -= 1 : Return True
             Try
                 If xTran IsNot Nothing Then xTran.Commit()
                 xTran = Nothing
@@ -347,6 +351,7 @@ Namespace ESH.Data
         End Function
 
         Public Function RollBack_Transaction(ByVal Meform As Object, ByVal Name As String) As Boolean
+            xTran_Depth = 0
             Try
                 If xTran IsNot Nothing Then xTran.Rollback()
                 xTran = Nothing
