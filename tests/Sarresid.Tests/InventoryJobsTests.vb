@@ -187,4 +187,50 @@ Public Class InventoryJobsTests
         FE.Close()
         Assert.Equal("10000", Val(E_Data.Find_Data(Nothing, "Select Sum(Bed) From HS_SSanad Where Code_FA = " & Code_F)).ToString)
     End Sub
+
+    ' Persons, sales agents and invoice costs: code, name and accounts, kept through their own
+    ' forms and listed, edited and deleted through the record list the menu opens (Frm_MSH).
+    Private Shared Sub Definition_Job(ByVal Kind As Z_SH.Ze_Noe_Main, ByVal Table As String, ByVal Key As String, ByVal Name As String, ByVal Make As Func(Of Object))
+        For Each C As Integer In {5501, 5502} : Exec("Delete From " & Table & " Where " & Key & " = @p0", C) : Next
+        Dim Save = Sub(ByVal Code As Integer, ByVal Edit As Boolean, ByVal Hesab As String)
+                       Dim F As Form = Make()
+                       Dim C = Function(N As String) As Object
+                                   Dim P = F.GetType.GetProperty(N, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
+                                   Return If(P Is Nothing, Nothing, P.GetValue(F))
+                               End Function
+                       If Edit Then CObj(F).TableCode = Code
+                       F.Show()
+                       C("txtCode").Text = Code : C("txtName").Text = "نام " & Code & IIf(Edit, " ويرايش", "")
+                       If C("CheckBox1") IsNot Nothing Then C("CheckBox1").Checked = True
+                       For Each Z In {C("Z_Hesab1"), C("Z_Hesab2")}
+                           If Z IsNot Nothing Then Z.z_ID = Hesab
+                       Next
+                       E_Error.Last_Message = ""
+                       C("CmdSave").PerformClick()
+                       If Hesab = "" Then Assert.Contains(C("Z_Hesab1").z_Caption.Trim, E_Error.Last_Message)
+                       F.Close()
+                   End Sub
+        Save(5501, False, "")
+        Assert.Null(E_Data.Find_Data(Nothing, "Select " & Key & " From " & Table & " Where " & Key & " = 5501"))
+        Save(5501, False, "5401") : Save(5502, False, "5402") : Save(5502, True, "5402")
+        Assert.Equal("نام 5502 ويرايش", E_Data.Find_Data(Nothing, "Select " & Name & " From " & Table & " Where " & Key & " = 5502"))
+        Dim L As New Frm_MSH(Kind, False, Nothing, Nothing)
+        L.Show()
+        Dim Row As DataGridViewRow = L.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells(Key).Value & "") = 5501)
+        L.DGW.CurrentCell = Row.Cells(0)
+        ' The list deletes for a user whose form rights allow it: the administrator's level.
+        Dim Level As Integer = ESH_User.z_User.Level_User
+        ESH_User.z_User.Level_User = ESH.Public.User.ZS_User_Levle.zAdmin : E_Error.Answer = MsgBoxResult.Yes
+        L.cmdDelete.PerformClick()
+        ESH_User.z_User.Level_User = Level : E_Error.Answer = MsgBoxResult.Ok
+        L.Close()
+        Assert.Null(E_Data.Find_Data(Nothing, "Select " & Key & " From " & Table & " Where " & Key & " = 5501"))
+    End Sub
+    <Fact>
+    Public Sub Persons_Agents_And_Costs_Need_Their_Accounts_Then_Are_Kept()
+        Seed()
+        Definition_Job(Z_SH.Ze_Noe_Main.zn_A_Person, "A_T_Person", "Code_AP", "Name_AP", Function() New Frm_A_T_Person)
+        Definition_Job(Z_SH.Ze_Noe_Main.zn_A_T_Vizitor, "A_T_Vizitor", "Code_AV", "Name_AV", Function() New Frm_A_T_Vizitor)
+        Definition_Job(Z_SH.Ze_Noe_Main.zn_A_T_Hazine, "A_T_Hazine", "Code_AHZ", "Name_AHZ", Function() New Frm_A_T_Hazine)
+    End Sub
 End Class
