@@ -45,6 +45,8 @@ Public Class InventoryJobsTests
         Exec("Insert Into A_T_Kaka_Noe(Code_A_KNoe,Name_A_KNoe) Values(@p0,@p1)", 54, "كالا")
         Exec("Delete From A_Masol Where Code_A_Masol = @p0", 54)
         Exec("Insert Into A_Masol(Code_A_Masol,Name_A_Masol) Values(@p0,@p1)", 54, "مسئول")
+        Exec("Delete From A_T_Hesab Where Code_AT = @p0", 54)
+        Exec("Insert Into A_T_Hesab(Code_AT,Name_AT,Noe_AT,Code_H_MJ,Code_H_F,BGN) Values(@p0,@p1,0,@p2,@p2,1)", 54, "كالا 54", "5401")
         Exec("Delete From A_T_Groh Where Code_A_Groh = @p0", 54)
         Exec("Insert Into A_T_Groh(Code_A_Groh,Name_A_Groh,Code_A_GH,NG) Values(@p0,@p1,0,@p2)", 54, "گروه 54", "0-54")
     End Sub
@@ -155,8 +157,6 @@ Public Class InventoryJobsTests
         Exec("Delete From HS_SSanad Where Code_FA = @p0", Code_F)
         Exec("Delete From A_Faktor_DTL Where Code_F = @p0", Code_F)
         Exec("Delete From A_Faktor Where Code_F = @p0", Code_F)
-        Exec("Delete From A_T_Hesab Where Code_AT = @p0", 54)
-        Exec("Insert Into A_T_Hesab(Code_AT,Name_AT,Noe_AT,Code_H_MJ,Code_H_F,BGN) Values(@p0,@p1,0,@p2,@p2,1)", 54, "كالا 54", "5401")
         Save_Anbar(5501, 54) : Save_Kala(5501) : Save_Kala(5502)
         Mdls_Anbar.MDL_A_FSetting() : Mdls_Anbar.A_Is_Editble = True
         Dim FK As New Frm_A_Faktor()
