@@ -233,4 +233,37 @@ Public Class InventoryJobsTests
         Definition_Job(Z_SH.Ze_Noe_Main.zn_A_T_Vizitor, "A_T_Vizitor", "Code_AV", "Name_AV", Function() New Frm_A_T_Vizitor)
         Definition_Job(Z_SH.Ze_Noe_Main.zn_A_T_Hazine, "A_T_Hazine", "Code_AHZ", "Name_AHZ", Function() New Frm_A_T_Hazine)
     End Sub
+
+    ' Pricing: a price needs its goods; it is stored, listed, edited and deleted. The stock shown
+    ' beside it reads A_Mojody, which the missing update scripts would create.
+    <Fact>
+    Public Sub Price_Needs_Its_Goods_Then_Is_Kept()
+        Seed()
+        Save_Kala(5501)
+        Exec("Delete From A_Price_List Where Code_K = @p0", 5501)
+        Dim Save = Sub(ByVal Code As Long, ByVal Kala As Integer, ByVal Price As Integer)
+                       Dim F As New Frm_A_Price With {.TableCode = Code}
+                       F.Show()
+                       If Kala > 0 Then F.Z_S_Kala.z_ID = Kala
+                       F.txt_Price_1.z_Price = Price
+                       E_Error.Last_Message = ""
+                       F.CmdSave.PerformClick()
+                       If Kala = 0 Then Assert.Contains(F.Z_S_Kala.z_Caption.Trim, E_Error.Last_Message)
+                       F.Close()
+                   End Sub
+        Save(0, 0, 2500)
+        Save(0, 5501, 2500)
+        Dim ID As Long = Val(E_Data.Find_Data(Nothing, "Select Max(ID_Price) From A_Price_List Where Code_K = 5501"))
+        Save(ID, 5501, 3000)
+        Assert.Equal("3000", Val(E_Data.Find_Data(Nothing, "Select Price_1 From A_Price_List Where ID_Price = " & ID)).ToString)
+        Dim L As New Frm_MSH(Z_SH.Ze_Noe_Main.zn_A_Price, False, Nothing, Nothing)
+        L.Show()
+        L.DGW.CurrentCell = L.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells("ID_Price").Value & "") = ID).Cells(0)
+        Dim Level As Integer = ESH_User.z_User.Level_User
+        ESH_User.z_User.Level_User = ESH.Public.User.ZS_User_Levle.zAdmin : E_Error.Answer = MsgBoxResult.Yes
+        L.cmdDelete.PerformClick()
+        ESH_User.z_User.Level_User = Level : E_Error.Answer = MsgBoxResult.Ok
+        L.Close()
+        Assert.Null(E_Data.Find_Data(Nothing, "Select ID_Price From A_Price_List Where ID_Price = " & ID))
+    End Sub
 End Class
