@@ -45,6 +45,8 @@ Public Class InventoryJobsTests
         Exec("Insert Into A_T_Kaka_Noe(Code_A_KNoe,Name_A_KNoe) Values(@p0,@p1)", 54, "كالا")
         Exec("Delete From A_Masol Where Code_A_Masol = @p0", 54)
         Exec("Insert Into A_Masol(Code_A_Masol,Name_A_Masol) Values(@p0,@p1)", 54, "مسئول")
+        Exec("Delete From A_T_Hesab Where Code_AT = @p0", 54)
+        Exec("Insert Into A_T_Hesab(Code_AT,Name_AT,Noe_AT,Code_H_MJ,Code_H_F,BGN) Values(@p0,@p1,0,@p2,@p2,1)", 54, "كالا 54", "5401")
         Exec("Delete From A_T_Groh Where Code_A_Groh = @p0", 54)
         Exec("Insert Into A_T_Groh(Code_A_Groh,Name_A_Groh,Code_A_GH,NG) Values(@p0,@p1,0,@p2)", 54, "گروه 54", "0-54")
     End Sub
@@ -131,5 +133,137 @@ Public Class InventoryJobsTests
         Assert.Equal(1, FK.DGW.RowCount)
         FK.CmdExit.PerformClick()
         FK.Close()
+    End Sub
+
+    ' Purchase invoice (codes 55xx): saved with its voucher (the voucher dialog opens inside the
+    ' invoice's transaction and is answered as a person would), listed, edited and its line deleted.
+    Private Shared Function Purchase_Line(ByVal FK As Frm_A_Faktor, ByVal Kala As Integer, ByVal Num As Integer) As Boolean
+        On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                     S.Z_S_Anbar.z_ID = 5501 : S.Z_S_Kala.z_ID = Kala : S.txtNUM.Text = Num : S.Price_Vahed.z_Price = 1000
+                                     S.CmdSave.PerformClick()
+                                 End Sub)
+        FK.CmdSNew.PerformClick()
+        Return True
+    End Function
+    Private Shared Sub Save_With_Voucher(ByVal FK As Frm_A_Faktor)
+        On_Modal(Of Frm_HS_Auto)(Sub(A) A.CmdSave.PerformClick())
+        FK.CmdSave.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Purchase_Invoice_Is_Saved_With_Its_Voucher_Listed_Edited()
+        Seed()
+        Dim Code_F As Long = CLng(CInt(Zen_Noe_Faktor.F_Kharid) & "5501")
+        Exec("Delete From HS_SSanad Where Code_FA = @p0", Code_F)
+        Exec("Delete From A_Faktor_DTL Where Code_F = @p0", Code_F)
+        Exec("Delete From A_Faktor Where Code_F = @p0", Code_F)
+        Save_Anbar(5501, 54) : Save_Kala(5501) : Save_Kala(5502)
+        Mdls_Anbar.MDL_A_FSetting() : Mdls_Anbar.A_Is_Editble = True
+        Dim FK As New Frm_A_Faktor()
+        FK.TableCode = 0 : FK.TableName = CInt(Zen_Noe_Faktor.F_Kharid)
+        FK.Show()
+        FK.txtCode.Text = "5501" : FK.Z_S_Hesab.z_ID = "5402"
+        Purchase_Line(FK, 5501, 10) : Purchase_Line(FK, 5502, 4)
+        Save_With_Voucher(FK)
+        FK.Close()
+        Assert.Equal("14000", Val(E_Data.Find_Data(Nothing, "Select Price_Kol From A_Faktor Where Code_F = " & Code_F)).ToString)
+        Assert.Equal("14000", Val(E_Data.Find_Data(Nothing, "Select Sum(Bed) From HS_SSanad Where Code_FA = " & Code_F)).ToString)
+        Assert.Equal("5402", E_Data.Find_Data(Nothing, "Select Code_H From HS_SSanad Where Bes > 0 And Code_FA = " & Code_F) & "")
+        ' The list of purchase invoices shows it; editing drops the second line and the voucher follows.
+        Dim L As New Frm_A_MSH(Zen_Noe_Faktor.F_Kharid)
+        L.Show() : L.SMA()
+        Assert.Contains(Code_F, CType(L.DGW.DataSource, DataView).Cast(Of DataRowView).Select(Function(R) CLng(R("Code_F"))))
+        L.Close()
+        Dim FE As New Frm_A_Faktor()
+        FE.TableCode = Code_F : FE.TableName = CInt(Zen_Noe_Faktor.F_Kharid)
+        FE.Show()
+        Assert.Equal(2, FE.DGW.RowCount)
+        FE.DGW.CurrentCell = FE.DGW.Rows(1).Cells(1)
+        E_Error.Answer = MsgBoxResult.Yes
+        FE.CmdSDelete.PerformClick()
+        E_Error.Answer = MsgBoxResult.Ok
+        Assert.Equal(1, FE.DGW.RowCount)
+        Save_With_Voucher(FE)
+        FE.Close()
+        Assert.Equal("10000", Val(E_Data.Find_Data(Nothing, "Select Sum(Bed) From HS_SSanad Where Code_FA = " & Code_F)).ToString)
+    End Sub
+
+    ' Persons, sales agents and invoice costs: code, name and accounts, kept through their own
+    ' forms and listed, edited and deleted through the record list the menu opens (Frm_MSH).
+    Private Shared Sub Definition_Job(ByVal Kind As Z_SH.Ze_Noe_Main, ByVal Table As String, ByVal Key As String, ByVal Name As String, ByVal Make As Func(Of Object))
+        For Each C As Integer In {5501, 5502} : Exec("Delete From " & Table & " Where " & Key & " = @p0", C) : Next
+        Dim Save = Sub(ByVal Code As Integer, ByVal Edit As Boolean, ByVal Hesab As String)
+                       Dim F As Form = Make()
+                       Dim C = Function(N As String) As Object
+                                   Dim P = F.GetType.GetProperty(N, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
+                                   Return If(P Is Nothing, Nothing, P.GetValue(F))
+                               End Function
+                       If Edit Then CObj(F).TableCode = Code
+                       F.Show()
+                       C("txtCode").Text = Code : C("txtName").Text = "نام " & Code & IIf(Edit, " ويرايش", "")
+                       If C("CheckBox1") IsNot Nothing Then C("CheckBox1").Checked = True
+                       For Each Z In {C("Z_Hesab1"), C("Z_Hesab2")}
+                           If Z IsNot Nothing Then Z.z_ID = Hesab
+                       Next
+                       E_Error.Last_Message = ""
+                       C("CmdSave").PerformClick()
+                       If Hesab = "" Then Assert.Contains(C("Z_Hesab1").z_Caption.Trim, E_Error.Last_Message)
+                       F.Close()
+                   End Sub
+        Save(5501, False, "")
+        Assert.Null(E_Data.Find_Data(Nothing, "Select " & Key & " From " & Table & " Where " & Key & " = 5501"))
+        Save(5501, False, "5401") : Save(5502, False, "5402") : Save(5502, True, "5402")
+        Assert.Equal("نام 5502 ويرايش", E_Data.Find_Data(Nothing, "Select " & Name & " From " & Table & " Where " & Key & " = 5502"))
+        Dim L As New Frm_MSH(Kind, False, Nothing, Nothing)
+        L.Show()
+        Dim Row As DataGridViewRow = L.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells(Key).Value & "") = 5501)
+        L.DGW.CurrentCell = Row.Cells(0)
+        ' The list deletes for a user whose form rights allow it: the administrator's level.
+        Dim Level As Integer = ESH_User.z_User.Level_User
+        ESH_User.z_User.Level_User = ESH.Public.User.ZS_User_Levle.zAdmin : E_Error.Answer = MsgBoxResult.Yes
+        L.cmdDelete.PerformClick()
+        ESH_User.z_User.Level_User = Level : E_Error.Answer = MsgBoxResult.Ok
+        L.Close()
+        Assert.Null(E_Data.Find_Data(Nothing, "Select " & Key & " From " & Table & " Where " & Key & " = 5501"))
+    End Sub
+    <Fact>
+    Public Sub Persons_Agents_And_Costs_Need_Their_Accounts_Then_Are_Kept()
+        Seed()
+        Definition_Job(Z_SH.Ze_Noe_Main.zn_A_Person, "A_T_Person", "Code_AP", "Name_AP", Function() New Frm_A_T_Person)
+        Definition_Job(Z_SH.Ze_Noe_Main.zn_A_T_Vizitor, "A_T_Vizitor", "Code_AV", "Name_AV", Function() New Frm_A_T_Vizitor)
+        Definition_Job(Z_SH.Ze_Noe_Main.zn_A_T_Hazine, "A_T_Hazine", "Code_AHZ", "Name_AHZ", Function() New Frm_A_T_Hazine)
+    End Sub
+
+    ' Pricing: a price needs its goods; it is stored, listed, edited and deleted. The stock shown
+    ' beside it reads A_Mojody, which the missing update scripts would create.
+    <Fact>
+    Public Sub Price_Needs_Its_Goods_Then_Is_Kept()
+        Seed()
+        Save_Kala(5501)
+        Exec("Delete From A_Price_List Where Code_K = @p0", 5501)
+        Dim Save = Sub(ByVal Code As Long, ByVal Kala As Integer, ByVal Price As Integer)
+                       Dim F As New Frm_A_Price With {.TableCode = Code}
+                       F.Show()
+                       If Kala > 0 Then F.Z_S_Kala.z_ID = Kala
+                       F.txt_Price_1.z_Price = Price
+                       E_Error.Last_Message = ""
+                       F.CmdSave.PerformClick()
+                       If Kala = 0 Then Assert.Contains(F.Z_S_Kala.z_Caption.Trim, E_Error.Last_Message)
+                       F.Close()
+                   End Sub
+        Save(0, 0, 2500)
+        Save(0, 5501, 2500)
+        Dim ID As Long = Val(E_Data.Find_Data(Nothing, "Select Max(ID_Price) From A_Price_List Where Code_K = 5501"))
+        Save(ID, 5501, 3000)
+        Assert.Equal("3000", Val(E_Data.Find_Data(Nothing, "Select Price_1 From A_Price_List Where ID_Price = " & ID)).ToString)
+        Dim L As New Frm_MSH(Z_SH.Ze_Noe_Main.zn_A_Price, False, Nothing, Nothing)
+        L.Show()
+        L.DGW.CurrentCell = L.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells("ID_Price").Value & "") = ID).Cells(0)
+        Dim Level As Integer = ESH_User.z_User.Level_User
+        ESH_User.z_User.Level_User = ESH.Public.User.ZS_User_Levle.zAdmin : E_Error.Answer = MsgBoxResult.Yes
+        L.cmdDelete.PerformClick()
+        ESH_User.z_User.Level_User = Level : E_Error.Answer = MsgBoxResult.Ok
+        L.Close()
+        Assert.Null(E_Data.Find_Data(Nothing, "Select ID_Price From A_Price_List Where ID_Price = " & ID))
     End Sub
 End Class
