@@ -229,4 +229,83 @@ Public Class AccountingJobsTests
         Assert.Equal(700.0, Val(T.Rows(T.Rows.Count - 1)("Bes")))
     End Sub
 #End Region
+#Region "Headings, projects and the other jobs (codes 73xx)"
+    ' The 72xx chart without vouchers, and none of the 73xx records.
+    Private Shared Sub Open73()
+        Open(False)
+        Q("Delete From H_Sarfasl_H Where Code_SF Between 7301 And 7399")
+        Q("Delete From H_Sarfasl Where Code_SF Between 7301 And 7399")
+        Q("Delete From H_Project Where Code_Pr Between 7301 And 7399")
+        Q("Delete From H_Hazineh Where Code_Hz Between 7301 And 7399")
+    End Sub
+
+    <Fact>
+    Public Sub Heading_Saves_Edits_Links_To_An_Account_And_Lists()
+        Open73()
+        Dim N As New Frm_H_Sarfasl_New
+        N.Show()
+        N.TextBox1.Text = "7301" : N.TextBox2.Text = ""
+        N.CmdSave.PerformClick()
+        Assert.Equal("لطفا " & Trim(N.Label2.Text) & " را وارد كنيد", E_Error.Last_Message)
+        N.TextBox2.Text = "سرفصل 7301"
+        N.CmdSave.PerformClick()
+        N.Close()
+        Assert.Equal("سرفصل 7301", F("Select Name_SF From H_Sarfasl Where Code_SF = 7301"))
+        Dim E As New Frm_H_Sarfasl_New With {.TableCode = 7301}
+        E.Show()
+        Assert.Equal("سرفصل 7301", E.TextBox2.Text)
+        E.TextBox2.Text = "سرفصل 7301 ب"
+        E.CmdSave.PerformClick()
+        E.Close()
+        Assert.Equal("سرفصل 7301 ب", F("Select Name_SF From H_Sarfasl Where Code_SF = 7301"))
+        Dim L As New Frm_H_Sarfasl_H_New With {.TableCode = 7301}
+        L.Show()
+        L.Z_Hesab1.z_ID = "7201"
+        L.CmdSave.PerformClick()
+        L.Close()
+        Assert.Equal("7201_7301", Trim(F("Select HL From H_Sarfasl_H Where Code_SF = 7301")))
+        Dim H As New Frm_H_Sarfasl_H With {.TableCode = 7301, .TableName = "سرفصل 7301 ب"}
+        H.Show(Load_Form)
+        Assert.Equal(1, H.DGW.Rows.Count)
+        Assert.Equal("7201", Trim(H.DGW.Rows(0).Cells(1).Value))
+        H.Close()
+        Dim Lst As New Frm_H_Sarfasl With {.TableCode = "7201", .Is_Not_Hesab = False}
+        Lst.Show()
+        Assert.Equal(1, Lst.DGW.Rows.Count)
+        Assert.Equal(7301, CInt(Lst.DGW.Rows(0).Cells(0).Value))
+        Lst.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Project_And_Cost_Centre_Save_Edit_And_Delete_Through_The_Pick_List()
+        Open73()
+        For Each T As String() In {New String() {"H_Project", "Code_Pr", "Name_Pr"}, New String() {"H_Hazineh", "Code_Hz", "Name_Hz"}}
+            Dim N As New Frm_New_Select With {.Name_Fild = T(0), .Name_ID = T(1), .Name_Name = T(2)}
+            N.Show()
+            N.TextBox1.Text = "7301" : N.TextBox2.Text = ""
+            N.CmdSave.PerformClick()
+            Assert.Equal("لطفا " & Trim(N.Label2.Text) & " را وارد كنيد", E_Error.Last_Message)
+            N.TextBox2.Text = "مورد 7301"
+            N.CmdSave.PerformClick()
+            N.Close()
+            Dim E As New Frm_New_Select With {.Name_Fild = T(0), .Name_ID = T(1), .Name_Name = T(2), .Code_Data = 7301}
+            E.Show()
+            E.TextBox2.Text = "مورد 7301 ب"
+            E.CmdSave.PerformClick()
+            E.Close()
+            Assert.Equal("مورد 7301 ب", F("Select " & T(2) & " From " & T(0) & " Where " & T(1) & " = 7301"))
+            Dim S As New Frm_Select With {.Name_Fild = T(0), .Name_ID = T(1), .Name_Name = T(2), .SQL_Select = T(1) & " as [كد]," & T(2) & " as [نام]"}
+            S.Show()
+            S.TextBox1.Text = "7301 ب"
+            Assert.Equal(1, S.DGW.Rows.Count)
+            S.DGW.CurrentCell = S.DGW.Rows(0).Cells(1)
+            E_Error.Answer = MsgBoxResult.Yes
+            S.cmdDelete.PerformClick()
+            E_Error.Answer = MsgBoxResult.Ok
+            Assert.Equal(0, S.DGW.Rows.Count)
+            S.Close()
+            Assert.Null(F("Select " & T(1) & " From " & T(0) & " Where " & T(1) & " = 7301"))
+        Next
+    End Sub
+#End Region
 End Class
