@@ -307,5 +307,64 @@ Public Class AccountingJobsTests
             Assert.Null(F("Select " & T(1) & " From " & T(0) & " Where " & T(1) & " = 7301"))
         Next
     End Sub
+    <Fact>
+    Public Sub Settings_Save_And_Load_Again()
+        Open73()
+        Dim S As New Frm_HS_Setting
+        S.Show()
+        Dim Old As Object() = {S.Checkbox2.Checked, S.txt_Eft.Value, S.NotTaraz.BackColor}
+        S.Checkbox2.Checked = Not Old(0) : S.txt_Eft.Value = "7301" : S.NotTaraz.BackColor = Color.FromArgb(1, 2, 3)
+        S.CmdSave.PerformClick()
+        S.Close()
+        Dim R As New Frm_HS_Setting
+        R.Show()
+        Assert.Equal(Not Old(0), R.Checkbox2.Checked)
+        Assert.Equal("7301", Trim(R.txt_Eft.Value))
+        Assert.Equal(ColorTranslator.ToWin32(Color.FromArgb(1, 2, 3)), CInt(F("Select NotTaraz From HS_Setting")))
+        R.Checkbox2.Checked = Old(0) : R.txt_Eft.Value = Old(1) : R.NotTaraz.BackColor = Old(2)
+        R.CmdSave.PerformClick()
+        R.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Access_Level_Raises_The_Vouchers_Level()
+        Open()
+        Dim D As New Frm_HS_Daem(Frm_HS_Daem.Noe_PDS.Level)
+        D.Show()
+        D.txtSanad1.Text = "7202" : D.txtSanad2.Text = "7201"
+        D.CmdSave.PerformClick()
+        Assert.Equal("لطفا تا سند را وارد كنيد", E_Error.Last_Message)
+        D.txtSanad1.Text = "7201" : D.txtSanad2.Text = "7202"
+        D.CMB_Level.SelectedIndex = 1
+        D.CmdSave.PerformClick()
+        D.Close()
+        Assert.Equal("عمليات با موفقيت انجام شد", E_Error.Last_Message)
+        Dim L As Integer = ESH_User.z_User.Level_User + 1
+        Assert.Equal(L, CInt(F("Select Min(Level_U) From HS_Sanad Where Code_S In (7201,7202)")))
+        Assert.Equal(L, CInt(F("Select Max(Level_U) From HS_Sanad Where Code_S In (7201,7202)")))
+    End Sub
+
+    <Fact>
+    Public Sub Voucher_Search_Finds_The_Lines_Of_An_Account()
+        Open()
+        Dim S As New Frm_Find_Sanad
+        S.Show()
+        S.ComboBox1.SelectedIndex = 2 : S.txtCode.Text = "7201" ' account code
+        S.cmdFind.PerformClick()
+        Assert.Equal(2, S.MSH.RowCount)
+        Dim Bed As Double = 0, Bes As Double = 0
+        For I As Integer = 0 To 1
+            Bed += Val(S.MSH.Rows(I).Cells(7).Value) : Bes += Val(S.MSH.Rows(I).Cells(8).Value)
+        Next
+        Assert.Equal(500.0, Bed)
+        Assert.Equal(200.0, Bes)
+        S.ComboBox1.SelectedIndex = 0 : S.txtCode.Text = "7202" ' voucher number
+        S.cmdFind.PerformClick()
+        Assert.Equal(2, S.MSH.RowCount)
+        S.ComboBox1.SelectedIndex = 6 : S.txtCode.Text = "نيست 7301" ' description: none
+        S.cmdFind.PerformClick()
+        Assert.Equal(0, S.MSH.RowCount)
+        S.Close()
+    End Sub
 #End Region
 End Class
