@@ -231,8 +231,10 @@ Public Class AccountingJobsTests
 #End Region
 #Region "Headings, projects and the other jobs (codes 73xx)"
     ' The 72xx chart without vouchers, and none of the 73xx records.
-    Private Shared Sub Open73()
-        Open(False)
+    Private Shared Sub Open73(Optional ByVal With_Vouchers As Boolean = False)
+        Open(With_Vouchers)
+        Q("Delete From HS_SSanad Where Code_S Between 7301 And 7399")
+        Q("Delete From HS_Sanad Where Code_S Between 7301 And 7399")
         Q("Delete From H_Sarfasl_H Where Code_SF Between 7301 And 7399")
         Q("Delete From H_Sarfasl Where Code_SF Between 7301 And 7399")
         Q("Delete From H_Project Where Code_Pr Between 7301 And 7399")
@@ -328,7 +330,7 @@ Public Class AccountingJobsTests
 
     <Fact>
     Public Sub Access_Level_Raises_The_Vouchers_Level()
-        Open()
+        Open73(True)
         Dim D As New Frm_HS_Daem(Frm_HS_Daem.Noe_PDS.Level)
         D.Show()
         D.txtSanad1.Text = "7202" : D.txtSanad2.Text = "7201"
@@ -346,7 +348,7 @@ Public Class AccountingJobsTests
 
     <Fact>
     Public Sub Voucher_Search_Finds_The_Lines_Of_An_Account()
-        Open()
+        Open73(True)
         Dim S As New Frm_Find_Sanad
         S.Show()
         S.ComboBox1.SelectedIndex = 2 : S.txtCode.Text = "7201" ' account code
@@ -365,6 +367,31 @@ Public Class AccountingJobsTests
         S.cmdFind.PerformClick()
         Assert.Equal(0, S.MSH.RowCount)
         S.Close()
+    End Sub
+    <Fact>
+    Public Sub Merge_Joins_Two_Vouchers_Into_A_New_One()
+        Open73(True)
+        Voucher(7301, {New Object() {"7201", 50, 0}, New Object() {"7202", 0, 50}}).Close()
+        Dim M As New Frm_HS_Edgham
+        M.Show()
+        For Each C As Long In {7201, 7202, 7201}
+            M.Z_SH1.z_ID = C
+            M.CmdSSave.PerformClick()
+        Next
+        Assert.Equal(2, M.DGW.Rows.Count) ' a voucher listed twice is not added again
+        Assert.Equal(700.0, M.TxtBed.z_Price)
+        Assert.Equal(700.0, M.TxtBes.z_Price)
+        M.txtSharh.Text = "ادغام" : M.Z_Date1.Text = Dore_S_Date : M.ComboBox1.SelectedIndex = 2
+        M.txtCode.Text = "7301" ' an existing voucher that is not in the list
+        M.CmdSave.PerformClick()
+        Assert.Equal("شماره سند انتخاب شده در ليست ادغام نمي باشد", E_Error.Last_Message)
+        M.txtCode.Text = "7302"
+        M.CmdSave.PerformClick()
+        M.Close()
+        Assert.Equal("ادغام اسناد با موفقيت انجام شد", E_Error.Last_Message)
+        Assert.Null(F("Select Code_S From HS_Sanad Where Code_S In (7201,7202)"))
+        Assert.Equal(4, CInt(F("Select Count(*) From HS_SSanad Where Code_S = 7302")))
+        Assert.Equal(700.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7302")))
     End Sub
 #End Region
 End Class
