@@ -18,8 +18,9 @@ Public Class AccountingJobsTests
     Private Shared Sub Open(Optional ByVal With_Vouchers As Boolean = True)
         Behind_Lock.Open()
         Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
-        Q("Delete From HS_SSanad Where Code_S Between 7201 And 7299")
-        Q("Delete From HS_Sanad Where Code_S Between 7201 And 7299")
+        Q("Delete From HS_SSanad Where Code_S Between 7201 And 7399") ' 73xx: the other jobs' vouchers on these accounts
+        Q("Delete From HS_Sanad Where Code_S Between 7201 And 7399")
+        Q("Delete From H_Sarfasl_H Where Code_H Like '72%'")
         Q("Delete From H_Hesab Where Code_H Like '72%'")
         Q("Delete From H_Groh Where Code_Groh Between 7201 And 7299")
         Q("Delete From H_Sotoh Where Code_Sath = 72")
@@ -233,8 +234,6 @@ Public Class AccountingJobsTests
     ' The 72xx chart without vouchers, and none of the 73xx records.
     Private Shared Sub Open73(Optional ByVal With_Vouchers As Boolean = False)
         Open(With_Vouchers)
-        Q("Delete From HS_SSanad Where Code_S Between 7301 And 7399")
-        Q("Delete From HS_Sanad Where Code_S Between 7301 And 7399")
         Q("Delete From H_Sarfasl_H Where Code_SF Between 7301 And 7399")
         Q("Delete From H_Sarfasl Where Code_SF Between 7301 And 7399")
         Q("Delete From H_Project Where Code_Pr Between 7301 And 7399")
@@ -276,6 +275,14 @@ Public Class AccountingJobsTests
         Assert.Equal(1, Lst.DGW.Rows.Count)
         Assert.Equal(7301, CInt(Lst.DGW.Rows(0).Cells(0).Value))
         Lst.Close()
+        ' The link is removed through its list, after the program's question.
+        Dim D As New Frm_H_Sarfasl_H With {.TableCode = 7301, .TableName = "سرفصل 7301 ب"}
+        D.Show(Load_Form)
+        E_Error.Answer = MsgBoxResult.Yes
+        D.cmdDelete.PerformClick()
+        E_Error.Answer = MsgBoxResult.Ok
+        Assert.Equal(0, D.DGW.Rows.Count)
+        D.Close()
     End Sub
 
     <Fact>
