@@ -400,5 +400,43 @@ Public Class AccountingJobsTests
         Assert.Equal(4, CInt(F("Select Count(*) From HS_SSanad Where Code_S = 7302")))
         Assert.Equal(700.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7302")))
     End Sub
+    <Fact>
+    Public Sub Closing_An_Account_Writes_A_Temporary_Voucher_Of_Its_Balance()
+        Open73(True)
+        Dim C As New Frm_HS_Close
+        C.Show()
+        C.Z_Hesab1.z_ID = "7203" : C.Z_Hesab2.z_ID = "7202" : C.txtSharh.Text = "بستن 7203"
+        C.txtCode.Text = "7201" ' taken
+        C.CmdSave.PerformClick()
+        Assert.Equal("اين شماره سند موجود مي باشد، لطفا شماره سند ديگر وارد كنيد", E_Error.Last_Message)
+        C.txtCode.Text = "7301"
+        C.CmdSave.PerformClick()
+        C.Close()
+        Assert.Equal("سند با موفقيت صادر شد", E_Error.Last_Message)
+        Assert.Equal(2, CInt(F("Select BGM From HS_Sanad Where Code_S = 7301"))) ' temporary
+        Assert.Equal(200.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301 And Code_H = '7203'")))
+        Assert.Equal(200.0, Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301 And Code_H = '7202'")))
+        Assert.Equal(2, CInt(F("Select Count(*) From HS_SSanad Where Code_S = 7301")))
+        Q("Delete From HS_Sanad Where Code_S = 7301")
+    End Sub
+
+    <Fact>
+    Public Sub Profit_And_Loss_Voucher_Closes_Income_And_Expense()
+        Open73(True)
+        Dim S As New Frm_HS_Sod
+        S.Show()
+        S.txtCode.Text = "7301"
+        S.CmdSave.PerformClick()
+        Assert.Equal("لطفا " & Trim(S.Z_Hesab2.z_Caption) & " را وارد كنيد", E_Error.Last_Message)
+        S.Z_Hesab2.z_ID = "7201"
+        S.CmdSave.PerformClick()
+        S.Close()
+        Assert.Equal("سند سود و زيان با موفقيت صادر شد", E_Error.Last_Message)
+        Assert.Equal(500.0, Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301 And Code_H = '7202'")))
+        Assert.Equal(200.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301 And Code_H = '7203'")))
+        Assert.Null(F("Select Code_H From HS_SSanad Where Code_S = 7301 And Code_H = '7201' And Sharh <> 'سند سود و زيان'"))
+        Assert.Equal(Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301")), Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301")))
+        Q("Delete From HS_Sanad Where Code_S = 7301")
+    End Sub
 #End Region
 End Class
