@@ -438,5 +438,57 @@ Public Class AccountingJobsTests
         Assert.Equal(Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301")), Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301")))
         Q("Delete From HS_Sanad Where Code_S = 7301")
     End Sub
+    ' Period 7301 of company 1 (dates of 1482) receives the opening voucher.
+    Private Shared Sub Period_7301(ByVal Make As Boolean)
+        ESH_SData.Sql_Command(Nothing, "Delete From E_Dore Where Code_Dore = 7301")
+        ESH_SData.Sql_Command(Nothing, "Drop Schema If Exists EHS_Maly_1_7301 Cascade")
+        If Not Make Then Exit Sub
+        Dim P As New Frm_ST_Dore
+        P.Show()
+        P.TextBox1.Text = 7301 : P.TextBox2.Text = "دوره 7301" : P.Z_SH_Company.z_ID = 1
+        P.Z_Date1.Text = "1482/01/01" : P.Z_Date2.Text = "1482/12/29"
+        P.CmdSave_Click(Nothing, Nothing)
+        P.Close()
+        Dim Keep As ESH.Data.Databank = E_Data
+        Try
+            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 7301, True))
+            ' The levels and groups of the chart, as a person defines them in the new period.
+            Q("Insert Into H_Sotoh Select * From EHS_Maly_1_1.dbo.H_Sotoh Where Code_Sath Not In (Select Code_Sath From H_Sotoh)")
+            Q("Insert Into H_Groh Select * From EHS_Maly_1_1.dbo.H_Groh Where Code_Groh Not In (Select Code_Groh From H_Groh)")
+        Finally
+            E_Data = Keep
+            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 1, True))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Closing_Voucher_Carries_The_Balances_Into_The_Next_Period()
+        Open73(True)
+        Period_7301(True)
+        Try
+            Dim D As New Frm_HS_Dore
+            D.Show()
+            D.CMB_Dore.SelectedIndex = D.CMB_Dore.FindString("دوره 7301")
+            Dim R As DataGridViewRow = D.DGW.Rows.Cast(Of DataGridViewRow).First(Function(X) Trim(X.Cells(1).Value & "") = "7201")
+            Assert.Equal(300.0, Val(R.Cells(5).Value)) ' 500 - 200, a balance-sheet account
+            Assert.False(D.DGW.Rows.Cast(Of DataGridViewRow).Any(Function(X) Trim(X.Cells(1).Value & "") = "7202")) ' income
+            ' The new period lacks the account: saving waits until the differing accounts are copied there.
+            Assert.Equal("", Trim(R.Cells(9).Value & ""))
+            Assert.False(D.CmdSave.Visible)
+            E_Error.Answer = MsgBoxResult.Yes
+            D.cmd_Hesab.PerformClick()
+            E_Error.Answer = MsgBoxResult.Ok
+            Assert.True(D.CmdSave.Visible, E_Error.Last_Message)
+            D.txtCode1.Text = "7301" : D.txtCode2.Text = "7301"
+            D.CmdSave.PerformClick()
+            D.Close()
+            Assert.True("سند اختتاميه با موفقيت صادر شد" = E_Error.Last_Message, E_Error.Last_Message)
+            Assert.Equal(300.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301 And Code_H = '7201'")))
+            Assert.Equal(300.0, Val(F("Select Sum(Bed) From EHS_Maly_1_7301.dbo.HS_SSanad Where Code_S = 7301 And Code_H = '7201'")))
+        Finally
+            Q("Delete From HS_Sanad Where Code_S = 7301")
+            Period_7301(False)
+        End Try
+    End Sub
 #End Region
 End Class

@@ -687,7 +687,8 @@ Namespace ESH.Data
             Dim sb As New StringBuilder
             sb.Append(If(isAlter, "CREATE OR REPLACE ", "CREATE ") & If(isFunc, "FUNCTION ", "PROCEDURE ") & name & "(" & String.Join(", ", ps) & ")")
             If isFunc Then sb.Append(" RETURNS " & ret)
-            sb.Append(" LANGUAGE plpgsql AS $body$").Append(vbLf).Append("#variable_conflict use_column").Append(vbLf)
+            ' the routine reads its own database's tables also when called from another (Other_DB.dbo.F)
+            sb.Append(" LANGUAGE plpgsql SET search_path FROM CURRENT AS $body$").Append(vbLf).Append("#variable_conflict use_column").Append(vbLf)
             If decl.Count > 0 Then sb.Append("DECLARE ").Append(String.Join(vbLf, decl)).Append(vbLf)
             sb.Append("BEGIN").Append(vbLf).Append(code).Append("END $body$")
             If isAlter Then
