@@ -490,5 +490,23 @@ Public Class AccountingJobsTests
             Period_7301(False)
         End Try
     End Sub
+    <Fact>
+    Public Sub Balance_Tree_Shows_Each_Accounts_Balance()
+        Open73(True)
+        Dim T As New Frm_HS_G_Tree(Mdls_Sanad.Zen_Noe_Tree.xHesab)
+        T.Show()
+        Dim Text As Func(Of String, String) = Function(Tag) Tree_Nodes(T.TRV.Nodes).First(Function(N) N.Tag & "" = Tag).Text
+        Assert.EndsWith("300 بد", Text("7201")) ' 500 - 200
+        Assert.EndsWith("500 بس", Text("7202"))
+        Assert.EndsWith("200 بد", Text("7203"))
+        T.Close()
+    End Sub
+    Private Shared Function Tree_Nodes(ByVal Nodes As TreeNodeCollection) As List(Of TreeNode)
+        Dim L As New List(Of TreeNode)
+        For Each N As TreeNode In Nodes
+            L.Add(N) : L.AddRange(Tree_Nodes(N.Nodes))
+        Next
+        Return L
+    End Function
 #End Region
 End Class
