@@ -18,8 +18,9 @@ Public Class AccountingJobsTests
     Private Shared Sub Open(Optional ByVal With_Vouchers As Boolean = True)
         Behind_Lock.Open()
         Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
-        Q("Delete From HS_SSanad Where Code_S Between 7201 And 7299")
-        Q("Delete From HS_Sanad Where Code_S Between 7201 And 7299")
+        Q("Delete From HS_SSanad Where Code_S Between 7201 And 7399") ' 73xx: the other jobs' vouchers on these accounts
+        Q("Delete From HS_Sanad Where Code_S Between 7201 And 7399")
+        Q("Delete From H_Sarfasl_H Where Code_H Like '72%'")
         Q("Delete From H_Hesab Where Code_H Like '72%'")
         Q("Delete From H_Groh Where Code_Groh Between 7201 And 7299")
         Q("Delete From H_Sotoh Where Code_Sath = 72")
@@ -228,5 +229,284 @@ Public Class AccountingJobsTests
         Assert.Equal(700.0, Val(T.Rows(T.Rows.Count - 1)("Bed")))
         Assert.Equal(700.0, Val(T.Rows(T.Rows.Count - 1)("Bes")))
     End Sub
+#End Region
+#Region "Headings, projects and the other jobs (codes 73xx)"
+    ' The 72xx chart without vouchers, and none of the 73xx records.
+    Private Shared Sub Open73(Optional ByVal With_Vouchers As Boolean = False)
+        Open(With_Vouchers)
+        Q("Delete From H_Sarfasl_H Where Code_SF Between 7301 And 7399")
+        Q("Delete From H_Sarfasl Where Code_SF Between 7301 And 7399")
+        Q("Delete From H_Project Where Code_Pr Between 7301 And 7399")
+        Q("Delete From H_Hazineh Where Code_Hz Between 7301 And 7399")
+    End Sub
+
+    <Fact>
+    Public Sub Heading_Saves_Edits_Links_To_An_Account_And_Lists()
+        Open73()
+        Dim N As New Frm_H_Sarfasl_New
+        N.Show()
+        N.TextBox1.Text = "7301" : N.TextBox2.Text = ""
+        N.CmdSave.PerformClick()
+        Assert.Equal("لطفا " & Trim(N.Label2.Text) & " را وارد كنيد", E_Error.Last_Message)
+        N.TextBox2.Text = "سرفصل 7301"
+        N.CmdSave.PerformClick()
+        N.Close()
+        Assert.Equal("سرفصل 7301", F("Select Name_SF From H_Sarfasl Where Code_SF = 7301"))
+        Dim E As New Frm_H_Sarfasl_New With {.TableCode = 7301}
+        E.Show()
+        Assert.Equal("سرفصل 7301", E.TextBox2.Text)
+        E.TextBox2.Text = "سرفصل 7301 ب"
+        E.CmdSave.PerformClick()
+        E.Close()
+        Assert.Equal("سرفصل 7301 ب", F("Select Name_SF From H_Sarfasl Where Code_SF = 7301"))
+        Dim L As New Frm_H_Sarfasl_H_New With {.TableCode = 7301}
+        L.Show()
+        L.Z_Hesab1.z_ID = "7201"
+        L.CmdSave.PerformClick()
+        L.Close()
+        Assert.Equal("7201_7301", Trim(F("Select HL From H_Sarfasl_H Where Code_SF = 7301")))
+        Dim H As New Frm_H_Sarfasl_H With {.TableCode = 7301, .TableName = "سرفصل 7301 ب"}
+        H.Show(Load_Form)
+        Assert.Equal(1, H.DGW.Rows.Count)
+        Assert.Equal("7201", Trim(H.DGW.Rows(0).Cells(1).Value))
+        H.Close()
+        Dim Lst As New Frm_H_Sarfasl With {.TableCode = "7201", .Is_Not_Hesab = False}
+        Lst.Show()
+        Assert.Equal(1, Lst.DGW.Rows.Count)
+        Assert.Equal(7301, CInt(Lst.DGW.Rows(0).Cells(0).Value))
+        Lst.Close()
+        ' The link is removed through its list, after the program's question.
+        Dim D As New Frm_H_Sarfasl_H With {.TableCode = 7301, .TableName = "سرفصل 7301 ب"}
+        D.Show(Load_Form)
+        E_Error.Answer = MsgBoxResult.Yes
+        D.cmdDelete.PerformClick()
+        E_Error.Answer = MsgBoxResult.Ok
+        Assert.Equal(0, D.DGW.Rows.Count)
+        D.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Project_And_Cost_Centre_Save_Edit_And_Delete_Through_The_Pick_List()
+        Open73()
+        For Each T As String() In {New String() {"H_Project", "Code_Pr", "Name_Pr"}, New String() {"H_Hazineh", "Code_Hz", "Name_Hz"}}
+            Dim N As New Frm_New_Select With {.Name_Fild = T(0), .Name_ID = T(1), .Name_Name = T(2)}
+            N.Show()
+            N.TextBox1.Text = "7301" : N.TextBox2.Text = ""
+            N.CmdSave.PerformClick()
+            Assert.Equal("لطفا " & Trim(N.Label2.Text) & " را وارد كنيد", E_Error.Last_Message)
+            N.TextBox2.Text = "مورد 7301"
+            N.CmdSave.PerformClick()
+            N.Close()
+            Dim E As New Frm_New_Select With {.Name_Fild = T(0), .Name_ID = T(1), .Name_Name = T(2), .Code_Data = 7301}
+            E.Show()
+            E.TextBox2.Text = "مورد 7301 ب"
+            E.CmdSave.PerformClick()
+            E.Close()
+            Assert.Equal("مورد 7301 ب", F("Select " & T(2) & " From " & T(0) & " Where " & T(1) & " = 7301"))
+            Dim S As New Frm_Select With {.Name_Fild = T(0), .Name_ID = T(1), .Name_Name = T(2), .SQL_Select = T(1) & " as [كد]," & T(2) & " as [نام]"}
+            S.Show()
+            S.TextBox1.Text = "7301 ب"
+            Assert.Equal(1, S.DGW.Rows.Count)
+            S.DGW.CurrentCell = S.DGW.Rows(0).Cells(1)
+            E_Error.Answer = MsgBoxResult.Yes
+            S.cmdDelete.PerformClick()
+            E_Error.Answer = MsgBoxResult.Ok
+            Assert.Equal(0, S.DGW.Rows.Count)
+            S.Close()
+            Assert.Null(F("Select " & T(1) & " From " & T(0) & " Where " & T(1) & " = 7301"))
+        Next
+    End Sub
+    <Fact>
+    Public Sub Settings_Save_And_Load_Again()
+        Open73()
+        Dim S As New Frm_HS_Setting
+        S.Show()
+        Dim Old As Object() = {S.Checkbox2.Checked, S.txt_Eft.Value, S.NotTaraz.BackColor}
+        S.Checkbox2.Checked = Not Old(0) : S.txt_Eft.Value = "7301" : S.NotTaraz.BackColor = Color.FromArgb(1, 2, 3)
+        S.CmdSave.PerformClick()
+        S.Close()
+        Dim R As New Frm_HS_Setting
+        R.Show()
+        Assert.Equal(Not Old(0), R.Checkbox2.Checked)
+        Assert.Equal("7301", Trim(R.txt_Eft.Value))
+        Assert.Equal(ColorTranslator.ToWin32(Color.FromArgb(1, 2, 3)), CInt(F("Select NotTaraz From HS_Setting")))
+        R.Checkbox2.Checked = Old(0) : R.txt_Eft.Value = Old(1) : R.NotTaraz.BackColor = Old(2)
+        R.CmdSave.PerformClick()
+        R.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Access_Level_Raises_The_Vouchers_Level()
+        Open73(True)
+        Dim D As New Frm_HS_Daem(Frm_HS_Daem.Noe_PDS.Level)
+        D.Show()
+        D.txtSanad1.Text = "7202" : D.txtSanad2.Text = "7201"
+        D.CmdSave.PerformClick()
+        Assert.Equal("لطفا تا سند را وارد كنيد", E_Error.Last_Message)
+        D.txtSanad1.Text = "7201" : D.txtSanad2.Text = "7202"
+        D.CMB_Level.SelectedIndex = 1
+        D.CmdSave.PerformClick()
+        D.Close()
+        Assert.Equal("عمليات با موفقيت انجام شد", E_Error.Last_Message)
+        Dim L As Integer = ESH_User.z_User.Level_User + 1
+        Assert.Equal(L, CInt(F("Select Min(Level_U) From HS_Sanad Where Code_S In (7201,7202)")))
+        Assert.Equal(L, CInt(F("Select Max(Level_U) From HS_Sanad Where Code_S In (7201,7202)")))
+    End Sub
+
+    <Fact>
+    Public Sub Voucher_Search_Finds_The_Lines_Of_An_Account()
+        Open73(True)
+        Dim S As New Frm_Find_Sanad
+        S.Show()
+        S.ComboBox1.SelectedIndex = 2 : S.txtCode.Text = "7201" ' account code
+        S.cmdFind.PerformClick()
+        Assert.Equal(2, S.MSH.RowCount)
+        Dim Bed As Double = 0, Bes As Double = 0
+        For I As Integer = 0 To 1
+            Bed += Val(S.MSH.Rows(I).Cells(7).Value) : Bes += Val(S.MSH.Rows(I).Cells(8).Value)
+        Next
+        Assert.Equal(500.0, Bed)
+        Assert.Equal(200.0, Bes)
+        S.ComboBox1.SelectedIndex = 0 : S.txtCode.Text = "7202" ' voucher number
+        S.cmdFind.PerformClick()
+        Assert.Equal(2, S.MSH.RowCount)
+        S.ComboBox1.SelectedIndex = 6 : S.txtCode.Text = "نيست 7301" ' description: none
+        S.cmdFind.PerformClick()
+        Assert.Equal(0, S.MSH.RowCount)
+        S.Close()
+    End Sub
+    <Fact>
+    Public Sub Merge_Joins_Two_Vouchers_Into_A_New_One()
+        Open73(True)
+        Voucher(7301, {New Object() {"7201", 50, 0}, New Object() {"7202", 0, 50}}).Close()
+        Dim M As New Frm_HS_Edgham
+        M.Show()
+        For Each C As Long In {7201, 7202, 7201}
+            M.Z_SH1.z_ID = C
+            M.CmdSSave.PerformClick()
+        Next
+        Assert.Equal(2, M.DGW.Rows.Count) ' a voucher listed twice is not added again
+        Assert.Equal(700.0, M.TxtBed.z_Price)
+        Assert.Equal(700.0, M.TxtBes.z_Price)
+        M.txtSharh.Text = "ادغام" : M.Z_Date1.Text = Dore_S_Date : M.ComboBox1.SelectedIndex = 2
+        M.txtCode.Text = "7301" ' an existing voucher that is not in the list
+        M.CmdSave.PerformClick()
+        Assert.Equal("شماره سند انتخاب شده در ليست ادغام نمي باشد", E_Error.Last_Message)
+        M.txtCode.Text = "7302"
+        M.CmdSave.PerformClick()
+        M.Close()
+        Assert.Equal("ادغام اسناد با موفقيت انجام شد", E_Error.Last_Message)
+        Assert.Null(F("Select Code_S From HS_Sanad Where Code_S In (7201,7202)"))
+        Assert.Equal(4, CInt(F("Select Count(*) From HS_SSanad Where Code_S = 7302")))
+        Assert.Equal(700.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7302")))
+    End Sub
+    <Fact>
+    Public Sub Closing_An_Account_Writes_A_Temporary_Voucher_Of_Its_Balance()
+        Open73(True)
+        Dim C As New Frm_HS_Close
+        C.Show()
+        C.Z_Hesab1.z_ID = "7203" : C.Z_Hesab2.z_ID = "7202" : C.txtSharh.Text = "بستن 7203"
+        C.txtCode.Text = "7201" ' taken
+        C.CmdSave.PerformClick()
+        Assert.Equal("اين شماره سند موجود مي باشد، لطفا شماره سند ديگر وارد كنيد", E_Error.Last_Message)
+        C.txtCode.Text = "7301"
+        C.CmdSave.PerformClick()
+        C.Close()
+        Assert.Equal("سند با موفقيت صادر شد", E_Error.Last_Message)
+        Assert.Equal(2, CInt(F("Select BGM From HS_Sanad Where Code_S = 7301"))) ' temporary
+        Assert.Equal(200.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301 And Code_H = '7203'")))
+        Assert.Equal(200.0, Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301 And Code_H = '7202'")))
+        Assert.Equal(2, CInt(F("Select Count(*) From HS_SSanad Where Code_S = 7301")))
+        Q("Delete From HS_Sanad Where Code_S = 7301")
+    End Sub
+
+    <Fact>
+    Public Sub Profit_And_Loss_Voucher_Closes_Income_And_Expense()
+        Open73(True)
+        Dim S As New Frm_HS_Sod
+        S.Show()
+        S.txtCode.Text = "7301"
+        S.CmdSave.PerformClick()
+        Assert.Equal("لطفا " & Trim(S.Z_Hesab2.z_Caption) & " را وارد كنيد", E_Error.Last_Message)
+        S.Z_Hesab2.z_ID = "7201"
+        S.CmdSave.PerformClick()
+        S.Close()
+        Assert.Equal("سند سود و زيان با موفقيت صادر شد", E_Error.Last_Message)
+        Assert.Equal(500.0, Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301 And Code_H = '7202'")))
+        Assert.Equal(200.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301 And Code_H = '7203'")))
+        Assert.Null(F("Select Code_H From HS_SSanad Where Code_S = 7301 And Code_H = '7201' And Sharh <> 'سند سود و زيان'"))
+        Assert.Equal(Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301")), Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301")))
+        Q("Delete From HS_Sanad Where Code_S = 7301")
+    End Sub
+    ' Period 7301 of company 1 (dates of 1482) receives the opening voucher.
+    Private Shared Sub Period_7301(ByVal Make As Boolean)
+        ESH_SData.Sql_Command(Nothing, "Delete From E_Dore Where Code_Dore = 7301")
+        ESH_SData.Sql_Command(Nothing, "Drop Schema If Exists EHS_Maly_1_7301 Cascade")
+        If Not Make Then Exit Sub
+        Dim P As New Frm_ST_Dore
+        P.Show()
+        P.TextBox1.Text = 7301 : P.TextBox2.Text = "دوره 7301" : P.Z_SH_Company.z_ID = 1
+        P.Z_Date1.Text = "1482/01/01" : P.Z_Date2.Text = "1482/12/29"
+        P.CmdSave_Click(Nothing, Nothing)
+        P.Close()
+        Dim Keep As ESH.Data.Databank = E_Data
+        Try
+            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 7301, True))
+            ' The levels and groups of the chart, as a person defines them in the new period.
+            Q("Insert Into H_Sotoh Select * From EHS_Maly_1_1.dbo.H_Sotoh Where Code_Sath Not In (Select Code_Sath From H_Sotoh)")
+            Q("Insert Into H_Groh Select * From EHS_Maly_1_1.dbo.H_Groh Where Code_Groh Not In (Select Code_Groh From H_Groh)")
+        Finally
+            E_Data = Keep
+            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 1, True))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Closing_Voucher_Carries_The_Balances_Into_The_Next_Period()
+        Open73(True)
+        Period_7301(True)
+        Try
+            Dim D As New Frm_HS_Dore
+            D.Show()
+            D.CMB_Dore.SelectedIndex = D.CMB_Dore.FindString("دوره 7301")
+            Dim R As DataGridViewRow = D.DGW.Rows.Cast(Of DataGridViewRow).First(Function(X) Trim(X.Cells(1).Value & "") = "7201")
+            Assert.Equal(300.0, Val(R.Cells(5).Value)) ' 500 - 200, a balance-sheet account
+            Assert.False(D.DGW.Rows.Cast(Of DataGridViewRow).Any(Function(X) Trim(X.Cells(1).Value & "") = "7202")) ' income
+            ' The new period lacks the account: saving waits until the differing accounts are copied there.
+            Assert.Equal("", Trim(R.Cells(9).Value & ""))
+            Assert.False(D.CmdSave.Visible)
+            E_Error.Answer = MsgBoxResult.Yes
+            D.cmd_Hesab.PerformClick()
+            E_Error.Answer = MsgBoxResult.Ok
+            Assert.True(D.CmdSave.Visible, E_Error.Last_Message)
+            D.txtCode1.Text = "7301" : D.txtCode2.Text = "7301"
+            D.CmdSave.PerformClick()
+            D.Close()
+            Assert.True("سند اختتاميه با موفقيت صادر شد" = E_Error.Last_Message, E_Error.Last_Message)
+            Assert.Equal(300.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301 And Code_H = '7201'")))
+            Assert.Equal(300.0, Val(F("Select Sum(Bed) From EHS_Maly_1_7301.dbo.HS_SSanad Where Code_S = 7301 And Code_H = '7201'")))
+        Finally
+            Q("Delete From HS_Sanad Where Code_S = 7301")
+            Period_7301(False)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub Balance_Tree_Shows_Each_Accounts_Balance()
+        Open73(True)
+        Dim T As New Frm_HS_G_Tree(Mdls_Sanad.Zen_Noe_Tree.xHesab)
+        T.Show()
+        Dim Text As Func(Of String, String) = Function(Tag) Tree_Nodes(T.TRV.Nodes).First(Function(N) N.Tag & "" = Tag).Text
+        Assert.EndsWith("300 بد", Text("7201")) ' 500 - 200
+        Assert.EndsWith("500 بس", Text("7202"))
+        Assert.EndsWith("200 بد", Text("7203"))
+        T.Close()
+    End Sub
+    Private Shared Function Tree_Nodes(ByVal Nodes As TreeNodeCollection) As List(Of TreeNode)
+        Dim L As New List(Of TreeNode)
+        For Each N As TreeNode In Nodes
+            L.Add(N) : L.AddRange(Tree_Nodes(N.Nodes))
+        Next
+        Return L
+    End Function
 #End Region
 End Class
