@@ -48,6 +48,8 @@ Public Class InventoryJobsTests
         Exec("Delete From A_T_Hesab Where Code_AT = @p0", 54)
         Exec("Insert Into A_T_Hesab(Code_AT,Name_AT,Noe_AT,Code_H_MJ,Code_H_F,BGN) Values(@p0,@p1,0,@p2,@p2,1)", 54, "كالا 54", "5401")
         Exec("Delete From A_T_Groh Where Code_A_Groh = @p0", 54)
+        ' The root of the groups, as the goods form makes it before the first group.
+        If E_Data.Find_Data(Nothing, "Select Count(*) From A_T_Groh Where Code_A_Groh = 0") = 0 Then Exec("Insert Into A_T_Groh(Code_A_Groh,Name_A_Groh,Code_A_GH,NG) Values(0,@p0,0,'0-0')", "گروهها")
         Exec("Insert Into A_T_Groh(Code_A_Groh,Name_A_Groh,Code_A_GH,NG) Values(@p0,@p1,0,@p2)", 54, "گروه 54", "0-54")
     End Sub
 

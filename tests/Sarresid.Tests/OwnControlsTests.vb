@@ -49,12 +49,17 @@ Public Class OwnControlsTests
         Assert.Equal("1403/07", D.Date_Format("1403/7"))
 
         ' Within the open period the date is taken and written in full.
-        Sarresid.Mdls_Sarresid.Dore_S_Date = "1403/01/01"
-        Sarresid.Mdls_Sarresid.Dore_E_Date = "1403/12/30"
-        D.Z_IS_No_Roz = False
-        D.z_IS_No_Sale = False
-        D.Text = "1403/7/30"
-        Assert.True(D.Check_Date())
-        Assert.Equal("1403/07/30", D.Value)
+        Dim S_Date As String = Dore_S_Date, E_Date As String = Dore_E_Date
+        Try
+            Sarresid.Mdls_Sarresid.Dore_S_Date = "1403/01/01"
+            Sarresid.Mdls_Sarresid.Dore_E_Date = "1403/12/30"
+            D.Z_IS_No_Roz = False
+            D.z_IS_No_Sale = False
+            D.Text = "1403/7/30"
+            Assert.True(D.Check_Date())
+            Assert.Equal("1403/07/30", D.Value)
+        Finally
+            Sarresid.Mdls_Sarresid.Dore_S_Date = S_Date : Sarresid.Mdls_Sarresid.Dore_E_Date = E_Date
+        End Try
     End Sub
 End Class

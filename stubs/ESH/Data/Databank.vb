@@ -322,8 +322,17 @@ Namespace ESH.Data
         End Function
 
         ' Drops the temporary views (TMP_...) left in the database.
+        ' The stand-in's own PostgreSQL, so it goes to the server untranslated.
         Public Function Delete_TMP_View() As Boolean
-            Return Sql_Command(Nothing, "DO $$ DECLARE r record; BEGIN FOR r IN SELECT viewname FROM pg_views WHERE schemaname = current_schema() AND viewname LIKE 'tmp\_%' LOOP EXECUTE 'DROP VIEW IF EXISTS ' || quote_ident(r.viewname) || ' CASCADE'; END LOOP; END $$", True)
+            Try
+                Using Cmd As New NpgsqlCommand("DO $$ DECLARE r record; BEGIN FOR r IN SELECT viewname FROM pg_views WHERE schemaname = current_schema() AND viewname LIKE 'tmp\_%' LOOP EXECUTE 'DROP VIEW IF EXISTS ' || quote_ident(r.viewname) || ' CASCADE'; END LOOP; END $$", CType(Con, NpgsqlConnection))
+                    Cmd.ExecuteNonQuery()
+                End Using
+                Return True
+            Catch ex As Exception
+                Show_Error(Nothing, ex, "Delete_TMP_View", True, "", Nothing)
+                Return False
+            End Try
         End Function
 
         '------------------------------------------------------------------ transactions (by name; an inner one nests in the open one)
