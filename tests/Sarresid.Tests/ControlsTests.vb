@@ -73,6 +73,8 @@ Public Class ControlsTests
         Assert.True(P.Check_Validate(Nothing))
         Assert.False(P.Check_Validate(Nothing, True))
         Assert.Equal({"txtCode:txtCode", "txtCode:کد", "txtSharh:txtSharh", "txt_Price_1:txt_Price_1"}, E.Told.ToArray)
+        ' The controls go back to the program's own objects, as the open period set them.
+        S = New Set_New(Sarresid.MdlsPoblic.E_Data, Sarresid.MdlsPoblic.ESH_Public, Sarresid.MdlsPoblic.E_Error, Sarresid.MdlsPoblic.ESH_User)
     End Sub
 
     <Fact> Public Sub Z_Price_takes_digits_and_shows_separators()
