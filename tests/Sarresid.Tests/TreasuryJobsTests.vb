@@ -57,6 +57,8 @@ Public Class TreasuryJobsTests
         Dim T As New Timer With {.Interval = 50}
         AddHandler T.Tick, Sub()
                                For Each X As Form In Application.OpenForms
+                                   ' A dialog still open after its answer is closed, so a refused answer fails the test rather than waiting.
+                                   If Done.Contains(X) AndAlso X.Visible Then X.Close() : Exit For
                                    If TypeOf X Is D AndAlso X.Visible AndAlso Not Done.Contains(X) Then Done.Add(X) : Answer(X) : Exit For
                                Next
                            End Sub
