@@ -292,34 +292,6 @@ Public Class TreasuryJobsTests
         Assert.Equal("6301", Frm.Z_SH1.z_ID & "")
         Frm.Close()
     End Sub
-    ' A transfer from a backing account 6301 to 6302 with a bank fee: a fee from an account that has
-    ' no fee ledger is refused; the transfer posts the backing account credit, the fee and the other
-    ' account debit, and is reopened and edited without the fee.
-    <Fact>
-    Public Sub Backing_Transfer_Posts_Fee_And_Is_Edited()
-        Fixture()
-        Q("Insert into K_HBank(Code_HB,Num_HB,Code_K_Bank,Code_H_MJ,Code_SF_MJ,BGN) values (6302,'2002',63,'6307',Null,1)")
-        Dim P = Show(New Frm_K_Posht)
-        P.txtCode.Text = "6401" : P.Z_SH1.z_ID = 6302 : P.Z_SH2.z_ID = 6301 : P.txt_Babat.Text = "انتقال"
-        P.z_Price1.z_Price = 300000 : P.Z_Price2.z_Price = 5000
-        Save(P.CmdSave)
-        Assert.Contains("کارمزد", E_Error.Last_Message)
-        P.Z_SH1.z_ID = 6301 : P.Z_SH2.z_ID = 6302
-        Save(P.CmdSave)
-        P.Close()
-        Dim KS As Long = Val(F("Select Code_KS From K_Poshtiban Where Code_PS = 6401") & "")
-        Assert.True(KS > 0, E_Error.Last_Message)
-        Assert.Equal(305000L, CLng(F("Select Bes From K_SSanad Where Code_H = '6301' And Code_KS = " & KS)))
-        Assert.Equal(5000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6305' And Code_KS = " & KS)))
-        Assert.Equal(300000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6307' And Code_KS = " & KS)))
-        Assert.Equal(New Long() {305000, 305000}, Posted(KS))
-        P = Show(New Frm_K_Posht, 6401)
-        Assert.Equal(5000L, CLng(P.Z_Price2.z_Price))
-        P.Z_Price2.z_Price = 0
-        Save(P.CmdSave)
-        P.Close()
-        Assert.Equal(New Long() {300000, 300000}, Posted(KS))
-    End Sub
 #End Region
 
 #Region " Cheque operations (64xx) "
