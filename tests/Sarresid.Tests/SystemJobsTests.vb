@@ -412,4 +412,104 @@ Public Class SystemJobsTests
     End Sub
 #End Region
 
+#Region "Excel import, update, server, about, command-line restore"
+    ' Runs Act on each form the click shows (a modal one too) and closes it, then returns.
+    Private Shared Sub Click_With(ByVal Item As ToolStripMenuItem, ByVal Act As Action(Of Form))
+        Dim T As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler T.Tick, Sub()
+                               T.Stop()
+                               For Each F As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If F Is Sarresid.My.MyProject.Forms.MdiMainForm OrElse F Is Load_Form Then Continue For
+                                   Try
+                                       Act(F)
+                                   Finally
+                                       F.Close()
+                                   End Try
+                               Next
+                               T.Start()
+                           End Sub
+        T.Start()
+        Item.PerformClick()
+        T.Stop()
+    End Sub
+
+    ' An import defined in S_Import_Excell reads a sheet of two rows into the branches; the same
+    ' sheet again is refused by the import's check, with the program's message.
+    <Fact>
+    Public Sub Excel_Import_Stores_The_Sheet_Rows_And_Its_Check_Refuses_Repeats()
+        Behind_Lock.Open()
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        E_Data.Sql_Command(Nothing, "Delete From S_Shobe Where Code_Shobe In (8110,8111)")
+        E_Data.Sql_Command(Nothing, "Delete From S_Import_Excell Where Code_Import = 8110")
+        Dim P As New ESH.Data.Databank.ESH_ParametrCollection
+        P.Add("@Import", SqlDbType.VarChar, "Insert Into S_Shobe (Code_Shobe,Name_Shobe,BGN) Select Cast(Code As int),Name,1 From #Import_Excell")
+        P.Add("@Check", SqlDbType.VarChar, "Select Code From #Import_Excell Where Cast(Code As int) In (Select Code_Shobe From S_Shobe)")
+        Assert.True(E_Data.ExecuteNonquery(Nothing, "Insert Into S_Import_Excell Values (8110,'شعب 8110',@Import,@Check,'',1)", CommandType.Text, P.Params))
+        Dim Sheet As String = IO.Path.Combine(IO.Path.GetTempPath, "sys_import.csv")
+        IO.File.WriteAllText(Sheet, "Code,Name" & vbLf & "8110,شعبه وارده" & vbLf & "8111,""شعبه, دوم""" & vbLf, System.Text.Encoding.UTF8)
+        Dim Said As New List(Of String)
+        Click_With(Sarresid.My.MyProject.Forms.MdiMainForm.Mt_S_Excel,
+                   Sub(F)
+                       Dim X As frm_Import_Excell = F
+                       ' What the file button sets after its dialog.
+                       GetType(frm_Import_Excell).GetField("DT", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(X, frm_Import_Excell.Read_Sheet(Sheet))
+                       X.CMB_Import.SelectedIndex = X.CMB_Import.FindStringExact("شعب 8110")
+                       For I As Integer = 1 To 2
+                           X.CmdSave.PerformClick()
+                           Said.Add(E_Error.Last_Message)
+                       Next
+                   End Sub)
+        Assert.Equal({"تعداد 2 رديف وارد شد", "رديفهاي نمايش داده شده قابل ورود نيستند"}, Said)
+        Assert.Equal("شعبه, دوم", E_Data.Find_Data(Nothing, "Select Name_Shobe From S_Shobe Where Code_Shobe = 8111"))
+        Assert.Equal(2, Count(E_Data, "Select Count(*) From S_Shobe Where Code_Shobe In (8110,8111)"))
+        E_Data.Sql_Command(Nothing, "Delete From S_Shobe Where Code_Shobe In (8110,8111)")
+        E_Data.Sql_Command(Nothing, "Delete From S_Import_Excell Where Code_Import = 8110")
+    End Sub
+
+    ' Update: with no update server the program goes on at its version (no Ignore, so no End).
+    ' Settings from the server (a hidden item): none come, and the program says so. About: the
+    ' program's name and version in a box titled as the item.
+    <Fact>
+    Public Sub Update_Server_Settings_And_About_From_The_Menu()
+        Behind_Lock.Open()
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        Dim Mdi = Sarresid.My.MyProject.Forms.MdiMainForm
+        Dim Shown As New List(Of String)
+        Click_With(Mdi.Mt_ST_Update, Sub(F) Shown.Add(F.Name))
+        Assert.Equal({"frm_Update"}, Shown)
+        E_Error.Last_Message = ""
+        Mdi.Mt_ST_Server.PerformClick()
+        Assert.Equal("هیچ دستوری یافت نشد", E_Error.Last_Message)
+        Shown.Clear()
+        Click_With(Mdi.Mt_ST_About, Sub(F) Shown.Add(F.Text))
+        Assert.Equal({Mdi.Mt_ST_About.Text}, Shown)
+    End Sub
+
+    ' The command line "&U,company,period,user,password&R,file" logs in to the period and restores
+    ' it from the file, as subMain.Main does: a branch deleted after the backup comes back.
+    <Fact>
+    Public Sub Command_Line_Restore_Brings_Back_A_Period_From_Its_Backup()
+        Behind_Lock.Open()
+        Dim File As String = IO.Path.Combine(IO.Path.GetTempPath, "sys_8109.BAK")
+        ESH_SData.Sql_Command(Nothing, "Delete From E_Dore Where Code_Dore = 8109")
+        ESH_SData.Sql_Command(Nothing, "Drop Schema If Exists EHS_Maly_1_8109 Cascade")
+        ESH_SData.Sql_Command(Nothing, "Insert Into E_Dore (Code_Dore,Name_Dore,Code_Comp,Date_S,Date_E) Values (8109,'دوره 8109',1,'1489/01/01','1489/12/29')")
+        Try
+            Assert.True(Mdl_UserCheck(Load_Form, 1, 8109, 1, "123"))
+            Assert.True(E_Data.Sql_Command(Nothing, "Insert Into S_Shobe (Code_Shobe,Name_Shobe,BGN) Values (8109,'شعبه 8109',1)"))
+            Assert.True(ESH_Back.Back_Data(Load_Form, Dore_DbName, File))
+            E_Data.Sql_Command(Nothing, "Delete From S_Shobe Where Code_Shobe = 8109")
+            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 1, True))
+            Dim xCom() As String = Split("&U,1,8109,1,123&R," & File, "&"), xCom_Sub() As String = Split(xCom(1), ",")
+            Assert.True(Mdl_UserCheck(Load_Form, xCom_Sub(1), xCom_Sub(2), xCom_Sub(3), xCom_Sub(4)))
+            Assert.True(ESH_Back.Restore_Database(Load_Form, Dore_DbName, Mid(xCom(2), 3)))
+            Assert.Equal("شعبه 8109", E_Data.Find_Data(Nothing, "Select Name_Shobe From S_Shobe Where Code_Shobe = 8109"))
+        Finally
+            Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123"))
+            ESH_SData.Sql_Command(Nothing, "Delete From E_Dore Where Code_Dore = 8109")
+            ESH_SData.Sql_Command(Nothing, "Drop Schema If Exists EHS_Maly_1_8109 Cascade")
+        End Try
+    End Sub
+#End Region
+
 End Class

@@ -158,6 +158,11 @@ Namespace ESH.Data
                             End If
                         Case "ISNULL"
                             If nx IsNot Nothing AndAlso nx.T = "(" Then t = New Tok(TK.Word, "coalesce")
+                        Case "OBJECT_ID"
+                            ' OBJECT_ID('tempdb..#x') asks for a temp table, which PostgreSQL keeps in pg_temp.
+                            If nx IsNot Nothing AndAlso nx.T = "(" AndAlso i + 2 < src.Count AndAlso src(i + 2).T.StartsWith("'tempdb..#", StringComparison.OrdinalIgnoreCase) Then
+                                L.AddRange({New Tok(TK.Word, "to_regclass"), nx, New Tok(TK.Str, "'pg_temp." & src(i + 2).T.Substring(10))}) : i += 3 : Continue While
+                            End If
                         Case "PRIMARY", "UNIQUE"
                             pkDepth = depth + 1
                         Case "CONSTRAINT"
