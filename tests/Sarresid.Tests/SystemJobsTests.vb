@@ -415,18 +415,19 @@ Public Class SystemJobsTests
 #Region "Excel import, update, server, about, command-line restore"
     ' Runs Act on each form the click shows (a modal one too) and closes it, then returns.
     Private Shared Sub Click_With(ByVal Item As ToolStripMenuItem, ByVal Act As Action(Of Form))
+        Dim Before As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList
         Dim T As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler T.Tick, Sub()
                                T.Stop()
-                               For Each F As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If F Is Sarresid.My.MyProject.Forms.MdiMainForm OrElse F Is Load_Form Then Continue For
+                               Dim Shown As List(Of Form) = Application.OpenForms.Cast(Of Form).Except(Before).ToList
+                               For Each F As Form In Shown
                                    Try
                                        Act(F)
                                    Finally
                                        F.Close()
                                    End Try
                                Next
-                               T.Start()
+                               If Shown.Count = 0 Then T.Start()
                            End Sub
         T.Start()
         Item.PerformClick()
