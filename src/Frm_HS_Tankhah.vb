@@ -45,7 +45,7 @@ Public Class Frm_HS_Tankhah
         If TableCode > 0 Then
             ' Saved lines are copied into the scratch table, so grid edits do not touch
             ' HS_Tankhah_Dtl until save.
-            If Not E_Data.Sql_Command(Me, " Insert Into " & xTmp_ST & " (Code_HS,Date_TND,Sharh_TND,Price_TND) Select Code_HS,Date_TND,Sharh_TND,Price_TND From HS_Tankhah_Dtl Where Code_TN =" & TableCode, True, "", Nothing) Then Exit Sub
+            If Not E_Data.Sql_Command(Me, " Insert Into " & xTmp_ST & " (Code_HS,Date_TND,Sharh_TND,Price_TND) Select Code_H,Date_TND,Sharh_TND,Price_TND From HS_Tankhah_Dtl Where Code_TN =" & TableCode, True, "", Nothing) Then Exit Sub
         End If
         Dim St As String = "Select Code_HS as [حساب], Date_TND as [تاریخ],Sharh_TND as [شرح],Price_TND as [مبلغ]from " & xTmp_ST
         With MSH
@@ -171,7 +171,7 @@ ErrorHandler:
         ' Mid(..., 6) drops the leading "Union" from the first fragment, so "Union  Select 5,..."
         ' becomes "  Select 5,...". UNION drops duplicate rows, so two identical lines are stored
         ' once. With no rows before the last, no SELECT remains and the command returns False.
-        If Not E_Data.Sql_Command(Me, " Insert Into HS_Tankhah_Dtl(Code_TN,Code_HS,Date_TND,Sharh_TND,Price_TND) " & Mid(Stinsert, 6), True, "", Nothing) Then Return False
+        If Not E_Data.Sql_Command(Me, " Insert Into HS_Tankhah_Dtl(Code_TN,Code_H,Date_TND,Sharh_TND,Price_TND) " & Mid(Stinsert, 6), True, "", Nothing) Then Return False
         ' The scratch table is emptied only after every save step has succeeded.
         If Not E_Data.Sql_Command(Me, "Delete From " & xTmp_ST, True, "", Nothing) Then Return False
         Return True

@@ -509,4 +509,32 @@ Public Class AccountingJobsTests
         Return L
     End Function
 #End Region
+#Region "Petty cash, matching, sort and automatic vouchers (codes 72xx)"
+    ' Petty-cash sheet 7201 with two lines on accounts 7201 and 7203.
+    <Fact>
+    Public Sub Petty_Cash_Sheet_Saves_Its_Lines()
+        Open(False)
+        Q("Delete From HS_Tankhah Where Code_TN = 7201")
+        Dim T As New Frm_HS_Tankhah
+        T.Show()
+        T.txtCode.Text = "7201" : T.txtName.Text = "تنخواه 7201"
+        Dim G As Janus.Windows.GridEX.GridEX = T.MSH.Grid
+        For Each L As Object() In {New Object() {"7201", "خريد", 300}, New Object() {"7203", "كرايه", 200}}
+            Dim R As Integer = G.Rows.Count - 1
+            For C As Integer = 0 To 3
+                G.CurrentCell = G.Rows(R).Cells(C)
+                Assert.True(G.BeginEdit(True))
+                G.EditTextBox.Text = {L(0), Dore_S_Date, L(1), L(2)}(C)
+                G.EndEdit()
+            Next
+            Assert.True(G.UpdateData(), E_Error.Last_Message)
+        Next
+        T.CmdSave.PerformClick()
+        Assert.True(T.DialogResult = DialogResult.Yes, E_Error.Last_Message)
+        T.Close()
+        Assert.Equal(500.0, Val(F("Select Sum(Price_TND) From HS_Tankhah_Dtl Where Code_TN = 7201")))
+        Assert.Equal(200.0, Val(F("Select Price_TND From HS_Tankhah_Dtl Where Code_TN = 7201 And Code_H = '7203'")))
+        Q("Delete From HS_Tankhah Where Code_TN = 7201")
+    End Sub
+#End Region
 End Class
