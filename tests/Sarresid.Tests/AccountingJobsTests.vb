@@ -536,5 +536,51 @@ Public Class AccountingJobsTests
         Assert.Equal(200.0, Val(F("Select Price_TND From HS_Tankhah_Dtl Where Code_TN = 7201 And Code_H = '7203'")))
         Q("Delete From HS_Tankhah Where Code_TN = 7201")
     End Sub
+    ' Matching in the ledger of 7203 (vouchers 7202 and 7203: Dr 200, Cr 200). The ledger's window
+    ' opens modal: while it is open a timer opens the matching form on its view as the window's
+    ' button does (Mdl_HS_G_Tatbigh), without a modal wait, then closes both.
+    <Fact>
+    Public Sub Matching_Pairs_Equal_Debit_And_Credit_Lines()
+        Open()
+        Voucher(7203, {New Object() {"7201", 200, 0}, New Object() {"7203", 0, 200}}).Close()
+        Dim Msg As New List(Of String), Found As Integer = -1
+        Dim Fm As New Frm_HS_G_Daftar
+        Fm.Show()
+        Fm.Z_Hesab1.z_ID = "7203"
+        Fm.CHB_Sanad.Checked = True : Fm.txtSanad1.Text = "7202" : Fm.txtSanad2.Text = "7203"
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                Dim P As Frm_HS_Prv = Application.OpenForms.OfType(Of Frm_HS_Prv).FirstOrDefault
+                                If P Is Nothing Then Exit Sub
+                                Tm.Stop()
+                                Dim M As New Frm_HS_Match With {.Name_View_Daftar = P.Name_View_Daftar}
+                                Try
+                                    M.Show(P)
+                                    M.ComboBox2.SelectedIndex = 2 ' not matched
+                                    M.MSH.Rows(0).Cells(0).Value = True
+                                    M.cmdTatbigh.PerformClick()
+                                    Msg.Add(E_Error.Last_Message)
+                                    M.MSH.Rows(0).Cells(0).Value = False
+                                    M.CMD_TFind.PerformClick() ' checks the pair it finds
+                                    Found = M.MSH.Rows.Count(Function(R) R.Cells(0).Value = True)
+                                    E_Error.Answer = MsgBoxResult.Yes
+                                    M.cmdTatbigh.PerformClick()
+                                    Msg.Add(E_Error.Last_Message)
+                                Finally
+                                    E_Error.Answer = MsgBoxResult.Ok
+                                    M.Close()
+                                    P.Close()
+                                End Try
+                            End Sub
+        Tm.Start()
+        Fm.CmdReport.PerformClick()
+        Tm.Stop()
+        Fm.Close()
+        Assert.Equal({"اقلام انتخابي شما تراز نمي باشد", "تطبيق با موفقيت انجام شد"}, Msg.ToArray)
+        Assert.Equal(2, Found)
+        Dim Id As Long = Val(F("Select Max(ID_Mach) From HS_SSanad Where Code_H = '7203'") & "")
+        Assert.True(Id > 0)
+        Assert.Equal(Id, Val(F("Select Min(ID_Mach) From HS_SSanad Where Code_H = '7203'") & ""))
+    End Sub
 #End Region
 End Class

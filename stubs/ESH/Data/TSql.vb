@@ -177,6 +177,14 @@ Namespace ESH.Data
                             If u = "VARBINARY" AndAlso nx IsNot Nothing AndAlso nx.T = "(" Then L.Add(New Tok(TK.Word, "bytea")) : i = SkipParens(src, i + 1) : Continue While
                         Case "NOT"
                             If nx IsNot Nothing AndAlso nx.U = "FOR" Then i += 3 : Continue While
+                        Case "BIT"
+                            ' CAST(x AS bit) is read as a Boolean from T-SQL (a bit column stays smallint).
+                            Dim o As Integer = L.Count - 1, d2 As Integer = 0
+                            While o >= 0 AndAlso Not (L(o).T = "(" AndAlso d2 = 0)
+                                If L(o).T = ")" Then d2 += 1 Else If L(o).T = "(" Then d2 -= 1
+                                o -= 1
+                            End While
+                            If pv IsNot Nothing AndAlso pv.U = "AS" AndAlso o > 0 AndAlso L(o - 1).U = "CAST" Then L.Add(New Tok(TK.Word, "boolean")) : i += 1 : Continue While
                         Case "NULL"
                             ' A bare NULL in a UNION's select list is an int in T-SQL (PostgreSQL would make it text).
                             If hasUnion AndAlso depth = 0 AndAlso pv IsNot Nothing AndAlso (pv.T = "," OrElse pv.U = "SELECT") AndAlso
