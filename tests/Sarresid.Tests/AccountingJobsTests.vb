@@ -438,8 +438,8 @@ Public Class AccountingJobsTests
         Assert.Equal(Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301")), Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301")))
         Q("Delete From HS_Sanad Where Code_S = 7301")
     End Sub
-    ' Period 7301 of company 1 (dates of 1482) receives the opening voucher.
-    Private Shared Sub Period_7301(ByVal Make As Boolean)
+    ' Period 7301 of company 1 (dates of 1482) receives the opening voucher; In runs while it is open.
+    Private Shared Sub Period_7301(ByVal Make As Boolean, Optional ByVal [In] As Action = Nothing)
         ESH_SData.Sql_Command(Nothing, "Delete From E_Dore Where Code_Dore = 7301")
         ESH_SData.Sql_Command(Nothing, "Drop Schema If Exists EHS_Maly_1_7301 Cascade")
         If Not Make Then Exit Sub
@@ -455,6 +455,7 @@ Public Class AccountingJobsTests
             ' The levels and groups of the chart, as a person defines them in the new period.
             Q("Insert Into H_Sotoh Select * From EHS_Maly_1_1.dbo.H_Sotoh Where Code_Sath Not In (Select Code_Sath From H_Sotoh)")
             Q("Insert Into H_Groh Select * From EHS_Maly_1_1.dbo.H_Groh Where Code_Groh Not In (Select Code_Groh From H_Groh)")
+            If [In] IsNot Nothing Then [In]()
         Finally
             E_Data = Keep
             Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 1, True))
@@ -581,6 +582,29 @@ Public Class AccountingJobsTests
         Dim Id As Long = Val(F("Select Max(ID_Mach) From HS_SSanad Where Code_H = '7203'") & "")
         Assert.True(Id > 0)
         Assert.Equal(Id, Val(F("Select Min(ID_Mach) From HS_SSanad Where Code_H = '7203'") & ""))
+    End Sub
+    ' Sorting renumbers all the vouchers of a period, so it runs in period 7301: voucher 1 (with a
+    ' line) is dated after voucher 2 and they change numbers.
+    <Fact>
+    Public Sub Sort_Renumbers_The_Vouchers_In_Date_Order()
+        Open(False)
+        Try
+            Period_7301(True, Sub()
+                                  Q("Insert Into H_Hesab Select * From EHS_Maly_1_1.dbo.H_Hesab Where Code_H = '7201'")
+                                  Q("Insert Into HS_Sanad(Code_S,Date_S,Sharh_S,Code_User,BGN,BGM,Source,Level_U,ID_SYS) Values(1,'1482/02/01','دوم',1,1,10,90,1,1)")
+                                  Q("Insert Into HS_Sanad(Code_S,Date_S,Sharh_S,Code_User,BGN,BGM,Source,Level_U,ID_SYS) Values(2,'1482/01/15','اول',1,1,10,90,1,1)")
+                                  Q("Insert Into HS_SSanad(Code_S,Code_H,Sharh,Bed,Bes,Source,BGN) Values(1,'7201','دوم',100,0,90,1)")
+                                  E_Error.Answer = MsgBoxResult.Yes
+                                  Assert.True(MDL_HS_Sort(Load_Form), E_Error.Last_Message)
+                                  E_Error.Answer = MsgBoxResult.Ok
+                                  Assert.Equal("اول", F("Select Sharh_S From HS_Sanad Where Code_S = 1"))
+                                  Assert.Equal("دوم", F("Select Sharh_S From HS_Sanad Where Code_S = 2"))
+                                  Assert.Equal(2, CInt(F("Select Code_S From HS_SSanad Where Sharh = 'دوم'")))
+                              End Sub)
+        Finally
+            E_Error.Answer = MsgBoxResult.Ok
+            Period_7301(False)
+        End Try
     End Sub
 #End Region
 End Class

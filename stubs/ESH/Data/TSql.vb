@@ -194,7 +194,7 @@ Namespace ESH.Data
                         L.Add(New Tok(TK.Word, Types(t.T))) : i += 1 : Continue While
                     End If
                 End If
-                If t.K = TK.Str AndAlso pv IsNot Nothing AndAlso pv.U = "AS" AndAlso depth = 0 Then
+                If t.K = TK.Str AndAlso pv IsNot Nothing AndAlso pv.U = "AS" AndAlso (depth = 0 OrElse src(0).U = "WITH") Then
                     t = New Tok(TK.QName, Quote(t.T.Substring(1, t.T.Length - 2)))
                 End If
                 L.Add(t) : i += 1
@@ -706,6 +706,22 @@ Namespace ESH.Data
             Return sb.ToString()
         End Function
 
+        ' WITH n AS (SELECT ... FROM T) UPDATE n SET c = x: PostgreSQL updates no CTE, so T is updated FROM n,
+        ' row for row (ctid). PostgreSQL checks a key at each row, SQL Server at the statement's end: the rows
+        ' are first moved past c's range, in the same order, so that their new numbers meet no old ones.
+        Private Shared Function CteUpdate(ByVal L As List(Of Tok)) As String
+            If L.Count < 8 OrElse L(0).U <> "WITH" OrElse L(2).U <> "AS" OrElse L(3).T <> "(" OrElse L(4).U <> "SELECT" Then Return Nothing
+            Dim e As Integer = SkipParens(L, 3)
+            If e + 6 <> L.Count OrElse L(e).U <> "UPDATE" OrElse L(e + 1).U <> L(1).U OrElse L(e + 2).U <> "SET" OrElse L(e + 4).T <> "=" Then Return Nothing
+            Dim f As Integer = e - 3
+            If L(f).U <> "FROM" Then Return Nothing
+            Dim T As String = L(f + 1).T, C As String = L(e + 3).T, N As String = L(1).T
+            Dim Cte As List(Of Tok) = L.GetRange(0, e)
+            Cte.InsertRange(5, {New Tok(TK.Word, "ctid"), New Tok(TK.Word, "AS"), New Tok(TK.Word, "ctid_"), New Tok(TK.Sym, ",")})
+            Return "UPDATE " & T & " SET " & C & " = " & C & " + (SELECT max(" & C & ") - min(" & C & ") + 1 FROM " & T & ");" & vbLf &
+                Join(Cte) & " UPDATE " & T & " SET " & C & " = " & N & "." & L(e + 5).T & " FROM " & N & " WHERE " & T & ".ctid = " & N & ".ctid_"
+        End Function
+
         '--------------------------------------------------------------------- entry
         ' Translates one T-SQL batch. tableInfo gives the non-identity column list of a table (for positional INSERTs).
         Friend Shared Function Translate(ByVal sql As String, Optional ByVal tableInfo As Func(Of String, String) = Nothing) As String
@@ -718,6 +734,8 @@ Namespace ESH.Data
             If (L(0).U = "CREATE" OrElse L(0).U = "ALTER") AndAlso L.Count > 2 AndAlso L(1).U = "VIEW" Then
                 Return PlainStmt(L, Nothing)
             End If
+            Dim cu As String = CteUpdate(L)
+            If cu IsNot Nothing Then Return cu
             Dim S As List(Of List(Of Tok)) = SplitStatements(L)
             If IsProcedural(S) Then
                 Dim decl As New List(Of String)
