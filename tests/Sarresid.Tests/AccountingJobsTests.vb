@@ -606,5 +606,47 @@ Public Class AccountingJobsTests
             Period_7301(False)
         End Try
     End Sub
+    ' An automatic voucher (as treasury, services and stock make them) of two lines keyed ID_SH 7201.
+    ' Frm_HS_Auto shows itself modal from its constructor and cancels every close until a save
+    ' succeeds: a timer answers it as a person does (a new voucher 7204, then the same voucher again)
+    ' and, should it still refuse, lets it close so that the run never waits.
+    <Fact>
+    Public Sub Automatic_Voucher_Is_Saved_And_Saved_Again_Over_Its_Lines()
+        Open()
+        Q("Delete From HS_Sanad Where Code_S = 7204")
+        Dim Tmp As String = Mdl_TMP_Name("HS_Auto_Test", True)
+        Q("Create Table " & Tmp & " (Code_H varchar(20) Not Null,Code_SF int,Sharh varchar(200),Bed bigint,Bes bigint,Code_Pr int,Code_Hz int,ID_SH int,Code_FA int,Code_KS int,Code_KH int,ID_A_RI int,BGN tinyint,IsBed tinyint)")
+        Q("Insert Into " & Tmp & " (Code_H,Sharh,Bed,Bes,ID_SH,BGN) Values('7203','خودكار',150,0,7201,1)")
+        Q("Insert Into " & Tmp & " (Code_H,Sharh,Bed,Bes,ID_SH,BGN) Values('7201','خودكار',0,150,7201,1)")
+        Dim Refused As New List(Of String), Shown As New List(Of String)
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                Dim A As Frm_HS_Auto = Application.OpenForms.OfType(Of Frm_HS_Auto).FirstOrDefault
+                                If A Is Nothing Then Exit Sub
+                                Tm.Stop()
+                                Shown.Add(A.txtCode.Text)
+                                If Shown.Count = 1 Then A.RadioButton2.Checked = True : A.txtCode.Text = "7204"
+                                A.CmdSave.PerformClick()
+                                If A.DialogResult <> DialogResult.Yes Then
+                                    Refused.Add(E_Error.Last_Message)
+                                    GetType(Frm_HS_Auto).GetField("isClose", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(A, True)
+                                    A.Close()
+                                End If
+                                Tm.Start()
+                            End Sub
+        Tm.Start()
+        Try
+            For I As Integer = 1 To 2
+                Assert.True(MDL_HS_Auto_Sanad(Load_Form, Zen_Noe_Sanad.zHoghogh, Tmp, "ID_SH", 7201, Dore_S_Date, "سند خودكار"))
+            Next
+        Finally
+            Tm.Stop()
+        End Try
+        Assert.True(Refused.Count = 0, String.Join(" | ", Refused))
+        Assert.Equal("7204", Shown(1)) ' the second time it opens on the voucher of ID_SH 7201
+        Assert.Equal(2, CInt(F("Select Count(*) From HS_SSanad Where Code_S = 7204 And ID_SH = 7201 And Source = 50")))
+        Assert.Equal(150.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7204")))
+        Q("Delete From HS_Sanad Where Code_S = 7204")
+    End Sub
 #End Region
 End Class
