@@ -438,8 +438,8 @@ Public Class AccountingJobsTests
         Assert.Equal(Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301")), Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301")))
         Q("Delete From HS_Sanad Where Code_S = 7301")
     End Sub
-    ' Period 7301 of company 1 (dates of 1482) receives the opening voucher.
-    Private Shared Sub Period_7301(ByVal Make As Boolean)
+    ' Period 7301 of company 1 (dates of 1482) receives the opening voucher; In runs while it is open.
+    Private Shared Sub Period_7301(ByVal Make As Boolean, Optional ByVal [In] As Action = Nothing)
         ESH_SData.Sql_Command(Nothing, "Delete From E_Dore Where Code_Dore = 7301")
         ESH_SData.Sql_Command(Nothing, "Drop Schema If Exists EHS_Maly_1_7301 Cascade")
         If Not Make Then Exit Sub
@@ -455,6 +455,7 @@ Public Class AccountingJobsTests
             ' The levels and groups of the chart, as a person defines them in the new period.
             Q("Insert Into H_Sotoh Select * From EHS_Maly_1_1.dbo.H_Sotoh Where Code_Sath Not In (Select Code_Sath From H_Sotoh)")
             Q("Insert Into H_Groh Select * From EHS_Maly_1_1.dbo.H_Groh Where Code_Groh Not In (Select Code_Groh From H_Groh)")
+            If [In] IsNot Nothing Then [In]()
         Finally
             E_Data = Keep
             Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 1, True))
@@ -508,5 +509,144 @@ Public Class AccountingJobsTests
         Next
         Return L
     End Function
+#End Region
+#Region "Petty cash, matching, sort and automatic vouchers (codes 72xx)"
+    ' Petty-cash sheet 7201 with two lines on accounts 7201 and 7203.
+    <Fact>
+    Public Sub Petty_Cash_Sheet_Saves_Its_Lines()
+        Open(False)
+        Q("Delete From HS_Tankhah Where Code_TN = 7201")
+        Dim T As New Frm_HS_Tankhah
+        T.Show()
+        T.txtCode.Text = "7201" : T.txtName.Text = "تنخواه 7201"
+        Dim G As Janus.Windows.GridEX.GridEX = T.MSH.Grid
+        For Each L As Object() In {New Object() {"7201", "خريد", 300}, New Object() {"7203", "كرايه", 200}}
+            Dim R As Integer = G.Rows.Count - 1
+            For C As Integer = 0 To 3
+                G.CurrentCell = G.Rows(R).Cells(C)
+                Assert.True(G.BeginEdit(True))
+                G.EditTextBox.Text = {L(0), Dore_S_Date, L(1), L(2)}(C)
+                G.EndEdit()
+            Next
+            Assert.True(G.UpdateData(), E_Error.Last_Message)
+        Next
+        T.CmdSave.PerformClick()
+        Assert.True(T.DialogResult = DialogResult.Yes, E_Error.Last_Message)
+        T.Close()
+        Assert.Equal(500.0, Val(F("Select Sum(Price_TND) From HS_Tankhah_Dtl Where Code_TN = 7201")))
+        Assert.Equal(200.0, Val(F("Select Price_TND From HS_Tankhah_Dtl Where Code_TN = 7201 And Code_H = '7203'")))
+        Q("Delete From HS_Tankhah Where Code_TN = 7201")
+    End Sub
+    ' Matching in the ledger of 7203 (vouchers 7202 and 7203: Dr 200, Cr 200). The ledger's window
+    ' opens modal: while it is open a timer opens the matching form on its view as the window's
+    ' button does (Mdl_HS_G_Tatbigh), without a modal wait, then closes both.
+    <Fact>
+    Public Sub Matching_Pairs_Equal_Debit_And_Credit_Lines()
+        Open()
+        Voucher(7203, {New Object() {"7201", 200, 0}, New Object() {"7203", 0, 200}}).Close()
+        Dim Msg As New List(Of String), Found As Integer = -1
+        Dim Fm As New Frm_HS_G_Daftar
+        Fm.Show()
+        Fm.Z_Hesab1.z_ID = "7203"
+        Fm.CHB_Sanad.Checked = True : Fm.txtSanad1.Text = "7202" : Fm.txtSanad2.Text = "7203"
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                Dim P As Frm_HS_Prv = Application.OpenForms.OfType(Of Frm_HS_Prv).FirstOrDefault
+                                If P Is Nothing Then Exit Sub
+                                Tm.Stop()
+                                Dim M As New Frm_HS_Match With {.Name_View_Daftar = P.Name_View_Daftar}
+                                Try
+                                    M.Show(P)
+                                    M.ComboBox2.SelectedIndex = 2 ' not matched
+                                    M.MSH.Rows(0).Cells(0).Value = True
+                                    M.cmdTatbigh.PerformClick()
+                                    Msg.Add(E_Error.Last_Message)
+                                    M.MSH.Rows(0).Cells(0).Value = False
+                                    M.CMD_TFind.PerformClick() ' checks the pair it finds
+                                    Found = M.MSH.Rows.Count(Function(R) R.Cells(0).Value = True)
+                                    E_Error.Answer = MsgBoxResult.Yes
+                                    M.cmdTatbigh.PerformClick()
+                                    Msg.Add(E_Error.Last_Message)
+                                Finally
+                                    E_Error.Answer = MsgBoxResult.Ok
+                                    M.Close()
+                                    P.Close()
+                                End Try
+                            End Sub
+        Tm.Start()
+        Fm.CmdReport.PerformClick()
+        Tm.Stop()
+        Fm.Close()
+        Assert.Equal({"اقلام انتخابي شما تراز نمي باشد", "تطبيق با موفقيت انجام شد"}, Msg.ToArray)
+        Assert.Equal(2, Found)
+        Dim Id As Long = Val(F("Select Max(ID_Mach) From HS_SSanad Where Code_H = '7203'") & "")
+        Assert.True(Id > 0)
+        Assert.Equal(Id, Val(F("Select Min(ID_Mach) From HS_SSanad Where Code_H = '7203'") & ""))
+    End Sub
+    ' Sorting renumbers all the vouchers of a period, so it runs in period 7301: voucher 1 (with a
+    ' line) is dated after voucher 2 and they change numbers.
+    <Fact>
+    Public Sub Sort_Renumbers_The_Vouchers_In_Date_Order()
+        Open(False)
+        Try
+            Period_7301(True, Sub()
+                                  Q("Insert Into H_Hesab Select * From EHS_Maly_1_1.dbo.H_Hesab Where Code_H = '7201'")
+                                  Q("Insert Into HS_Sanad(Code_S,Date_S,Sharh_S,Code_User,BGN,BGM,Source,Level_U,ID_SYS) Values(1,'1482/02/01','دوم',1,1,10,90,1,1)")
+                                  Q("Insert Into HS_Sanad(Code_S,Date_S,Sharh_S,Code_User,BGN,BGM,Source,Level_U,ID_SYS) Values(2,'1482/01/15','اول',1,1,10,90,1,1)")
+                                  Q("Insert Into HS_SSanad(Code_S,Code_H,Sharh,Bed,Bes,Source,BGN) Values(1,'7201','دوم',100,0,90,1)")
+                                  E_Error.Answer = MsgBoxResult.Yes
+                                  Assert.True(MDL_HS_Sort(Load_Form), E_Error.Last_Message)
+                                  E_Error.Answer = MsgBoxResult.Ok
+                                  Assert.Equal("اول", F("Select Sharh_S From HS_Sanad Where Code_S = 1"))
+                                  Assert.Equal("دوم", F("Select Sharh_S From HS_Sanad Where Code_S = 2"))
+                                  Assert.Equal(2, CInt(F("Select Code_S From HS_SSanad Where Sharh = 'دوم'")))
+                              End Sub)
+        Finally
+            E_Error.Answer = MsgBoxResult.Ok
+            Period_7301(False)
+        End Try
+    End Sub
+    ' An automatic voucher (as treasury, services and stock make them) of two lines keyed ID_SH 7201.
+    ' Frm_HS_Auto shows itself modal from its constructor and cancels every close until a save
+    ' succeeds: a timer answers it as a person does (a new voucher 7204, then the same voucher again)
+    ' and, should it still refuse, lets it close so that the run never waits.
+    <Fact>
+    Public Sub Automatic_Voucher_Is_Saved_And_Saved_Again_Over_Its_Lines()
+        Open()
+        Q("Delete From HS_Sanad Where Code_S = 7204")
+        Dim Tmp As String = Mdl_TMP_Name("HS_Auto_Test", True)
+        Q("Create Table " & Tmp & " (Code_H varchar(20) Not Null,Code_SF int,Sharh varchar(200),Bed bigint,Bes bigint,Code_Pr int,Code_Hz int,ID_SH int,Code_FA int,Code_KS int,Code_KH int,ID_A_RI int,BGN tinyint,IsBed tinyint)")
+        Q("Insert Into " & Tmp & " (Code_H,Sharh,Bed,Bes,ID_SH,BGN) Values('7203','خودكار',150,0,7201,1)")
+        Q("Insert Into " & Tmp & " (Code_H,Sharh,Bed,Bes,ID_SH,BGN) Values('7201','خودكار',0,150,7201,1)")
+        Dim Refused As New List(Of String), Shown As New List(Of String)
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                Dim A As Frm_HS_Auto = Application.OpenForms.OfType(Of Frm_HS_Auto).FirstOrDefault
+                                If A Is Nothing Then Exit Sub
+                                Tm.Stop()
+                                Shown.Add(A.txtCode.Text)
+                                If Shown.Count = 1 Then A.RadioButton2.Checked = True : A.txtCode.Text = "7204"
+                                A.CmdSave.PerformClick()
+                                If A.DialogResult <> DialogResult.Yes Then
+                                    Refused.Add(E_Error.Last_Message)
+                                    GetType(Frm_HS_Auto).GetField("isClose", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(A, True)
+                                    A.Close()
+                                End If
+                                Tm.Start()
+                            End Sub
+        Tm.Start()
+        Try
+            For I As Integer = 1 To 2
+                Assert.True(MDL_HS_Auto_Sanad(Load_Form, Zen_Noe_Sanad.zHoghogh, Tmp, "ID_SH", 7201, Dore_S_Date, "سند خودكار"))
+            Next
+        Finally
+            Tm.Stop()
+        End Try
+        Assert.True(Refused.Count = 0, String.Join(" | ", Refused))
+        Assert.Equal("7204", Shown(1)) ' the second time it opens on the voucher of ID_SH 7201
+        Assert.Equal(2, CInt(F("Select Count(*) From HS_SSanad Where Code_S = 7204 And ID_SH = 7201 And Source = 50")))
+        Assert.Equal(150.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7204")))
+        Q("Delete From HS_Sanad Where Code_S = 7204")
+    End Sub
 #End Region
 End Class
