@@ -535,6 +535,10 @@ Public Class AccountingJobsTests
         T.Close()
         Assert.Equal(500.0, Val(F("Select Sum(Price_TND) From HS_Tankhah_Dtl Where Code_TN = 7201")))
         Assert.Equal(200.0, Val(F("Select Price_TND From HS_Tankhah_Dtl Where Code_TN = 7201 And Code_H = '7203'")))
+        T = New Frm_HS_Tankhah With {.TableCode = 7201}
+        T.Show()
+        Assert.Equal(3, T.MSH.Grid.Rows.Count)
+        T.CmdExit.PerformClick()
         Q("Delete From HS_Tankhah Where Code_TN = 7201")
     End Sub
     ' Matching in the ledger of 7203 (vouchers 7202 and 7203: Dr 200, Cr 200). The ledger's window

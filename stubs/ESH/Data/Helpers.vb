@@ -14,6 +14,7 @@ CREATE FUNCTION {S}.replicate(text, int) RETURNS text LANGUAGE sql IMMUTABLE AS 
 CREATE FUNCTION {S}.space(int) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT repeat('' '', $1)';
 CREATE FUNCTION {S}.str_plus(text, text) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT $1 || $2';
 CREATE OPERATOR {S}.+ (LEFTARG = text, RIGHTARG = text, FUNCTION = {S}.str_plus);
+DO $$ BEGIN CREATE CAST (varchar AS integer) WITH INOUT AS ASSIGNMENT; EXCEPTION WHEN duplicate_object THEN NULL; END $$;
 CREATE VIEW {S}.sysobjects AS
   SELECT c.oid::int AS id, c.relname::varchar AS name, (CASE c.relkind WHEN 'v' THEN 'V ' ELSE 'U ' END)::char(2) AS xtype
     FROM pg_class c WHERE c.relnamespace = '{s}'::regnamespace AND c.relkind IN ('r', 'v', 'p')
