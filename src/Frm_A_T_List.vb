@@ -74,7 +74,7 @@ Public Class Frm_A_T_List
             .Columns(0).Width = .Width * 0.05
             ' Column 1 holds the row ID. It is hidden, but select, edit and delete all read it
             ' from Cells(1), so the SELECT must keep the ID second.
-            .Columns(1).Width = 0 : .Columns(1).Visible = False
+            .Columns(1).Width = .Columns(1).MinimumWidth : .Columns(1).Visible = False
             .Columns(2).Width = .Width * 0.2
             .Columns(3).Width = .Width * 0.4
             .Columns(4).Width = .Width * 0.15
@@ -99,7 +99,7 @@ Public Class Frm_A_T_List
             .Columns(5).HeaderText = "مبلغ كل"
 
             .Columns(0).Width = .Width * 0.1
-            .Columns(1).Width = 0 : .Columns(1).Visible = False
+            .Columns(1).Width = .Columns(1).MinimumWidth : .Columns(1).Visible = False
             .Columns(2).Width = .Width * 0.1
             .Columns(3).Width = .Width * 0.33
             .Columns(4).Width = .Width * 0.2
@@ -130,7 +130,7 @@ Public Class Frm_A_T_List
             .Columns(5).HeaderText = "تلرانس"
 
             .Columns(0).Width = .Width * 0.1
-            .Columns(1).Width = 0
+            .Columns(1).Width = .Columns(1).MinimumWidth
             .Columns(1).Visible = False
             .Columns(2).Width = .Width * 0.1
             .Columns(3).Width = .Width * 0.4

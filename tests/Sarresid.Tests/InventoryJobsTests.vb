@@ -190,7 +190,7 @@ Public Class InventoryJobsTests
         Assert.Equal("10000", Val(E_Data.Find_Data(Nothing, "Select Sum(Bed) From HS_SSanad Where Code_FA = " & Code_F)).ToString)
     End Sub
 
-    ' Persons, sales agents and invoice costs: code, name and accounts, kept through their own
+    ' Persons, sales agents, invoice costs and services: code, name and accounts, kept through their own
     ' forms and listed, edited and deleted through the record list the menu opens (Frm_MSH).
     Private Shared Sub Definition_Job(ByVal Kind As Z_SH.Ze_Noe_Main, ByVal Table As String, ByVal Key As String, ByVal Name As String, ByVal Make As Func(Of Object))
         For Each C As Integer In {5501, 5502} : Exec("Delete From " & Table & " Where " & Key & " = @p0", C) : Next
@@ -204,6 +204,7 @@ Public Class InventoryJobsTests
                        F.Show()
                        C("txtCode").Text = Code : C("txtName").Text = "نام " & Code & IIf(Edit, " ويرايش", "")
                        If C("CheckBox1") IsNot Nothing Then C("CheckBox1").Checked = True
+                       If C("Z_S_Vahed") IsNot Nothing Then C("Z_S_Vahed").z_ID = 54
                        For Each Z In {C("Z_Hesab1"), C("Z_Hesab2")}
                            If Z IsNot Nothing Then Z.z_ID = Hesab
                        Next
@@ -229,11 +230,12 @@ Public Class InventoryJobsTests
         Assert.Null(E_Data.Find_Data(Nothing, "Select " & Key & " From " & Table & " Where " & Key & " = 5501"))
     End Sub
     <Fact>
-    Public Sub Persons_Agents_And_Costs_Need_Their_Accounts_Then_Are_Kept()
+    Public Sub Persons_Agents_Costs_And_Services_Need_Their_Accounts_Then_Are_Kept()
         Seed()
         Definition_Job(Z_SH.Ze_Noe_Main.zn_A_Person, "A_T_Person", "Code_AP", "Name_AP", Function() New Frm_A_T_Person)
         Definition_Job(Z_SH.Ze_Noe_Main.zn_A_T_Vizitor, "A_T_Vizitor", "Code_AV", "Name_AV", Function() New Frm_A_T_Vizitor)
         Definition_Job(Z_SH.Ze_Noe_Main.zn_A_T_Hazine, "A_T_Hazine", "Code_AHZ", "Name_AHZ", Function() New Frm_A_T_Hazine)
+        Definition_Job(Z_SH.Ze_Noe_Main.zn_KH_T_DTL, "KH_T_DTL", "Code_KHS", "Name_KHS", Function() New Frm_KH_T_Dtl)
     End Sub
 
     ' Pricing: a price needs its goods; it is stored, listed, edited and deleted. The stock shown
@@ -267,5 +269,167 @@ Public Class InventoryJobsTests
         ESH_User.z_User.Level_User = Level : E_Error.Answer = MsgBoxResult.Ok
         L.Close()
         Assert.Null(E_Data.Find_Data(Nothing, "Select ID_Price From A_Price_List Where ID_Price = " & ID))
+    End Sub
+
+    ' Units: the goods form's units list (Frm_A_T_List) adds a unit through Frm_A_T_Vahed_N, which
+    ' asks for its unit first; saving the goods keeps it in A_Vahed_K.
+    <Fact>
+    Public Sub Goods_Unit_Is_Added_Through_The_Units_List()
+        Seed()
+        Exec("Delete From A_Vahed_K Where Code_K = @p0", 5403)
+        Exec("Delete From A_T_Kala Where Code_K = @p0", 5403)
+        Dim K As New Frm_A_T_Kala(54)
+        K.Show()
+        K.txtCode.Text = 5403 : K.txtName.Text = "كالا 5403"
+        K.Z_S_Vahed.z_ID = 54 : K.Z_S_Hesab.z_ID = 54 : K.Z_S_Noe.z_ID = 54
+        Dim Empty_Unit As String = Nothing, Caption As String = "?", Rows As Integer = -1
+        On_Modal(Of Frm_A_T_List)(Sub(L)
+                                      On_Modal(Of Frm_A_T_Vahed_N)(Sub(V)
+                                                                       V.txtCode.Text = "12"
+                                                                       E_Error.Last_Message = ""
+                                                                       V.CmdSave.PerformClick()
+                                                                       Empty_Unit = E_Error.Last_Message : Caption = V.Z_S_Vahed.z_Caption.Trim
+                                                                       V.Z_S_Vahed.z_ID = 54
+                                                                       V.CmdSave.PerformClick()
+                                                                   End Sub)
+                                      L.CmdNew.PerformClick()
+                                      Rows = L.DGW.RowCount
+                                  End Sub)
+        ' The list opens the unit form for a user whose form rights allow it: the administrator's level.
+        Dim Level As Integer = ESH_User.z_User.Level_User
+        ESH_User.z_User.Level_User = ESH.Public.User.ZS_User_Levle.zAdmin
+        K.Button1.PerformClick()
+        ESH_User.z_User.Level_User = Level
+        Assert.Contains(Caption, Empty_Unit)
+        Assert.Equal(1, Rows)
+        K.CmdSave.PerformClick()
+        K.Close()
+        Assert.Equal("12", Val(E_Data.Find_Data(Nothing, "Select Num_KVH From A_Vahed_K Where Code_K = 5403")).ToString)
+    End Sub
+
+    ' Inventory settings: a goods code longer than 7 is refused; negative stock is kept.
+    <Fact>
+    Public Sub Settings_Refuse_A_Long_Goods_Code_And_Keep_Negative_Stock()
+        Seed()
+        Exec("Update A_Setting Set Is_Mojody = 0")
+        Dim F As New Frm_A_Setting
+        F.Show()
+        F.txtCode.Text = "8"
+        E_Error.Last_Message = ""
+        F.CmdSave.PerformClick()
+        Assert.Contains("7", E_Error.Last_Message)
+        Assert.Equal(0, Val(E_Data.Find_Data(Nothing, "Select Is_Mojody From A_Setting") & ""))
+        F.txtCode.Text = "0" : F.CH_Mojodi.Checked = True
+        F.CmdSave.PerformClick()
+        F.Close()
+        Assert.Equal("1", E_Data.Find_Data(Nothing, "Select Is_Mojody From A_Setting") & "")
+    End Sub
+
+    ' The documents below need stock checks only where the setting forbids negative stock.
+    Private Shared Sub Negative_Stock()
+        Exec("Update A_Setting Set Is_Mojody = 1")
+        Mdls_Anbar.MDL_A_FSetting() : Mdls_Anbar.A_Is_Editble = True
+        For Each C As Integer In {5411, 5412}
+            If E_Data.Find_Data(Nothing, "Select Count(*) From A_T_Anbar Where Code_AN = " & C) = 0 Then Save_Anbar(C, 54)
+            If E_Data.Find_Data(Nothing, "Select Count(*) From A_T_Kala Where Code_K = " & C) = 0 Then Save_Kala(C)
+        Next
+    End Sub
+
+    ' Warehouse receipt: a line through Frm_A_F_Sabt, the person who delivers, kept as 52xxxx.
+    <Fact>
+    Public Sub Warehouse_Receipt_Is_Saved_With_Its_Lines()
+        Seed()
+        Negative_Stock()
+        Exec("Delete From A_T_Person Where Code_AP = @p0", 5401)
+        Exec("Insert Into A_T_Person(Code_AP,Name_AP,Code_H_K,Code_H_F,BGN,Code_User) Values(@p0,@p1,@p2,@p2,1,@p3)", 5401, "شخص 5401", "5402", ESH_User.z_User.Code_User)
+        Exec("Delete From A_Faktor_DTL Where Code_F = @p0", 525401)
+        Exec("Delete From A_Faktor Where Code_F = @p0", 525401)
+        Dim H As New Frm_A_Havale With {.TableName = CInt(Zen_Noe_Faktor.H_Kharid)}
+        H.Show()
+        H.txtCode.Text = "5401"
+        On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                     S.Z_S_Anbar.z_ID = 5411 : S.Z_S_Kala.z_ID = 5411 : S.txtNUM.Text = "10"
+                                     S.CmdSave.PerformClick()
+                                 End Sub)
+        H.CmdSNew.PerformClick()
+        Assert.Equal(1, H.DGW.RowCount)
+        E_Error.Last_Message = ""
+        H.CmdSave.PerformClick()
+        Assert.Contains(H.Z_Person.z_Caption.Trim, E_Error.Last_Message)
+        H.Z_Person.z_ID = 5401
+        H.CmdSave.PerformClick()
+        H.Close()
+        Assert.Equal("5402", E_Data.Find_Data(Nothing, "Select Code_H From A_Faktor Where Code_HF = 525401") & "")
+        Assert.Equal("10", Val(E_Data.Find_Data(Nothing, "Select Sum(Num_F * Noe_FF) From A_Faktor_DTL Where Code_F = 525401 And Code_AN = 5411")).ToString)
+    End Sub
+
+    ' Transfer between warehouses: the same warehouse at both ends is refused; then it is kept.
+    <Fact>
+    Public Sub Transfer_Refuses_One_Warehouse_Then_Is_Saved()
+        Seed()
+        Negative_Stock()
+        Exec("Delete From A_Tabdil_DTL Where Code_TB = @p0", 5401)
+        Exec("Delete From A_Tabdil Where Code_TB = @p0", 5401)
+        Dim T As New Frm_A_Tabdil
+        T.Show()
+        T.txtCode.Text = "5401" : T.Z_S_Anbar1.z_ID = 5411 : T.Z_S_Anbar2.z_ID = 5411
+        On_Modal(Of Frm_A_Tabdil_Sabt)(Sub(S)
+                                          S.Z_S_Kala.z_ID = 5411 : S.txtNUM.Text = "4"
+                                          S.CmdSave.PerformClick()
+                                      End Sub)
+        T.CmdSNew.PerformClick()
+        Assert.True(T.DGW.RowCount = 1, E_Error.Last_Message)
+        E_Error.Last_Message = ""
+        T.CmdSave.PerformClick()
+        Assert.Contains("يكسان", E_Error.Last_Message)
+        T.Z_S_Anbar2.z_ID = 5412
+        T.CmdSave.PerformClick()
+        T.Close()
+        Assert.Equal("5412", E_Data.Find_Data(Nothing, "Select Code_AN2 From A_Tabdil Where Code_TB = 5401") & "")
+        Assert.Equal("4", Val(E_Data.Find_Data(Nothing, "Select Num_F From A_Tabdil_DTL Where Code_TB = 5401 And Code_K = 5411")).ToString)
+    End Sub
+
+    ' Production: a formula of raw goods (frm_A_Tolid_Formula) fills the production slip's lines,
+    ' times the quantity made, through the slip's formula button and the formula list.
+    <Fact>
+    Public Sub Production_Takes_Its_Lines_From_A_Formula()
+        Seed()
+        Negative_Stock()
+        Exec("Delete From A_Tolid_Formula_DTL Where Code_TF = @p0", 5401)
+        Exec("Delete From A_Tolid_Formula Where Code_TF = @p0", 5401)
+        Exec("Delete From A_Tolid_DTL Where Code_T = @p0", 5401)
+        Exec("Delete From A_Tolid Where Code_T = @p0", 5401)
+        Dim F As New frm_A_Tolid_Formula
+        F.Show()
+        F.txtCode.Text = "5401" : F.txtSharh.Text = "فرمول 5401"
+        Dim Zero As String = Nothing
+        On_Modal(Of frm_A_Tolid_Formula_Sabt)(Sub(S)
+                                                 S.Z_S_Anbar.z_ID = 5411 : S.Z_S_Kala.z_ID = 5411 : S.txtNUM.Text = "0" : S.Price_Vahed.z_Price = 100
+                                                 E_Error.Last_Message = ""
+                                                 S.CmdSave.PerformClick()
+                                                 Zero = E_Error.Last_Message
+                                                 S.txtNUM.Text = "2"
+                                                 S.CmdSave.PerformClick()
+                                             End Sub)
+        F.CmdSNew.PerformClick()
+        Assert.Contains("مقدار", Zero)
+        F.CmdSave.PerformClick()
+        F.Close()
+        Assert.Equal("2", Val(E_Data.Find_Data(Nothing, "Select Num_F From A_Tolid_Formula_DTL Where Code_TF = 5401")).ToString)
+        Dim T As New Frm_A_Tolid With {.TableName = CInt(Zen_Noe_Faktor.F_T_Tolid)}
+        T.Show()
+        T.txtCode.Text = "5401" : T.Z_S_Anbar.z_ID = 5412 : T.Z_S_Kala.z_ID = 5412 : T.txtNUM.Text = "3"
+        On_Modal(Of Frm_MSH)(Sub(L)
+                                L.DGW.CurrentCell = L.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells("Code_TF").Value & "") = 5401).Cells(0)
+                                L.CmdSelect.PerformClick()
+                            End Sub)
+        E_Error.Answer = MsgBoxResult.Yes
+        T.cmd_Formula.PerformClick()
+        E_Error.Answer = MsgBoxResult.Ok
+        Assert.True(T.DGW.RowCount = 1, E_Error.Last_Message)
+        T.CmdSave.PerformClick()
+        T.Close()
+        Assert.Equal("5412", E_Data.Find_Data(Nothing, "Select Code_K From A_Tolid Where Code_T = 5401") & "")
+        Assert.Equal("6", Val(E_Data.Find_Data(Nothing, "Select Num_F From A_Tolid_DTL Where Code_T = 5401 And Code_K = 5411")).ToString)
     End Sub
 End Class
