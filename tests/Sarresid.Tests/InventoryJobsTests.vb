@@ -47,6 +47,7 @@ Public Class InventoryJobsTests
         Exec("Insert Into A_Masol(Code_A_Masol,Name_A_Masol) Values(@p0,@p1)", 54, "مسئول")
         Exec("Delete From A_T_Hesab Where Code_AT = @p0", 54)
         Exec("Insert Into A_T_Hesab(Code_AT,Name_AT,Noe_AT,Code_H_MJ,Code_H_F,BGN) Values(@p0,@p1,0,@p2,@p2,1)", 54, "كالا 54", "5401")
+        Exec("Update A_T_Hesab Set Code_H_BK = @p0, Code_H_BF = @p0 Where Code_AT = 54", "5401")
         Exec("Delete From A_T_Groh Where Code_A_Groh = @p0", 54)
         ' The root of the groups, as the goods form makes it before the first group.
         If E_Data.Find_Data(Nothing, "Select Count(*) From A_T_Groh Where Code_A_Groh = 0") = 0 Then Exec("Insert Into A_T_Groh(Code_A_Groh,Name_A_Groh,Code_A_GH,NG) Values(0,@p0,0,'0-0')", "گروهها")
@@ -431,5 +432,64 @@ Public Class InventoryJobsTests
         T.Close()
         Assert.Equal("5412", E_Data.Find_Data(Nothing, "Select Code_K From A_Tolid Where Code_T = 5401") & "")
         Assert.Equal("6", Val(E_Data.Find_Data(Nothing, "Select Num_F From A_Tolid_DTL Where Code_T = 5401 And Code_K = 5411")).ToString)
+    End Sub
+
+    ' An invoice of the given kind with one line of goods 5411 in warehouse 5411, saved through its
+    ' form; a return starts from its invoice (Code_F_B) and its line (A_Code_FF), as the line picker sets.
+    Private Shared Function Invoice(ByVal Noe As Zen_Noe_Faktor, ByVal Num As Integer, Optional ByVal Code_F_B As Long = 0) As Frm_A_Faktor
+        Dim FK As New Frm_A_Faktor() With {.TableName = CInt(Noe), .Code_F_B = Code_F_B}
+        FK.Show()
+        FK.txtCode.Text = "5411"
+        If Code_F_B = 0 Then FK.Z_S_Hesab.z_ID = "5402"
+        On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                     If Code_F_B > 0 Then Mdls_Anbar.A_Code_FF = Val(E_Data.Find_Data(Nothing, "Select Min(ID_FF) From A_Faktor_DTL Where Code_F = " & Code_F_B))
+                                     S.Z_S_Anbar.z_ID = 5411 : S.Z_S_Kala.z_ID = 5411 : S.txtNUM.Text = Num : S.Price_Vahed.z_Price = 1000
+                                     S.CmdSave.PerformClick()
+                                 End Sub)
+        FK.CmdSNew.PerformClick()
+        Return FK
+    End Function
+
+    ' Pro-forma: kept with its lines and no voucher.
+    <Fact>
+    Public Sub Pro_Forma_Is_Kept_Without_A_Voucher()
+        Seed()
+        Negative_Stock()
+        Exec("Delete From A_Faktor_DTL Where Code_F = @p0", 205411)
+        Exec("Delete From A_Faktor Where Code_F = @p0", 205411)
+        Dim FK As Frm_A_Faktor = Invoice(Zen_Noe_Faktor.F_F_PishFaktor, 5)
+        FK.CmdSave.PerformClick()
+        FK.Close()
+        Assert.Equal("5000", Val(E_Data.Find_Data(Nothing, "Select Price_Kol From A_Faktor Where Code_F = 205411")).ToString)
+        Assert.Equal(0, Val(E_Data.Find_Data(Nothing, "Select Count(*) From HS_SSanad Where Code_FA = 205411")))
+    End Sub
+
+    ' Purchase return: 3 of the 10 bought go back, with the reversed voucher; the invoice that has a
+    ' return then opens refusing edits.
+    <Fact>
+    Public Sub Purchase_Return_Takes_Back_Part_Of_Its_Invoice()
+        Seed()
+        Negative_Stock()
+        For Each C As Long In {125411, 115411}
+            Exec("Delete From HS_SSanad Where Code_FA = @p0", C)
+            Exec("Delete From A_Faktor_DTL Where Code_F = @p0", C)
+            Exec("Delete From A_Faktor Where Code_F = @p0", C)
+        Next
+        Dim FK As Frm_A_Faktor = Invoice(Zen_Noe_Faktor.F_Kharid, 10)
+        Save_With_Voucher(FK)
+        FK.Close()
+        Dim BK As Frm_A_Faktor = Invoice(Zen_Noe_Faktor.F_K_Barghasht, 3, 115411)
+        E_Error.Last_Message = ""
+        Save_With_Voucher(BK)
+        BK.Close()
+        Assert.Equal("115411", E_Data.Find_Data(Nothing, "Select Code_F_B From A_Faktor Where Code_F = 125411") & "")
+        Assert.Equal("-3", Val(E_Data.Find_Data(Nothing, "Select Sum(Num_F * Noe_FF) From A_Faktor_DTL Where Code_F = 125411")).ToString)
+        Assert.Equal("3000", Val(E_Data.Find_Data(Nothing, "Select Sum(Bed) From HS_SSanad Where Code_H = '5402' And Code_FA = 125411")).ToString)
+        E_Error.Last_Message = ""
+        Dim FE As New Frm_A_Faktor() With {.TableCode = 115411, .TableName = CInt(Zen_Noe_Faktor.F_Kharid)}
+        FE.Show()
+        Assert.Contains("برگشت", E_Error.Last_Message)
+        Assert.False(FE.CmdSave.Visible)
+        FE.Close()
     End Sub
 End Class
