@@ -20,6 +20,13 @@ Public Class InventoryJobsTests
                                     Act(F)
                                 Finally
                                     F.Close()
+                                    ' A dialog that refuses to close (the voucher dialog after a refused save) is
+                                    ' closed anyway, so the test fails on its result instead of waiting.
+                                    If Not F.IsDisposed AndAlso F.Visible Then
+                                        Dim C = F.GetType.GetField("isClose", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                        If C IsNot Nothing Then C.SetValue(F, True)
+                                        F.Close()
+                                    End If
                                 End Try
                             End Sub
         Tm.Start()
