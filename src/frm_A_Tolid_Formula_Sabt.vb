@@ -71,7 +71,7 @@ L0:     E_Error.Error_Box(Err, Me, "L_Data_" & Me.Text)
             ' Price_M is updated only while the price field is shown, so a hidden field keeps the
             ' stored price. The insert always writes Price_M.
             If Price_Vahed.Visible Then Str &= ", Price_M = " & Val(Price_Vahed.z_Price)
-            Str &= "  Where ID_FT =" & TableCode
+            Str &= "  Where ID_FTF =" & TableCode
         Else
             Str = " Insert into " & TableName & " (Code_An,Code_K,Num_F,Price_M) values("
             Str &= " " & Val(Z_S_Anbar.z_ID)

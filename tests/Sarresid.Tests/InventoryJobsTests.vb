@@ -416,11 +416,16 @@ Public Class InventoryJobsTests
                                                  E_Error.Last_Message = ""
                                                  S.CmdSave.PerformClick()
                                                  Zero = E_Error.Last_Message
-                                                 S.txtNUM.Text = "2"
+                                                 S.txtNUM.Text = "1"
                                                  S.CmdSave.PerformClick()
                                              End Sub)
         F.CmdSNew.PerformClick()
         Assert.Contains("مقدار", Zero)
+        On_Modal(Of frm_A_Tolid_Formula_Sabt)(Sub(S)
+                                                 S.txtNUM.Text = "2"
+                                                 S.CmdSave.PerformClick()
+                                             End Sub)
+        F.CmdSEdit.PerformClick()
         F.CmdSave.PerformClick()
         F.Close()
         Assert.Equal("2", Val(E_Data.Find_Data(Nothing, "Select Num_F From A_Tolid_Formula_DTL Where Code_TF = 5401")).ToString)
