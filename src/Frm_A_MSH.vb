@@ -27,8 +27,14 @@ Friend Class Frm_A_MSH
     End Sub
     Protected Overrides Sub Set_Kind()
     End Sub
+    ''' <summary>A new return starts from the invoice it returns, picked from that invoice's list.</summary>
     Protected Overrides Sub Open_Edit(ByVal xCode As Long)
-        MDL_A_Edit_Faktor(Me, xCode, Noe_Faktor)
+        Dim Code_F_B As Long = 0
+        If xCode = 0 And (Noe_Faktor = Zen_Noe_Faktor.F_K_Barghasht Or Noe_Faktor = Zen_Noe_Faktor.F_F_Barghasht) Then
+            Code_F_B = MDL_A_Faktor(Me, IIf(Noe_Faktor = Zen_Noe_Faktor.F_K_Barghasht, Zen_Noe_Faktor.F_Kharid, Zen_Noe_Faktor.F_Forosh), True)
+            If Code_F_B = 0 Then Exit Sub
+        End If
+        MDL_A_Edit_Faktor(Me, xCode, Noe_Faktor, True, Code_F_B)
         SMA()
     End Sub
 End Class

@@ -37,7 +37,7 @@ Public Class InventoryJobsTests
         Behind_Lock.Open()
         ' The rights a login of the administrator gives.
         With ESH_User.z_User
-            .User_New = True : .User_Edit = True : .User_Delete = True
+            .User_New = True : .User_Edit = True : .User_Delete = True : .Level_User = ESH.Public.User.ZS_User_Levle.zAdmin
             .Code_User = Val(E_Data.Find_Data(Nothing, "Select Min(Code_User) From User_Setting"))
             .Sanad_New = True : .Sanad_Edit = True : .Sanad_Delete = True : .Sanad_View = True
         End With
@@ -447,20 +447,23 @@ Public Class InventoryJobsTests
     End Sub
 
     ' An invoice of the given kind with one line of goods 5411 in warehouse 5411, saved through its
-    ' form; a return starts from its invoice (Code_F_B) and its line (A_Code_FF), as the line picker sets.
-    Private Shared Function Invoice(ByVal Noe As Zen_Noe_Faktor, ByVal Num As Integer, Optional ByVal Code_F_B As Long = 0) As Frm_A_Faktor
-        Dim FK As New Frm_A_Faktor() With {.TableName = CInt(Noe), .Code_F_B = Code_F_B}
+    ' form; a return's line comes from its invoice (Code_F_B) and that invoice's line (A_Code_FF), as the line picker sets.
+    Private Shared Function Invoice(ByVal Noe As Zen_Noe_Faktor, ByVal Num As Integer) As Frm_A_Faktor
+        Dim FK As New Frm_A_Faktor() With {.TableName = CInt(Noe)}
         FK.Show()
+        FK.Z_S_Hesab.z_ID = "5402"
+        Invoice_Line(FK, 0, Num)
+        Return FK
+    End Function
+    Private Shared Sub Invoice_Line(ByVal FK As Frm_A_Faktor, ByVal Code_F_B As Long, ByVal Num As Integer)
         FK.txtCode.Text = "5411"
-        If Code_F_B = 0 Then FK.Z_S_Hesab.z_ID = "5402"
         On_Modal(Of Frm_A_F_Sabt)(Sub(S)
                                      If Code_F_B > 0 Then Mdls_Anbar.A_Code_FF = Val(E_Data.Find_Data(Nothing, "Select Min(ID_FF) From A_Faktor_DTL Where Code_F = " & Code_F_B))
                                      S.Z_S_Anbar.z_ID = 5411 : S.Z_S_Kala.z_ID = 5411 : S.txtNUM.Text = Num : S.Price_Vahed.z_Price = 1000
                                      S.CmdSave.PerformClick()
                                  End Sub)
         FK.CmdSNew.PerformClick()
-        Return FK
-    End Function
+    End Sub
 
     ' Pro-forma: kept with its lines and no voucher.
     <Fact>
@@ -490,10 +493,20 @@ Public Class InventoryJobsTests
         Dim FK As Frm_A_Faktor = Invoice(Zen_Noe_Faktor.F_Kharid, 10)
         Save_With_Voucher(FK)
         FK.Close()
-        Dim BK As Frm_A_Faktor = Invoice(Zen_Noe_Faktor.F_K_Barghasht, 3, 115411)
-        E_Error.Last_Message = ""
-        Save_With_Voucher(BK)
-        BK.Close()
+        ' The returns list's New asks for the invoice first, then opens the return on it.
+        Dim L As New Frm_A_MSH(Zen_Noe_Faktor.F_K_Barghasht)
+        L.Show()
+        On_Modal(Of Frm_A_MSH)(Sub(P)
+                                  P.DGW.CurrentCell = P.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells("Code_F").Value & "") = 115411).Cells(0)
+                                  P.CmdSelect.PerformClick()
+                                  On_Modal(Of Frm_A_Faktor)(Sub(BK)
+                                                               Invoice_Line(BK, 115411, 3)
+                                                               E_Error.Last_Message = ""
+                                                               Save_With_Voucher(BK)
+                                                           End Sub)
+                              End Sub)
+        L.CmdNew.PerformClick()
+        L.Close()
         Assert.Equal("115411", E_Data.Find_Data(Nothing, "Select Code_F_B From A_Faktor Where Code_F = 125411") & "")
         Assert.Equal("-3", Val(E_Data.Find_Data(Nothing, "Select Sum(Num_F * Noe_FF) From A_Faktor_DTL Where Code_F = 125411")).ToString)
         Assert.Equal("3000", Val(E_Data.Find_Data(Nothing, "Select Sum(Bed) From HS_SSanad Where Code_H = '5402' And Code_FA = 125411")).ToString)
