@@ -1,4 +1,4 @@
-Imports Xunit
+﻿Imports Xunit
 Imports Sarresid
 
 ' The treasury menu jobs (issue 13) through the program's own forms, on the sample period, with the
@@ -52,19 +52,27 @@ Public Class TreasuryJobsTests
     End Function
 
     ' A person at a modal dialog the job opens: each dialog of kind D that appears is answered once.
+    Private Shared Refused As String
     Private Shared Sub With_Dialog(Of D As Form)(ByVal Answer As Action(Of D), ByVal Run As Action)
-        Dim Done As New List(Of Form)
+        Dim Done As New List(Of Form), Busy As Boolean
+        Refused = Nothing
         Dim T As New Timer With {.Interval = 50}
         AddHandler T.Tick, Sub()
+                               If Busy Then Exit Sub     ' an answer that opens a dialog of its own
                                For Each X As Form In Application.OpenForms
                                    ' A dialog still open after its answer is closed, so a refused answer fails the test rather than waiting.
-                                   If Done.Contains(X) AndAlso X.Visible Then X.Close() : Exit For
-                                   If TypeOf X Is D AndAlso X.Visible AndAlso Not Done.Contains(X) Then Done.Add(X) : Answer(X) : Exit For
+                                   If Done.Contains(X) AndAlso X.Visible Then
+                                       Refused = X.Text & ": " & E_Error.Last_Message
+                                       AddHandler X.FormClosing, Sub(S, E) E.Cancel = False   ' after the form's own handler
+                                       X.Close() : Exit For
+                                   End If
+                                   If TypeOf X Is D AndAlso X.Visible AndAlso Not Done.Contains(X) Then Done.Add(X) : Busy = True : Answer(X) : Busy = False : Exit For
                                Next
                            End Sub
         T.Start()
         Run()
         T.Dispose()
+        Assert.True(Refused Is Nothing, "the dialog refused its answer: " & Refused)
     End Sub
     ' A voucher line through the grid's own "new line" dialog: the account picked, the amount and
     ' text the dialog proposes accepted.
@@ -113,7 +121,7 @@ Public Class TreasuryJobsTests
         L.cmdDelete_Click(L.cmdDelete, Nothing)
         E_Error.Answer = MsgBoxResult.Ok
         L.Close()
-        Assert.Null(F("Select Num_HB From K_HBank Where Code_HB = 6302"))
+        Assert.True(F("Select Num_HB From K_HBank Where Code_HB = 6302") Is Nothing, E_Error.Last_Message)
     End Sub
 
     <Fact>
@@ -292,14 +300,43 @@ Public Class TreasuryJobsTests
         Assert.Equal("6301", Frm.Z_SH1.z_ID & "")
         Frm.Close()
     End Sub
+    ' A transfer from a backing account 6301 to 6302 with a bank fee: a fee from an account that has
+    ' no fee ledger is refused; the transfer posts the backing account credit, the fee and the other
+    ' account debit, and is reopened and edited without the fee.
+    <Fact>
+    Public Sub Backing_Transfer_Posts_Fee_And_Is_Edited()
+        Fixture()
+        Q("Insert into K_HBank(Code_HB,Num_HB,Code_K_Bank,Code_H_MJ,Code_SF_MJ,BGN) values (6302,'2002',63,'6307',Null,1)")
+        Dim P = Show(New Frm_K_Posht)
+        P.txtCode.Text = "6401" : P.Z_SH1.z_ID = 6302 : P.Z_SH2.z_ID = 6301 : P.txt_Babat.Text = "انتقال"
+        P.z_Price1.z_Price = 300000 : P.Z_Price2.z_Price = 5000
+        Save(P.CmdSave)
+        Assert.Contains("کارمزد", E_Error.Last_Message)
+        P.Z_SH1.z_ID = 6301 : P.Z_SH2.z_ID = 6302
+        Save(P.CmdSave)
+        P.Close()
+        Dim KS As Long = Val(F("Select Code_KS From K_Poshtiban Where Code_PS = 6401") & "")
+        Assert.True(KS > 0, E_Error.Last_Message)
+        Assert.Equal(305000L, CLng(F("Select Bes From K_SSanad Where Code_H = '6301' And Code_KS = " & KS)))
+        Assert.Equal(5000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6305' And Code_KS = " & KS)))
+        Assert.Equal(300000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6307' And Code_KS = " & KS)))
+        Assert.Equal(New Long() {305000, 305000}, Posted(KS))
+        P = Show(New Frm_K_Posht, 6401)
+        Assert.Equal(5000L, CLng(P.Z_Price2.z_Price))
+        P.Z_Price2.z_Price = 0
+        Save(P.CmdSave)
+        P.Close()
+        Assert.Equal(New Long() {300000, 300000}, Posted(KS))
+    End Sub
 #End Region
 
 #Region " Cheque operations (64xx) "
     ' A cheque of our book issued for Price, with its voucher; its Code_Check.
-    Private Shared Function Issue(ByVal Nth As Integer, ByVal Price As Long) As Long
+    Private Shared Function Issue(ByVal Nth As Integer, ByVal Price As Long, Optional ByVal Due As String = Nothing) As Long
         Dim Code As Long = F("Select Min(Code_Check) From K_Check_S Where Code_KD = 6301") + Nth
         Dim Frm = Show(New Frm_K_C_Sodor, Code)
         Frm.z_Price1.z_Price = Price : Frm.txt_Babat.Text = "اجاره"
+        If Due <> Nothing Then Frm.Z_Date2.Text = Due
         Line(Frm.Z_Multi1, "6305")
         Save(Frm.CmdSave)
         Frm.Close()
@@ -369,6 +406,158 @@ Public Class TreasuryJobsTests
         Dim KS As Long = F("Select Code_KS From K_V_Check Where Code_VC = 6401")
         Assert.Equal(New Long() {300000, 300000}, Posted(KS))
         Assert.Equal(300000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6303' And Code_KS = " & KS)))
+    End Sub
+
+    ' An issued cheque reopened from its list and edited: its text and due date change, its
+    ' voucher is updated in place (no second voucher) and stays balanced.
+    <Fact>
+    Public Sub Issued_Cheque_Edited_Keeps_Its_Voucher()
+        Fixture()
+        Dim Code As Long = Issue(0, 500000)
+        Dim KS As Long = F("Select Code_KS From K_Check_S Where Code_Check = " & Code)
+        Dim Frm = Show(New Frm_K_C_Sodor, Code)
+        Assert.Equal(500000L, CLng(Frm.z_Price1.z_Price))
+        Assert.Equal(0L, CLng(Frm.txtMande.z_Price))                  ' its lines are back in the grid
+        Frm.txt_Babat.Text = "اجاره دي" : Frm.Z_Date2.Text = "1405/11/01"
+        Save(Frm.CmdSave)
+        Frm.Close()
+        Assert.Equal("اجاره دي", F("Select Babat From K_Check_S Where Code_Check = " & Code) & "")
+        Assert.Equal("1405/11/01", F("Select Date_V From K_Check_S Where Code_Check = " & Code) & "")
+        Assert.Equal(KS, CLng(F("Select Code_KS From K_Check_S Where Code_Check = " & Code)))
+        Assert.Equal(1L, CLng(F("Select Count(*) From K_Sanad Where Code_Check = " & Code)))
+        Assert.Equal(New Long() {500000, 500000}, Posted(KS))
+    End Sub
+#End Region
+
+#Region " Settings, calendar, reports, alerts, next period "
+    ' The treasury settings: a voucher text and a state colour saved and read back by the form; the
+    ' colour of bounced cheques also colours the bounced ones passed on or at the bank.
+    <Fact>
+    Public Sub Treasury_Settings_Saved_And_Read_Back()
+        Fixture()
+        Dim S = Show(New Frm_K_Setting)
+        Dim Old As String = S.Sharh_VR_Fish.Text, Old_C As Color = S.C_114.BackColor
+        Try
+            S.Sharh_VR_Fish.Text = "واريز @CODE@ آزمون" : S.C_114.BackColor = Color.FromArgb(1, 2, 3)
+            S.CmdSave.PerformClick()
+            S.Close()
+            S = Show(New Frm_K_Setting)
+            Assert.Equal("واريز @CODE@ آزمون", S.Sharh_VR_Fish.Text)
+            Assert.Equal(Color.FromArgb(1, 2, 3).ToArgb, S.C_114.BackColor.ToArgb)
+            Assert.Equal(ColorTranslator.ToWin32(Color.FromArgb(1, 2, 3)), CInt(F("Select Color_K_Noe From K_Noe Where Code_K_Noe = 134")))
+        Finally
+            S.Sharh_VR_Fish.Text = Old : S.C_114.BackColor = Old_C
+            S.CmdSave.PerformClick()
+            S.Close()
+        End Try
+    End Sub
+
+    ' The bank calendar, as the issued-cheque form opens it for a due date: it lists the due
+    ' cheques on their dates and hands back the date of the row picked, the first due on or after
+    ' the date it was opened with.
+    <Fact>
+    Public Sub Bank_Calendar_Lists_Due_Cheques_And_Hands_Back_A_Date()
+        Fixture()
+        Dim C1 As Long = Issue(0, 100000, "1405/02/10"), C2 As Long = Issue(1, 200000, "1405/03/20")
+        Dim Rows As New List(Of String), Picked As String = Nothing
+        With_Dialog(Of Frm_K_G_Taghvim)(Sub(X)
+                                            For Each R As DataGridViewRow In X.DGW.Rows
+                                                Rows.Add(R.Cells("Date_V").Value & "|" & R.Cells("Code").Value & "|" & R.Cells("Price").Value)
+                                            Next
+                                            X.CmdSelect.PerformClick()
+                                        End Sub, Sub() Picked = MDL_K_Taghvim(Nothing, "1405/03/01"))
+        Assert.Contains("1405/02/10|" & C1 & "|100000", Rows)
+        Assert.Contains("1405/03/20|" & C2 & "|200000", Rows)
+        Assert.Equal("1405/03/20", Picked)
+    End Sub
+
+    ' The treasury reports: the issued cheques, and the received ones through their own filter
+    ' form (bank 63 only), each in the preview with its totals.
+    <Fact>
+    Public Sub Reports_List_The_Cheques_With_Their_Sums()
+        Fixture()
+        Issue(0, 500000) : Issue(1, 250000)
+        Receive(6401, 300000) : Receive(6402, 200000)
+        Dim R = Show(New Frm_K_G_Report)
+        Dim P As Frm_Prv = Nothing
+        Dim Take = Sub(X As Frm_Prv)
+                       P = X
+                       X.Close()
+                   End Sub
+        With_Dialog(Of Frm_Prv)(Take, Sub() R.CmdReport.PerformClick())
+        Assert.Equal(750000L, P.Report.Select("Code_KD = 6301").Sum(Function(X) CLng(X("Price"))))
+        R.CMB_Report.SelectedIndex = 1
+        P = Nothing
+        With_Dialog(Of Frm_Prv)(Take, Sub() With_Dialog(Of Frm_K_G_Report_CV)(Sub(X)
+                                                                            X.CHB_Sarfasl.Checked = True : X.Z_Bank1.z_ID = 63 : X.Z_Bank2.z_ID = 63
+                                                                            X.CmdReport.PerformClick()
+                                                                            X.Close()
+                                                                        End Sub, Sub() R.CmdReport.PerformClick()))
+        R.Close()
+        Assert.True(P IsNot Nothing, E_Error.Last_Message)
+        Assert.Equal(2, P.Report.Rows.Count)
+        Assert.Equal(500000D, CDec(P.Sum_Row()(P.Report.Columns("Price").Ordinal)))
+    End Sub
+
+    ' The due-cheque alert lists a cheque due today, not one due later.
+    <Fact>
+    Public Sub Alert_Lists_A_Cheque_Due_Now()
+        Fixture()
+        Dim Now_C As Long = Issue(0, 100000, MeDate), Later As Long = Issue(1, 100000, "1499/01/01")
+        MDL_K_Alert(Nothing)
+        Dim A As Frm_K_Alert = Application.OpenForms.OfType(Of Frm_K_Alert).Last
+        Application.DoEvents()
+        Dim Codes As List(Of Long) = A.DGW.Rows.Cast(Of DataGridViewRow).Select(Function(X) CLng(X.Cells("Code").Value)).ToList
+        A.Close()
+        Assert.Contains(Now_C, Codes)
+        Assert.DoesNotContain(Later, Codes)
+    End Sub
+
+    ' Period 6301 of company 1 (dates of 1484) made as the period form makes it, its database
+    ' made on its first open, with our accounts; or removed.
+    Private Shared Sub Period_6301(ByVal Make As Boolean)
+        ESH_SData.Sql_Command(Nothing, "Delete From E_Dore Where Code_Dore = 6301")
+        ESH_SData.Sql_Command(Nothing, "Drop Schema If Exists EHS_Maly_1_6301 Cascade")
+        If Not Make Then Exit Sub
+        Dim P As New Frm_ST_Dore
+        P.Show()
+        P.TextBox1.Text = 6301 : P.TextBox2.Text = "دوره 6301" : P.Z_SH_Company.z_ID = 1
+        P.Z_Date1.Text = "1484/01/01" : P.Z_Date2.Text = "1484/12/29"
+        P.CmdSave_Click(Nothing, Nothing)
+        P.Close()
+        Dim Keep As ESH.Data.Databank = E_Data
+        Try
+            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 6301, True))
+            ' Our accounts, which the bank and cash-box rows name, as a person defines them there.
+            Q("Insert Into H_Hesab Select * From EHS_Maly_1_1.dbo.H_Hesab Where Code_H Like '63%'")
+        Finally
+            E_Data = Keep
+            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 1, True))
+        End Try
+    End Sub
+
+    ' An open issued cheque carried to the next period: listed first, then closed here (BGN 10)
+    ' and open there with its treasury voucher.
+    <Fact>
+    Public Sub Open_Cheque_Carried_To_The_Next_Period()
+        Fixture()
+        Period_6301(True)
+        Try
+            Dim Code As Long = Issue(0, 500000)
+            Dim D = Show(New Frm_K_Dore)
+            Assert.Contains(D.DGW.Rows.Cast(Of DataGridViewRow), Function(X) Val(X.Cells(1).Value & "") = Code)
+            D.CMB_Dore.SelectedIndex = D.CMB_Dore.FindString("دوره 6301")
+            E_Error.Answer = MsgBoxResult.Yes
+            D.CmdSave.PerformClick()
+            E_Error.Answer = MsgBoxResult.Ok
+            D.Close()
+            Assert.True(10 = CInt(F("Select BGN From K_Check_S Where Code_Check = " & Code)), E_Error.Last_Message)
+            Dim KS As Object = F("Select Code_KS From EHS_Maly_1_6301.dbo.K_Check_S Where BGN = 1 And Code_Check = " & Code)
+            Assert.True(KS IsNot Nothing, E_Error.Last_Message)
+            Assert.Equal(500000L, CLng(F("Select Sum(Bes) From EHS_Maly_1_6301.dbo.K_SSanad Where Code_KS = " & KS)))
+        Finally
+            Period_6301(False)
+        End Try
     End Sub
 #End Region
 
