@@ -59,6 +59,9 @@ Public Class TreasuryJobsTests
         Dim T As New Timer With {.Interval = 50}
         AddHandler T.Tick, Sub()
                                If Busy Then Exit Sub     ' an answer that opens a dialog of its own
+                               ' The preview's notice on a machine without a printer is acknowledged.
+                               Dim Notice As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(X) X.Text = "Error" AndAlso X.Visible)
+                               If Notice IsNot Nothing Then Notice.Close() : Exit Sub
                                For Each X As Form In Application.OpenForms
                                    ' A dialog still open after its answer is closed, so a refused answer fails the test rather than waiting.
                                    If Done.Contains(X) AndAlso X.Visible Then
@@ -66,7 +69,15 @@ Public Class TreasuryJobsTests
                                        AddHandler X.FormClosing, Sub(S, E) E.Cancel = False   ' after the form's own handler
                                        X.Close() : Exit For
                                    End If
-                                   If TypeOf X Is D AndAlso X.Visible AndAlso Not Done.Contains(X) Then Done.Add(X) : Busy = True : Answer(X) : Busy = False : Exit For
+                                   If TypeOf X Is D AndAlso X.Visible AndAlso Not Done.Contains(X) Then
+                                       Done.Add(X) : Busy = True
+                                       Try
+                                           Answer(X)
+                                       Catch Ex As Exception
+                                           E_Error.Last_Message = Ex.Message
+                                       End Try
+                                       Busy = False : Exit For
+                                   End If
                                Next
                            End Sub
         T.Start()
@@ -82,9 +93,14 @@ Public Class TreasuryJobsTests
                                            X.CmdSave.PerformClick()
                                        End Sub, Sub() Multi.CmdSNew_Click(Multi.CmdSNew, Nothing))
     End Sub
-    ' Saves the treasury form, accepting the accounting voucher it proposes (Frm_HS_Auto).
+    ' Saves the treasury form, accepting the accounting voucher it proposes (Frm_HS_Auto): the last
+    ' one of that date, or a new one where that one may not change (permanent, of a higher level);
+    ' the dialog closes only once it has saved.
     Private Shared Sub Save(ByVal Cmd As Button)
-        With_Dialog(Of Frm_HS_Auto)(Sub(X) X.CmdSave.PerformClick(), Sub() Cmd.PerformClick())
+        With_Dialog(Of Frm_HS_Auto)(Sub(X)
+                                        If Not X.CmdSave.Visible Then X.RadioButton2.Checked = True
+                                        X.CmdSave.PerformClick()
+                                    End Sub, Sub() Cmd.PerformClick())
     End Sub
     ' The accounting voucher posted for a treasury voucher: its debit and credit totals.
     Private Shared Function Posted(ByVal Code_KS As Long) As Long()
