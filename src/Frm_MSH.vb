@@ -107,6 +107,7 @@ Public Class Frm_MSH
             Case Z_SH.Ze_Noe_Main.zn_A_Price : Return New Frm_A_Price
             Case Z_SH.Ze_Noe_Main.zn_A_F_Tolid_Formula : Return New frm_A_Tolid_Formula
             Case Z_SH.Ze_Noe_Main.zn_A_Rialy : Return New Frm_A_Rialy_New
+            Case Z_SH.Ze_Noe_Main.zn_KH_Khadamat : Return New Frm_KH_Khadamat
             Case Z_SH.Ze_Noe_Main.zn_KH_T_DTL : Return New Frm_KH_T_Dtl
         End Select
         Return Nothing
