@@ -463,7 +463,7 @@ Partial Class Frm_KH_Khadamat
         Me.CmdSave.Name = "CmdSave"
         Me.CmdSave.Size = New System.Drawing.Size(100, 35)
         Me.CmdSave.TabIndex = 0
-        Me.CmdSave.BackColor = Sarresid.MdlsGraphic.G_Cmd_BackColor
+        Me.CmdSave.BackColor = System.Drawing.Color.SteelBlue
         Me.CmdSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.CmdSave.Text = "ذخيره"
         Me.ToltHelp.SetToolTip(Me.CmdSave, "(Ctrl + S)" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "بعد از تكميل اطلاعات مورد نياز با زدن اين كليد" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "اطلاعات بر روي بانك اطلاعاتي ذخيره مي شوند")
@@ -476,7 +476,7 @@ Partial Class Frm_KH_Khadamat
         Me.CmdSNew.Name = "CmdSNew"
         Me.CmdSNew.Size = New System.Drawing.Size(100, 35)
         Me.CmdSNew.TabIndex = 1
-        Me.CmdSNew.BackColor = Sarresid.MdlsGraphic.G_Cmd_BackColor
+        Me.CmdSNew.BackColor = System.Drawing.Color.SteelBlue
         Me.CmdSNew.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.CmdSNew.Text = "ثبت جديد"
         Me.ToltHelp.SetToolTip(Me.CmdSNew, "(Ctrl + N)" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "اضافه كردن اطلاعات جديد ")
@@ -489,7 +489,7 @@ Partial Class Frm_KH_Khadamat
         Me.CmdSEdit.Name = "CmdSEdit"
         Me.CmdSEdit.Size = New System.Drawing.Size(100, 35)
         Me.CmdSEdit.TabIndex = 2
-        Me.CmdSEdit.BackColor = Sarresid.MdlsGraphic.G_Cmd_BackColor
+        Me.CmdSEdit.BackColor = System.Drawing.Color.SteelBlue
         Me.CmdSEdit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.CmdSEdit.Text = "اصلاح ثبت"
         Me.ToltHelp.SetToolTip(Me.CmdSEdit, "(Enter)" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "اصلاح ثبت انتخاب شده")
@@ -502,7 +502,7 @@ Partial Class Frm_KH_Khadamat
         Me.CmdSDelete.Name = "CmdSDelete"
         Me.CmdSDelete.Size = New System.Drawing.Size(100, 35)
         Me.CmdSDelete.TabIndex = 3
-        Me.CmdSDelete.BackColor = Sarresid.MdlsGraphic.G_Cmd_BackColor
+        Me.CmdSDelete.BackColor = System.Drawing.Color.SteelBlue
         Me.CmdSDelete.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.CmdSDelete.Text = "حذف ثبت"
         Me.ToltHelp.SetToolTip(Me.CmdSDelete, "(Delete)" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "حذف ثبت انتخاب شده")
@@ -514,7 +514,7 @@ Partial Class Frm_KH_Khadamat
         Me.CmdExit.Name = "CmdExit"
         Me.CmdExit.Size = New System.Drawing.Size(100, 35)
         Me.CmdExit.TabIndex = 4
-        Me.CmdExit.BackColor = Sarresid.MdlsGraphic.G_Cmd_BackColor
+        Me.CmdExit.BackColor = System.Drawing.Color.SteelBlue
         Me.CmdExit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.CmdExit.Text = "خروج"
         Me.ToltHelp.SetToolTip(Me.CmdExit, "(Esc) - (F12)" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "بستن فرم")
