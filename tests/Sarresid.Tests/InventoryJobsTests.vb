@@ -41,6 +41,11 @@ Public Class InventoryJobsTests
             .Code_User = Val(E_Data.Find_Data(Nothing, "Select Min(Code_User) From User_Setting"))
             .Sanad_New = True : .Sanad_Edit = True : .Sanad_Delete = True : .Sanad_View = True
         End With
+        ' A new period has no inventory settings row until the settings form first loads.
+        If E_Data.Find_Data(Nothing, "Select Count(*) From A_Setting") = 0 Then
+            Dim S As New Frm_A_Setting
+            S.Show() : S.Close()
+        End If
         Exec("Update A_Setting Set Len_Kala = 0")
         For Each H As String In {"5401", "5402", "5403"}
             Exec("Delete From H_Hesab Where Code_H = @p0", H)
