@@ -438,28 +438,13 @@ Public Class AccountingJobsTests
         Assert.Equal(Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301")), Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301")))
         Q("Delete From HS_Sanad Where Code_S = 7301")
     End Sub
-    ' Period 7301 of company 1 (dates of 1482) receives the opening voucher; In runs while it is open.
+    ' Period 7301 (dates of 1482) with the chart's levels and groups, as a person defines them there.
     Private Shared Sub Period_7301(ByVal Make As Boolean, Optional ByVal [In] As Action = Nothing)
-        ESH_SData.Sql_Command(Nothing, "Delete From E_Dore Where Code_Dore = 7301")
-        ESH_SData.Sql_Command(Nothing, "Drop Schema If Exists EHS_Maly_1_7301 Cascade")
-        If Not Make Then Exit Sub
-        Dim P As New Frm_ST_Dore
-        P.Show()
-        P.TextBox1.Text = 7301 : P.TextBox2.Text = "دوره 7301" : P.Z_SH_Company.z_ID = 1
-        P.Z_Date1.Text = "1482/01/01" : P.Z_Date2.Text = "1482/12/29"
-        P.CmdSave_Click(Nothing, Nothing)
-        P.Close()
-        Dim Keep As ESH.Data.Databank = E_Data
-        Try
-            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 7301, True))
-            ' The levels and groups of the chart, as a person defines them in the new period.
-            Q("Insert Into H_Sotoh Select * From EHS_Maly_1_1.dbo.H_Sotoh Where Code_Sath Not In (Select Code_Sath From H_Sotoh)")
-            Q("Insert Into H_Groh Select * From EHS_Maly_1_1.dbo.H_Groh Where Code_Groh Not In (Select Code_Groh From H_Groh)")
-            If [In] IsNot Nothing Then [In]()
-        Finally
-            E_Data = Keep
-            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 1, True))
-        End Try
+        New_Period(7301, "1482", Make, Sub()
+                                           Q("Insert Into H_Sotoh Select * From EHS_Maly_1_1.dbo.H_Sotoh Where Code_Sath Not In (Select Code_Sath From H_Sotoh)")
+                                           Q("Insert Into H_Groh Select * From EHS_Maly_1_1.dbo.H_Groh Where Code_Groh Not In (Select Code_Groh From H_Groh)")
+                                           If [In] IsNot Nothing Then [In]()
+                                       End Sub)
     End Sub
 
     <Fact>

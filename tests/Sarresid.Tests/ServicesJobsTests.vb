@@ -2,35 +2,6 @@ Imports Sarresid
 
 ' The services invoice (issue 14, menu Mt_KH_Khadamat), through the list the menu opens. Codes 56xx.
 Public Class ServicesJobsTests
-    Private Shared Function Exec(ByVal Sql As String, ParamArray V As Object()) As Boolean
-        Dim P As New ESH.Data.Databank.ESH_ParametrCollection
-        For i As Integer = 0 To V.Length - 1
-            P.Add("@p" & i, If(TypeOf V(i) Is String, SqlDbType.VarChar, SqlDbType.Int), V(i))
-        Next
-        Return E_Data.ExecuteNonquery(Nothing, Sql, CommandType.Text, P.Params, True, 0)
-    End Function
-    ' A modal dialog the form opens is answered from a timer that runs inside its modal loop.
-    Private Shared Sub On_Modal(Of T As Form)(ByVal Act As Action(Of T))
-        Dim Tm As New Timer With {.Interval = 50}
-        AddHandler Tm.Tick, Sub()
-                                Dim F As T = Application.OpenForms.OfType(Of T).LastOrDefault
-                                If F Is Nothing OrElse Not F.Modal Then Exit Sub
-                                Tm.Stop()
-                                Try
-                                    Act(F)
-                                Finally
-                                    F.Close()
-                                    ' A dialog that refuses to close (the voucher dialog after a refused save) is
-                                    ' closed anyway, so the test fails on its result instead of waiting.
-                                    If Not F.IsDisposed AndAlso F.Visible Then
-                                        Dim C = F.GetType.GetField("isClose", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                        If C IsNot Nothing Then C.SetValue(F, True)
-                                        F.Close()
-                                    End If
-                                End Try
-                            End Sub
-        Tm.Start()
-    End Sub
     Private Shared Sub Line(ByVal K As Frm_KH_Khadamat, ByVal Cmd As Button, ByVal Code_KHS As Integer, ByVal Num As Integer, ByVal Price As Integer, ByVal Takhfif As Integer)
         On_Modal(Of Frm_KH_Khadamat_Dtl)(Sub(D)
                                              If Code_KHS > 0 Then D.Z_KH_DTL.z_ID = Code_KHS

@@ -529,27 +529,10 @@ Public Class TreasuryJobsTests
         Assert.DoesNotContain(Later, Codes)
     End Sub
 
-    ' Period 6301 of company 1 (dates of 1484) made as the period form makes it, its database
-    ' made on its first open, with our accounts; or removed.
+    ' Period 6301 (dates of 1484) with our accounts, which the bank and cash-box rows name, as a
+    ' person defines them there.
     Private Shared Sub Period_6301(ByVal Make As Boolean)
-        ESH_SData.Sql_Command(Nothing, "Delete From E_Dore Where Code_Dore = 6301")
-        ESH_SData.Sql_Command(Nothing, "Drop Schema If Exists EHS_Maly_1_6301 Cascade")
-        If Not Make Then Exit Sub
-        Dim P As New Frm_ST_Dore
-        P.Show()
-        P.TextBox1.Text = 6301 : P.TextBox2.Text = "دوره 6301" : P.Z_SH_Company.z_ID = 1
-        P.Z_Date1.Text = "1484/01/01" : P.Z_Date2.Text = "1484/12/29"
-        P.CmdSave_Click(Nothing, Nothing)
-        P.Close()
-        Dim Keep As ESH.Data.Databank = E_Data
-        Try
-            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 6301, True))
-            ' Our accounts, which the bank and cash-box rows name, as a person defines them there.
-            Q("Insert Into H_Hesab Select * From EHS_Maly_1_1.dbo.H_Hesab Where Code_H Like '63%'")
-        Finally
-            E_Data = Keep
-            Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 1, True))
-        End Try
+        New_Period(6301, "1484", Make, Sub() Q("Insert Into H_Hesab Select * From EHS_Maly_1_1.dbo.H_Hesab Where Code_H Like '63%'"))
     End Sub
 
     ' An open issued cheque carried to the next period: listed first, then closed here (BGN 10)
