@@ -56,6 +56,7 @@ Partial Class Frm_KH_Khadamat
         Me.CmdSEdit = New System.Windows.Forms.Button()
         Me.CmdSDelete = New System.Windows.Forms.Button()
         Me.CmdExit = New System.Windows.Forms.Button()
+        Me.cmdPrint = New System.Windows.Forms.Button()
         Me.GRP.SuspendLayout()
         Me.GroupBox3.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
@@ -454,6 +455,7 @@ Partial Class Frm_KH_Khadamat
         Me.GroupBox1.Controls.Add(Me.CmdSEdit)
         Me.GroupBox1.Controls.Add(Me.CmdSDelete)
         Me.GroupBox1.Controls.Add(Me.CmdExit)
+        Me.GroupBox1.Controls.Add(Me.cmdPrint)
         Me.GroupBox1.TabStop = False
         '
         'CmdSave
@@ -520,6 +522,17 @@ Partial Class Frm_KH_Khadamat
         Me.ToltHelp.SetToolTip(Me.CmdExit, "(Esc) - (F12)" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "بستن فرم")
         Me.CmdExit.UseVisualStyleBackColor = False
         Me.CmdExit.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        '
+        'cmdPrint
+        '
+        Me.cmdPrint.Location = New System.Drawing.Point(113, 22)
+        Me.cmdPrint.Name = "cmdPrint"
+        Me.cmdPrint.Size = New System.Drawing.Size(100, 35)
+        Me.cmdPrint.TabIndex = 5
+        Me.cmdPrint.BackColor = System.Drawing.Color.SteelBlue
+        Me.cmdPrint.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdPrint.Text = "چاپ"
+        Me.cmdPrint.UseVisualStyleBackColor = False
         '
         'Frm_KH_Khadamat
         '
@@ -599,4 +612,5 @@ Partial Class Frm_KH_Khadamat
     Friend WithEvents CmdSEdit As System.Windows.Forms.Button
     Friend WithEvents CmdSDelete As System.Windows.Forms.Button
     Friend WithEvents CmdExit As System.Windows.Forms.Button
+    Friend WithEvents cmdPrint As System.Windows.Forms.Button
 End Class

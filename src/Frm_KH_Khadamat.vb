@@ -132,6 +132,11 @@ L0:     E_Error.Error_Box(Err, Me, "L_Data_" & Me.Text)
         If S_Data() Then Me.DialogResult = Windows.Forms.DialogResult.Yes
     End Sub
 
+    ''' <summary>Prints the saved invoice through the program's own services-invoice print.</summary>
+    Public Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
+        If TableCode > 0 Then MDL_KH_Print_Faktor(Me, TableCode)
+    End Sub
+
     ''' <summary>The header under its (maybe new) number and its lines from the scratch table, then the voucher, in one transaction.</summary>
     Private Function S_Data() As Boolean
         Dim Code_KH As Long = Val(txtCode.Text)

@@ -168,21 +168,15 @@ Module Mdls_Khadamat
     Public Function MDL_KH_Print_Faktor(ByVal Meform As Form, ByVal Code_KH As Int64) As Boolean
         Dim DT_F As New DataSet
         Dim Name_Hazf_Rep As String = ""
-        Dim da_H As New SqlClient.SqlDataAdapter
         ' In this Boolean function, Nothing converts to False.
         If E_Data.Open_Data(Meform, DT_F, "Select Code_KH as [شماره فاكتور], Date_KH as [تاريخ فاكتور],SN_KH as [سريال],Code_H as [كد حساب],Code_SF as [كد سرفصل],Code_Pr as [كد پروژه], Code_Hz as [مركز هزينه],Sharh_KH as [شرح],Name_KH as [نام],Tavasot as [توسط],Tel as [تلفن],Takhfif_KH as [تخفيف],Price_Kol as [مبلغ قابل پرداخت]  From KH_Khadamat Where Code_KH =" & Code_KH, Nothing, "فاكتور") = False Then Return Nothing
         Name_Hazf_Rep = "HS_KH_F"
-        da_H.SelectCommand = New SqlClient.SqlCommand("Select ID_KH as [شماره ثبت],Code_KH as [كد فاكتور],Code_KHS as [كد خدمات], Sharh as [شرح خدمات],Num_KH as [تعداد],Price as [مبلغ],Takhfif as [تخفیف جزء] From KH_Khadamat_DTL Where Code_KH = " & Code_KH, E_Data.Con)
-        da_H.Fill(DT_F, "اقلام فاكتور")
-        da_H.SelectCommand = New SqlClient.SqlCommand("Select Code_KHS as [كد خدمات],Name_KHS as [نام خدمات],Code_VH as [كد واحد], Code_H as [كد حساب], Code_SF as [سرفصل] From KH_T_DTL ", E_Data.Con)
-        da_H.Fill(DT_F, "خدمات")
-        da_H.SelectCommand = New SqlClient.SqlCommand("Select A_Hazine.Code_AHZ as [كد],Name_AHZ as [عنوان هزينه],Name_FHZ as [شرح هزينه],Ravesh as [روش],Darsad as [درصد],Noe as [نوع],Price_H as [مبلغ] From A_Hazine Inner Join A_T_Hazine ON A_Hazine.Code_AHZ = A_T_Hazine.Code_AHZ Where Code_KH = " & Code_KH, E_Data.Con)
-        da_H.Fill(DT_F, "هزينه ها")
+        E_Data.Open_Data(Meform, DT_F, "Select ID_KH as [شماره ثبت],Code_KH as [كد فاكتور],Code_KHS as [كد خدمات], Sharh as [شرح خدمات],Num_KH as [تعداد],Price as [مبلغ],Takhfif as [تخفیف جزء] From KH_Khadamat_DTL Where Code_KH = " & Code_KH, , "اقلام فاكتور")
+        E_Data.Open_Data(Meform, DT_F, "Select Code_KHS as [كد خدمات],Name_KHS as [نام خدمات],Code_VH as [كد واحد], Code_H as [كد حساب], Code_SF as [سرفصل] From KH_T_DTL ", , "خدمات")
+        E_Data.Open_Data(Meform, DT_F, "Select A_Hazine.Code_AHZ as [كد],Name_AHZ as [عنوان هزينه],Name_FHZ as [شرح هزينه],Ravesh as [روش],Darsad as [درصد],Noe as [نوع],Price_H as [مبلغ] From A_Hazine Inner Join A_T_Hazine ON A_Hazine.Code_AHZ = A_T_Hazine.Code_AHZ Where Code_KH = " & Code_KH, , "هزينه ها")
         ' Only commissions flagged for printing are listed; a null flag counts as 0.
-        da_H.SelectCommand = New SqlClient.SqlCommand("Select A_Vizit.Code_AV as [كد],Name_AV as [نام واسطه],Ravesh as [روش],Darsad as [درصد],Noe as [نوع],Vaset as [به حساب واسط] From A_Vizit Inner Join A_T_Vizitor ON A_Vizit.Code_AV = A_T_Vizitor.Code_AV Where isnull(chap,0) <> 0 AND Code_KH = " & Code_KH, E_Data.Con)
-        da_H.Fill(DT_F, "واسطه ها")
-        da_H.SelectCommand = New SqlClient.SqlCommand("Select Code_VH as [كد واحد],Name_VH as [واحد شمارش]  from A_Vahed", E_Data.Con)
-        da_H.Fill(DT_F, "واحد شمارش")
+        E_Data.Open_Data(Meform, DT_F, "Select A_Vizit.Code_AV as [كد],Name_AV as [نام واسطه],Ravesh as [روش],Darsad as [درصد],Noe as [نوع],Vaset as [به حساب واسط] From A_Vizit Inner Join A_T_Vizitor ON A_Vizit.Code_AV = A_T_Vizitor.Code_AV Where isnull(chap,0) <> 0 AND Code_KH = " & Code_KH, , "واسطه ها")
+        E_Data.Open_Data(Meform, DT_F, "Select Code_VH as [كد واحد],Name_VH as [واحد شمارش]  from A_Vahed", , "واحد شمارش")
         Return Mdl_Reprot_Load(Meform, DT_F, Name_Hazf_Rep, "فاكتور خدمات", True, True, True, True, "", 0, "-1")
     End Function
 End Module

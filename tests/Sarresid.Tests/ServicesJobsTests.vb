@@ -78,6 +78,11 @@ Public Class ServicesJobsTests
         KE.TableCode = 5601
         KE.Show()
         Assert.Equal("5601", KE.Z_S_Hesab.z_ID & "")
+        ' Its print lists the header and both lines.
+        Dim Printed As New List(Of Integer)
+        On_Modal(Of Form)(Sub(R) Printed.AddRange(R.Controls.OfType(Of TabControl).Single.TabPages.Cast(Of TabPage).Take(2).Select(Function(P) CType(P.Controls(0).Tag, DataTable).Rows.Count)))
+        KE.cmdPrint.PerformClick()
+        Assert.Equal({1, 2}, Printed)
         KE.DGW.CurrentCell = KE.DGW.Rows(1).Cells(1)
         Line(KE, KE.CmdSEdit, 0, 4, 500, 0)
         Assert.Equal(3800, KE.Price_Mandeh.z_Price)
