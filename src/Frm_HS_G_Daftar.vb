@@ -5,22 +5,7 @@ Imports Sarresid.Mdls_Sanad
 ''' over an optional date and voucher range. MDL_HS_G_Daftar builds and shows it.
 ''' </summary>
 Public Class Frm_HS_G_Daftar
-    Public TableCode As Long
-    Public TableName As String
-
-    Public Sub New()
-        InitializeComponent()
-        Z_Date1.Text = Dore_S_Date
-        Z_Date2.Text = Dore_E_Date
-    End Sub
-
-    Private Sub FrmClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Mdl_FrmClosing(Me, Nothing)
-    End Sub
-
-    Private Sub CmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdExit.Click
-        Me.Close()
-    End Sub
+    Inherits Frm_HS_G_Base
 
     ''' <summary>
     ''' The arguments of MDL_HS_G_Daftar, in its order; Nothing when no account or detail account
@@ -45,10 +30,7 @@ Public Class Frm_HS_G_Daftar
     End Function
 
     Private Function Args() As Object()
-        Dim S1, S2 As Long
-        Dim D1, D2 As String
-        If CHB_Sanad.Checked Then S1 = Val(txtSanad1.Text) : S2 = Val(txtSanad2.Text)
-        If CHB_Date.Checked Then D1 = Z_Date1.Text : D2 = Z_Date2.Text
+        Range_Where()
         Dim A As Object() = Daftar_Args(Z_Hesab1.z_ID & "", Val(Z_Sarfasl1.z_ID), S1, S2, D1, D2)
         If A Is Nothing Then
             E_Error.EmptyError(Z_Hesab1, Z_Hesab1.z_Caption, "")
@@ -78,12 +60,5 @@ Public Class Frm_HS_G_Daftar
             Str_Save &= IIf(i = 0, "", "@#@") & Replace(A(i) & "", "'", "char(39)")
         Next
         MDL_Form_Load(Me, New Frm_Report_Save(A(2), Str_Save, "", "", A(1), 0), Nothing, Nothing, False, True)
-    End Sub
-
-    Private Sub CheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHB_Sanad.CheckedChanged, CHB_Date.CheckedChanged
-        txtSanad1.Enabled = CHB_Sanad.Checked
-        txtSanad2.Enabled = CHB_Sanad.Checked
-        Z_Date1.Enabled = CHB_Date.Checked
-        Z_Date2.Enabled = CHB_Date.Checked
     End Sub
 End Class

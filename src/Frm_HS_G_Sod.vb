@@ -7,25 +7,14 @@ Imports Sarresid.Mdls_Sanad
 ''' Frm_HS_Prv shows it with the net profit (sum of credits less sum of debits).
 ''' </summary>
 Public Class Frm_HS_G_Sod
-    Public TableCode As Long
-    Public TableName As String
+    Inherits Frm_HS_G_Base
 
     Public Sub New()
         InitializeComponent()
-        Z_Date1.Text = Dore_S_Date
-        Z_Date2.Text = Dore_E_Date
         For x As Integer = 0 To Mdls_Hesab.H_Sath.Length - 1
             CMB_Sath.Items.Add(Mdls_Hesab.H_Sath(x).Name_Sath)
         Next
         If CMB_Sath.Items.Count > 0 Then CMB_Sath.SelectedIndex = 0
-    End Sub
-
-    Private Sub FrmClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Mdl_FrmClosing(Me, Nothing)
-    End Sub
-
-    Private Sub CmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdExit.Click
-        Me.Close()
     End Sub
 
     Public Shared Function Sod_SQL(ByVal Code_Sath As Integer, ByVal xWhere As String) As String
@@ -40,22 +29,7 @@ Public Class Frm_HS_G_Sod
 
     Private Sub CmdReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdReport.Click
         If CMB_Sath.SelectedIndex < 0 Then Exit Sub
-        Dim S1, S2 As Long
-        Dim D1, D2 As String
-        If CHB_Sanad.Checked Then S1 = Val(txtSanad1.Text) : S2 = Val(txtSanad2.Text)
-        If CHB_Date.Checked Then D1 = Z_Date1.Text : D2 = Z_Date2.Text
         Dim Code_Sath As Integer = Mdls_Hesab.H_Sath(CMB_Sath.SelectedIndex).Code_Sath
-        Dim S_Name As String = "Tmp_HS_Trz_Pr_" & ID_SYS_TMP
-        If Not E_Data.Sql_Command(Me, " Del_Filde " & S_Name, True, "", Nothing) Then Exit Sub
-        If Not E_Data.Sql_Command(Me, " Create View " & S_Name & Sod_SQL(Code_Sath, Frm_HS_G_Rozname.Sanad_Where(S1, S2, D1, D2)), True, "", Nothing) Then Exit Sub
-        Mdl_HS_G_Taraz(Me, "", Zen_Noe_HSG.zn_HSG_Sod, Me.Text, 0, 0, IIf(D1 <> Nothing, "از تاريخ " & D1 & " تا " & D2, ""), Nothing, False, False, True, False, False, Nothing, Code_Sath)
-        E_Data.Sql_Command(Me, " Del_Filde " & S_Name, True, "", Nothing)
-    End Sub
-
-    Private Sub CheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHB_Sanad.CheckedChanged, CHB_Date.CheckedChanged
-        txtSanad1.Enabled = CHB_Sanad.Checked
-        txtSanad2.Enabled = CHB_Sanad.Checked
-        Z_Date1.Enabled = CHB_Date.Checked
-        Z_Date2.Enabled = CHB_Date.Checked
+        Show_View("Tmp_HS_Trz_Pr_" & ID_SYS_TMP, Sod_SQL(Code_Sath, Range_Where()), Zen_Noe_HSG.zn_HSG_Sod, Me.Text, Code_Sath)
     End Sub
 End Class
