@@ -11,10 +11,12 @@ Imports ESH.Error
 ''' of A_Setting. The goods, warehouses and what they name are added there where missing.
 ''' </summary>
 Public Class Frm_A_Dore
-    Public TableCode As Long
-    Public TableName As String
-    Private Name_Dore_2 As String
-    Private Date_Dore_2 As String
+    Inherits Frm_Dore_Base
+
+    Public Sub New()
+        Name = "Frm_A_Dore"
+        Text = "انتقال انبار به سال بعد"
+    End Sub
 
     ''' <summary>
     ''' The stock at the end of the date given, per warehouse and good, with its unit value.
@@ -26,40 +28,12 @@ Public Class Frm_A_Dore
                "Group By M.Code_AN,M.Code_K,K.Name_K,K.Code_VH Having Sum(Num_F * Noe_FF) > 0"
     End Function
 
-    Private Sub FrmClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Mdl_FrmClosing(Me, Nothing)
-    End Sub
-
-    Public Sub CmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdExit.Click
-        Me.Close()
-    End Sub
-
-    Private Sub Frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The same list and item text as Frm_HS_Dore.
-        ESH_SData.FillComboBox(Me, CMB_Dore, String.Format("SELECT D.Name_Dore + ' - ' + C.Name_Comp " &
-                "FROM dbo.E_Company AS C " &
-                "INNER JOIN dbo.E_Dore AS D ON C.Code_Comp = D.Code_Comp " &
-                "Where D.Code_Dore <> {0} AND D.Code_Comp = {1} " &
-                "Order By Date_S Desc", Mdls_Sarresid.Dore_Code, Company_Code))
-        CmdSave.Enabled = CMB_Dore.Items.Count > 0
-        If CMB_Dore.Items.Count > 0 Then CMB_Dore.SelectedIndex = 0
+    Protected Overrides Sub SMA()
         E_Data.SMA(Me, DGW, "Select Code_AN as [انبار],Code_K as [كد كالا],Name_K as [نام كالا],Num_M as [موجودي],Price_M as [نرخ] From (" & Stock_SQL(Dore_E_Date) & ") T Order By Code_AN,Code_K", 4)
     End Sub
 
-    Private Sub CMB_Dore_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMB_Dore.SelectedIndexChanged
-        Dim Code_Dore_id_2, Code_Comp_id_2 As Long
-        Code_Dore_id_2 = ESH_SData.Find_Dual_Data(Me, "SELECT D.Code_Dore,D.Code_Comp,D.Date_S FROM dbo.E_Company AS C INNER JOIN dbo.E_Dore AS D ON C.Code_Comp = D.Code_Comp " &
-            " Where D.Name_Dore + ' - ' + C.Name_Comp ='" & Replace(CMB_Dore.SelectedItem.ToString(), "'", "''") & "'", Code_Comp_id_2, Date_Dore_2)
-        Name_Dore_2 = Mdls_Sarresid.Dore_Name_DB(Code_Comp_id_2, Code_Dore_id_2)
-    End Sub
-
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
-        If CMB_Dore.SelectedIndex = -1 Then
-            E_Error.EmptyError(CMB_Dore, "دوره مالي ")
-            Exit Sub
-        End If
-        If DGW.Rows.Count = 0 Then Exit Sub
-        If E_Error.MDL_MsgBox("آیا مایل به انتقال موجودي انبارها به " & CMB_Dore.Text & " هستید؟", ESH_Error.Noe_Msgbox.vbQuestion_YesNo, Me.Text) <> MsgBoxResult.Yes Then Exit Sub
+        If Not Asked("موجودي انبارها", DGW.Rows.Count > 0) Then Exit Sub
         If Transfer(Me, Name_Dore_2, Dore_E_Date, Date_Dore_2) Then
             E_Error.MDL_MsgBox("موجودي انبارها به دوره جديد منتقل شد", ESH_Error.Noe_Msgbox.vbInformation_Ok, "")
             Me.DialogResult = Windows.Forms.DialogResult.Yes

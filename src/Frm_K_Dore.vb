@@ -11,9 +11,12 @@ Imports ESH.Error
 ''' A cheque whose number the next period already holds is left.
 ''' </summary>
 Public Class Frm_K_Dore
-    Public TableCode As Long
-    Public TableName As String
-    Private Name_Dore_2 As String
+    Inherits Frm_Dore_Base
+
+    Public Sub New()
+        Name = "Frm_K_Dore"
+        Text = "انتقال چكها به دوره بعد"
+    End Sub
 
     ''' <summary>
     ''' Issued: blank leaves, guarantee and dated cheques; received: guarantee, dated and on-demand
@@ -52,44 +55,13 @@ Public Class Frm_K_Dore
         Return S.ToArray
     End Function
 
-    Private Sub FrmClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Mdl_FrmClosing(Me, Nothing)
-    End Sub
-
-    Public Sub CmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdExit.Click
-        Me.Close()
-    End Sub
-
-    Private Sub Frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The same list and item text as Frm_HS_Dore.
-        ESH_SData.FillComboBox(Me, CMB_Dore, String.Format("SELECT D.Name_Dore + ' - ' + C.Name_Comp " &
-                "FROM dbo.E_Company AS C " &
-                "INNER JOIN dbo.E_Dore AS D ON C.Code_Comp = D.Code_Comp " &
-                "Where D.Code_Dore <> {0} AND D.Code_Comp = {1} " &
-                "Order By Date_S Desc", Mdls_Sarresid.Dore_Code, Company_Code))
-        CmdSave.Enabled = CMB_Dore.Items.Count > 0
-        If CMB_Dore.Items.Count > 0 Then CMB_Dore.SelectedIndex = 0
-        SMA()
-    End Sub
-
-    Sub SMA()
+    Protected Overrides Sub SMA()
         E_Data.SMA(Me, DGW, "Select 'صادره' as [نوع],Code_Check as [شماره],Price as [مبلغ],Date_V as [تاريخ سررسيد],Babat as [بابت],Code_K_Noe as [وضعيت] From K_Check_S Where BGN <> 10 AND Code_K_Noe In (" & Open_States(False) & ")" &
                 " Union All Select 'دريافتي',Code_VC,Price,Date_V,Babat,Code_K_Noe From K_V_Check Where BGN <> 10 AND Code_K_Noe In (" & Open_States(True) & ")", 2)
     End Sub
 
-    Private Sub CMB_Dore_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMB_Dore.SelectedIndexChanged
-        Dim Code_Dore_id_2, Code_Comp_id_2 As Long
-        Code_Dore_id_2 = ESH_SData.Find_Dual_Data(Me, "SELECT D.Code_Dore,D.Code_Comp FROM dbo.E_Company AS C INNER JOIN dbo.E_Dore AS D ON C.Code_Comp = D.Code_Comp " &
-            " Where D.Name_Dore + ' - ' + C.Name_Comp ='" & Replace(CMB_Dore.SelectedItem.ToString(), "'", "''") & "'", Code_Comp_id_2)
-        Name_Dore_2 = Mdls_Sarresid.Dore_Name_DB(Code_Comp_id_2, Code_Dore_id_2)
-    End Sub
-
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
-        If CMB_Dore.SelectedIndex = -1 Then
-            E_Error.EmptyError(CMB_Dore, "دوره مالي ")
-            Exit Sub
-        End If
-        If E_Error.MDL_MsgBox("آیا مایل به انتقال چكهاي باز به " & CMB_Dore.Text & " هستید؟", ESH_Error.Noe_Msgbox.vbQuestion_YesNo, Me.Text) <> MsgBoxResult.Yes Then Exit Sub
+        If Not Asked("چكهاي باز", True) Then Exit Sub
         If Transfer(Me, Name_Dore_2) Then
             E_Error.MDL_MsgBox("چكهاي باز به دوره جديد منتقل شد", ESH_Error.Noe_Msgbox.vbInformation_Ok, "")
             SMA()

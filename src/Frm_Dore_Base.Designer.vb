@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Frm_K_Dore
+Partial Class Frm_Dore_Base
     Inherits ESH.Tools.Form
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -69,7 +69,7 @@ Partial Class Frm_K_Dore
         Me.CmdExit.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.CmdExit.Anchor = CType(6, System.Windows.Forms.AnchorStyles)
         '
-        'Frm_K_Dore
+        'Frm_Dore_Base
         '
         Me.ClientSize = New System.Drawing.Size(660, 425)
         Me.Controls.Add(Me.Label1)
@@ -78,10 +78,10 @@ Partial Class Frm_K_Dore
         Me.Controls.Add(Me.CmdSave)
         Me.Controls.Add(Me.CmdExit)
         Me.CancelButton = Me.CmdExit
-        Me.Name = "Frm_K_Dore"
+        Me.Name = "Frm_Dore_Base"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "انتقال چكها به دوره بعد"
+        Me.Text = "انتقال به دوره بعد"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
