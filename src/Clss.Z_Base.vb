@@ -2,12 +2,41 @@
 ''' The common box of the program's pickers (Z_SH, Z_Select, Z_Hesab, Z_Sarfasl): a caption, a code
 ''' typed in or picked from the kind's own list ("..." or F2), and the name found for that code.
 ''' z_ID is the code as typed; Text is the name, empty (= Nothing) while no record has that code.
+''' A picker of a table's rows (Z_SH, Z_Select) names the table z_Filde_Name, its code column
+''' z_ID_Name and its name column z_Name_Name, and finds the name through Table_Name.
 ''' </summary>
 Public MustInherit Class Z_Base
 #Region "Dim"
     Public Event Z_KeyLost(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
     Public Event Z_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
     Private x_Old_Code As String = ""
+    Private x_Filde_Name As String
+    Private x_ID_Name As String
+    Private x_Name_Name As String
+    Public Property z_Filde_Name() As String
+        Get
+            Return x_Filde_Name
+        End Get
+        Set(ByVal value As String)
+            x_Filde_Name = value
+        End Set
+    End Property
+    Public Property z_ID_Name() As String
+        Get
+            Return x_ID_Name
+        End Get
+        Set(ByVal value As String)
+            x_ID_Name = value
+        End Set
+    End Property
+    Public Property z_Name_Name() As String
+        Get
+            Return x_Name_Name
+        End Get
+        Set(ByVal value As String)
+            x_Name_Name = value
+        End Set
+    End Property
     Public Property z_Caption() As String
         Get
             Return lblCaption.Text
@@ -22,6 +51,14 @@ Public MustInherit Class Z_Base
         End Get
         Set(ByVal value As String)
             lblName.Text = value
+        End Set
+    End Property
+    Public Overridable Property z_ID() As Object
+        Get
+            Return Code_Text
+        End Get
+        Set(ByVal value As Object)
+            Code_Text = Convert.ToString(value)
         End Set
     End Property
     Protected Property Code_Text() As String
@@ -39,6 +76,16 @@ Public MustInherit Class Z_Base
     ''' <summary>Opens the kind's own list; the code picked, or Nothing.</summary>
     Protected MustOverride Function Select_Code() As String
     Protected MustOverride Sub Raise_Change()
+    ''' <summary>The name of the row of z_Filde_Name with code xCode among the rows of xWhere (beginning with AND), or Nothing.</summary>
+    Protected Function Table_Name(ByVal xCode As String, ByVal xWhere As String) As String
+        If x_Filde_Name = Nothing Or x_ID_Name = Nothing Or x_Name_Name = Nothing Or E_Data Is Nothing Then Return Nothing
+        Dim DS As New DataSet
+        If Not E_Data.Open_Data(Me.FindForm, DS, "Select " & x_ID_Name & "," & x_Name_Name & " From " & x_Filde_Name & " Where 1 = 1 " & xWhere, Nothing, "DB") Then Return Nothing
+        For Each R As DataRow In DS.Tables("DB").Rows
+            If Convert.ToString(R(0)).Trim = xCode Then Return Convert.ToString(R(1))
+        Next
+        Return Nothing
+    End Function
 
     ''' <summary>Looks the typed code up and shows its name; True when the box is empty or the code was found.</summary>
     Friend Function Check_Code() As Boolean

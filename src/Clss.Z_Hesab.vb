@@ -27,14 +27,6 @@ Public Class Z_Hesab
             txtCode.AutoCompleteSource = IIf(value, AutoCompleteSource.CustomSource, AutoCompleteSource.None)
         End Set
     End Property
-    Public Property z_ID() As Object
-        Get
-            Return Code_Text
-        End Get
-        Set(ByVal value As Object)
-            Code_Text = Convert.ToString(value)
-        End Set
-    End Property
 #End Region
     Private Function Hesab_Codes() As List(Of String)
         Hesab_Codes = New List(Of String)

@@ -55,9 +55,6 @@ Public Class Z_SH
     End Enum
     Public Event Z_Change(ByVal sender As Object)
     Private x_Noe As Ze_Noe_Main
-    Private x_Filde_Name As String
-    Private x_ID_Name As String
-    Private x_Name_Name As String
     Private x_SQL As String
     Private x_SQL_Anbar As String
     Private x_NoeCode As Long
@@ -67,30 +64,6 @@ Public Class Z_SH
         End Get
         Set(ByVal value As Ze_Noe_Main)
             x_Noe = value
-        End Set
-    End Property
-    Public Property z_Filde_Name() As String
-        Get
-            Return x_Filde_Name
-        End Get
-        Set(ByVal value As String)
-            x_Filde_Name = value
-        End Set
-    End Property
-    Public Property z_ID_Name() As String
-        Get
-            Return x_ID_Name
-        End Get
-        Set(ByVal value As String)
-            x_ID_Name = value
-        End Set
-    End Property
-    Public Property z_Name_Name() As String
-        Get
-            Return x_Name_Name
-        End Get
-        Set(ByVal value As String)
-            x_Name_Name = value
         End Set
     End Property
     ''' <summary>A condition added to the kind's records, beginning with AND.</summary>
@@ -121,7 +94,7 @@ Public Class Z_SH
         End Set
     End Property
     ''' <summary>The code, "0" while the box is empty.</summary>
-    Public Property z_ID() As Object
+    Public Overrides Property z_ID() As Object
         Get
             If Code_Text = "" Then Return "0"
             Return Code_Text
@@ -144,13 +117,7 @@ Public Class Z_SH
         Return False
     End Function
     Protected Overrides Function Find_Name(ByVal xCode As String) As String
-        If x_Filde_Name = Nothing Or x_ID_Name = Nothing Or x_Name_Name = Nothing Or E_Data Is Nothing Then Return Nothing
-        Dim DS As New DataSet
-        If Not E_Data.Open_Data(Me.FindForm, DS, "Select " & x_ID_Name & "," & x_Name_Name & " From " & x_Filde_Name & " Where 1 = 1 " & x_SQL, Nothing, "DB") Then Return Nothing
-        For Each R As DataRow In DS.Tables("DB").Rows
-            If Convert.ToString(R(0)).Trim = xCode Then Return Convert.ToString(R(1))
-        Next
-        Return Nothing
+        Return Table_Name(xCode, x_SQL)
     End Function
     Protected Overrides Function Select_Code() As String
         Dim xCode As Long

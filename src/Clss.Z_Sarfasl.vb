@@ -25,7 +25,7 @@ Public Class Z_Sarfasl
             x_obj_Hesab = value
         End Set
     End Property
-    Public Property z_ID() As Object
+    Public Overrides Property z_ID() As Object
         Get
             Return CLng(Val(Code_Text))
         End Get

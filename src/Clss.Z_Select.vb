@@ -6,42 +6,15 @@ Public Class Z_Select
     Inherits Z_Base
 #Region "Dim"
     Public Event Z_Change(ByVal sender As Object, ByVal e As System.EventArgs)
-    Private x_Filde_Name As String
     Private x_Form_Name As String
-    Private x_ID_Name As String
-    Private x_Name_Name As String
     Private x_SQL_Filter As String
     Private x_SQL_Select As String
-    Public Property z_Filde_Name() As String
-        Get
-            Return x_Filde_Name
-        End Get
-        Set(ByVal value As String)
-            x_Filde_Name = value
-        End Set
-    End Property
     Public Property z_Form_Name() As String
         Get
             Return x_Form_Name
         End Get
         Set(ByVal value As String)
             x_Form_Name = value
-        End Set
-    End Property
-    Public Property z_ID_Name() As String
-        Get
-            Return x_ID_Name
-        End Get
-        Set(ByVal value As String)
-            x_ID_Name = value
-        End Set
-    End Property
-    Public Property z_Name_Name() As String
-        Get
-            Return x_Name_Name
-        End Get
-        Set(ByVal value As String)
-            x_Name_Name = value
         End Set
     End Property
     ''' <summary>A condition added to the rows, beginning with AND.</summary>
@@ -62,29 +35,15 @@ Public Class Z_Select
             x_SQL_Select = value
         End Set
     End Property
-    Public Property z_ID() As Object
-        Get
-            Return Code_Text
-        End Get
-        Set(ByVal value As Object)
-            Code_Text = Convert.ToString(value)
-        End Set
-    End Property
 #End Region
     Protected Overrides Function Find_Name(ByVal xCode As String) As String
-        If x_Filde_Name = Nothing Or x_ID_Name = Nothing Or x_Name_Name = Nothing Or E_Data Is Nothing Then Return Nothing
-        Dim DS As New DataSet
-        If Not E_Data.Open_Data(Me.FindForm, DS, "Select " & x_ID_Name & "," & x_Name_Name & " From " & x_Filde_Name & " Where 1 = 1 " & x_SQL_Filter, Nothing, "DB") Then Return Nothing
-        For Each R As DataRow In DS.Tables("DB").Rows
-            If Convert.ToString(R(0)).Trim = xCode Then Return Convert.ToString(R(1))
-        Next
-        Return Nothing
+        Return Table_Name(xCode, x_SQL_Filter)
     End Function
     Protected Overrides Function Select_Code() As String
         Dim F As New Frm_Select
-        F.Name_Fild = x_Filde_Name
-        F.Name_ID = x_ID_Name
-        F.Name_Name = x_Name_Name
+        F.Name_Fild = z_Filde_Name
+        F.Name_ID = z_ID_Name
+        F.Name_Name = z_Name_Name
         F.Me_Caption = z_Caption
         F.MeName = x_Form_Name
         F.x_SQL_Filter = x_SQL_Filter
