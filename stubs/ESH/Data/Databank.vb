@@ -195,18 +195,15 @@ Namespace ESH.Data
 
         '------------------------------------------------------------------ commands
         Public Function Sql_Command(ByVal Meform As Object, ByVal Sql As String, Optional ByVal IS_Msg As Boolean = True, Optional ByVal Msg As String = "", Optional ByVal Obj As Object = Nothing) As Boolean
-            Try
-                Using Cmd As NpgsqlCommand = New_Command(Sql)
-                    If Cmd.CommandText <> "" Then Cmd.ExecuteNonQuery()
-                End Using
-                Return True
-            Catch ex As Exception
-                Show_Error(Meform, ex, Sql, IS_Msg, Msg, Obj)
-                Return False
-            End Try
+            Return Run_Command(Meform, Sql, Nothing, IS_Msg, Msg, Obj, 0)
         End Function
 
         Public Function ExecuteNonquery(ByVal Meform As Object, ByVal Sql As String, Optional ByVal Noe As CommandType = CommandType.Text, Optional ByVal Params As List(Of Common.DbParameter) = Nothing, Optional ByVal IS_Msg As Boolean = True, Optional ByVal TimeOut As Integer = 0) As Boolean
+            Return Run_Command(Meform, Sql, Params, IS_Msg, "", Nothing, TimeOut)
+        End Function
+
+        ' Runs Sql with those of Params that it names; a failure is told through Show_Error.
+        Private Function Run_Command(ByVal Meform As Object, ByVal Sql As String, ByVal Params As List(Of Common.DbParameter), ByVal IS_Msg As Boolean, ByVal Msg As String, ByVal Obj As Object, ByVal TimeOut As Integer) As Boolean
             Try
                 Using Cmd As NpgsqlCommand = New_Command(Sql)
                     If TimeOut > 0 Then Cmd.CommandTimeout = TimeOut
@@ -219,7 +216,7 @@ Namespace ESH.Data
                 End Using
                 Return True
             Catch ex As Exception
-                Show_Error(Meform, ex, Sql, IS_Msg, "", Nothing)
+                Show_Error(Meform, ex, Sql, IS_Msg, Msg, Obj)
                 Return False
             End Try
         End Function
@@ -350,26 +347,23 @@ Namespace ESH.Data
 
         Public Function Commit_Transaction(ByVal Name As String) As Boolean
             If xTran_Depth > 0 Then xTran_Depth -= 1 : Return True
-            Try
-                If xTran IsNot Nothing Then xTran.Commit()
-                xTran = Nothing
-                Return True
-            Catch ex As Exception
-                xTran = Nothing
-                Show_Error(Nothing, ex, "COMMIT " & Name, True, "", Nothing)
-                Return False
-            End Try
+            Return End_Transaction(Nothing, "COMMIT " & Name, Sub(T) T.Commit())
         End Function
 
         Public Function RollBack_Transaction(ByVal Meform As Object, ByVal Name As String) As Boolean
             xTran_Depth = 0
+            Return End_Transaction(Meform, "ROLLBACK " & Name, Sub(T) T.Rollback())
+        End Function
+
+        ' Ends the open transaction with Finish (commit or rollback); the transaction is gone either way.
+        Private Function End_Transaction(ByVal Meform As Object, ByVal What As String, ByVal Finish As Action(Of NpgsqlTransaction)) As Boolean
             Try
-                If xTran IsNot Nothing Then xTran.Rollback()
+                If xTran IsNot Nothing Then Finish(xTran)
                 xTran = Nothing
                 Return True
             Catch ex As Exception
                 xTran = Nothing
-                Show_Error(Meform, ex, "ROLLBACK " & Name, True, "", Nothing)
+                Show_Error(Meform, ex, What, True, "", Nothing)
                 Return False
             End Try
         End Function

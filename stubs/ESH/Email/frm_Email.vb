@@ -4,14 +4,10 @@ Namespace ESH.Email
         Inherits ESH.SMS.Z_Store_Form
         Public Sub New()
             MyBase.New("Frm_Email_Setting", "تنظیمات عمومی ایمیل", False)
-            Dim Server As TextBox = Field("سرور", ESH.SMS.Z_Store.Email.Setting("Server"))
-            Dim Port As TextBox = Field("درگاه", ESH.SMS.Z_Store.Email.Setting("Port"))
+            Setting_Field(ESH.SMS.Z_Store.Email, "سرور", "Server")
+            Setting_Field(ESH.SMS.Z_Store.Email, "درگاه", "Port")
             Note.Text = Z_Email.No_Server
-            Button("ذخیره", Sub()
-                                ESH.SMS.Z_Store.Email.Setting("Server") = Server.Text
-                                ESH.SMS.Z_Store.Email.Setting("Port") = Port.Text
-                                Close()
-                            End Sub)
+            Save_Button()
         End Sub
     End Class
 
@@ -19,13 +15,9 @@ Namespace ESH.Email
         Inherits ESH.SMS.Z_Store_Form
         Public Sub New()
             MyBase.New("Frm_ST_User_Email", "تنظيمات ايميل كاربر", False)
-            Dim Address As TextBox = Field("نشانی ایمیل", ESH.SMS.Z_Store.Email.Setting("Address"))
-            Dim Name_User As TextBox = Field("نام فرستنده", ESH.SMS.Z_Store.Email.Setting("Name"))
-            Button("ذخیره", Sub()
-                                ESH.SMS.Z_Store.Email.Setting("Address") = Address.Text
-                                ESH.SMS.Z_Store.Email.Setting("Name") = Name_User.Text
-                                Close()
-                            End Sub)
+            Setting_Field(ESH.SMS.Z_Store.Email, "نشانی ایمیل", "Address")
+            Setting_Field(ESH.SMS.Z_Store.Email, "نام فرستنده", "Name")
+            Save_Button()
         End Sub
     End Class
 

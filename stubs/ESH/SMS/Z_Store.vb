@@ -78,6 +78,7 @@ Namespace ESH.SMS
         Friend ReadOnly Fields As New TableLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .ColumnCount = 2}
         Friend ReadOnly Buttons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .AutoSize = True}
         Friend ReadOnly Note As New Label With {.Dock = DockStyle.Top, .AutoSize = True, .Padding = New Padding(6)}
+        Private ReadOnly Saves As New List(Of Action)
 
         Friend Sub New(ByVal cName As String, ByVal cText As String, ByVal Has_Grid As Boolean)
             Name = cName
@@ -100,13 +101,28 @@ Namespace ESH.SMS
             Return B
         End Function
 
-        ' A labelled text box whose value is read from and written to a setting of the store.
+        ' A labelled text box.
         Friend Function Field(ByVal cCaption As String, ByVal cValue As String) As TextBox
             Dim T As New TextBox With {.Text = cValue, .Width = 240}
             Fields.Controls.Add(New Label With {.Text = cCaption, .AutoSize = True, .Anchor = AnchorStyles.Right})
             Fields.Controls.Add(T)
             Return T
         End Function
+
+        ' A labelled text box over the setting cName of the store, written back by the save button.
+        Friend Function Setting_Field(ByVal Store As Z_Store, ByVal cCaption As String, ByVal cName As String) As TextBox
+            Dim T As TextBox = Field(cCaption, Store.Setting(cName))
+            Saves.Add(Sub() Store.Setting(cName) = T.Text)
+            Return T
+        End Function
+
+        ' The save button: writes each setting field back to its store and closes the form.
+        Friend Sub Save_Button()
+            Button("ذخیره", Sub()
+                                Saves.ForEach(Sub(Save) Save())
+                                Close()
+                            End Sub)
+        End Sub
 
         ' Fills the grid with the rows of a store table that pass the filter, newest first.
         Friend Sub Show_List(ByVal T As DataTable, Optional ByVal Filter As String = "")

@@ -4,14 +4,10 @@ Namespace ESH.SMS
         Inherits Z_Store_Form
         Public Sub New()
             MyBase.New("Frm_SMS_Setting", "تنظیمات مودم", False)
-            Dim Port As TextBox = Field("درگاه مودم", Z_Store.SMS.Setting("Port"))
-            Dim Speed As TextBox = Field("سرعت", Z_Store.SMS.Setting("Speed"))
+            Setting_Field(Z_Store.SMS, "درگاه مودم", "Port")
+            Setting_Field(Z_Store.SMS, "سرعت", "Speed")
             Note.Text = Z_SMS.No_Device
-            Button("ذخیره", Sub()
-                                Z_Store.SMS.Setting("Port") = Port.Text
-                                Z_Store.SMS.Setting("Speed") = Speed.Text
-                                Close()
-                            End Sub)
+            Save_Button()
         End Sub
     End Class
 
@@ -21,9 +17,9 @@ Namespace ESH.SMS
         Public Event Panel_SMA(ByVal sender As Object, ByRef xCode As Long)
         Public Sub New(ByVal cSMS As Z_SMS)
             MyBase.New("Frm_SMS_Internet", "تنظیمات سامانه اينترنتي", False)
-            Dim Panel As TextBox = Field("کد پنل", Z_Store.SMS.Setting("Panel"))
-            Dim User As TextBox = Field("نام کاربر", Z_Store.SMS.Setting("User"))
-            Dim Number As TextBox = Field("شماره فرستنده", Z_Store.SMS.Setting("Number"))
+            Dim Panel As TextBox = Setting_Field(Z_Store.SMS, "کد پنل", "Panel")
+            Setting_Field(Z_Store.SMS, "نام کاربر", "User")
+            Setting_Field(Z_Store.SMS, "شماره فرستنده", "Number")
             Panel.ReadOnly = True
             Note.Text = Z_SMS.No_Device
             Button("انتخاب پنل", Sub()
@@ -31,12 +27,7 @@ Namespace ESH.SMS
                                      RaiseEvent Panel_SMA(Me, xCode)
                                      If xCode <> 0 Then Panel.Text = xCode
                                  End Sub)
-            Button("ذخیره", Sub()
-                                Z_Store.SMS.Setting("Panel") = Panel.Text
-                                Z_Store.SMS.Setting("User") = User.Text
-                                Z_Store.SMS.Setting("Number") = Number.Text
-                                Close()
-                            End Sub)
+            Save_Button()
         End Sub
     End Class
 

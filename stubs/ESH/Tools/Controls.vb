@@ -50,6 +50,13 @@ Namespace ESH.Tools
             End If
             Return If(Best Is Nothing, Ctrl.Name, Best.Text.Trim.TrimEnd(":"c))
         End Function
+        ''' <summary>For a key typed in a field: True for Enter, the key that moves on (the field then raises
+        ''' Z_KeyLost); with Next_Focus it puts no line break or beep in the field.</summary>
+        Public Shared Function Is_Enter(ByVal e As KeyPressEventArgs, ByVal Next_Focus As Boolean) As Boolean
+            If e.KeyChar <> ChrW(Keys.Enter) Then Return False
+            If Next_Focus Then e.Handled = True
+            Return True
+        End Function
     End Class
 
     Public Class Textbox
@@ -164,11 +171,7 @@ Namespace ESH.Tools
             End If
             MyBase.OnKeyPress(e)
             RaiseEvent Z_KeyPress(Me, e)
-            If e.KeyChar = ChrW(Keys.Enter) Then
-                RaiseEvent Z_KeyLost(Me, e)
-                ' Enter is the key that moves on, so it puts no line break or beep in the box.
-                If IS_NextFocus Then e.Handled = True
-            End If
+            If Set_New.Is_Enter(e, IS_NextFocus) Then RaiseEvent Z_KeyLost(Me, e)
         End Sub
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             MyBase.OnTextChanged(e)
@@ -206,10 +209,7 @@ Namespace ESH.Tools
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
             RaiseEvent Z_KeyPress(Me, e)
-            If e.KeyChar = ChrW(Keys.Enter) Then
-                RaiseEvent Z_KeyLost(Me, e)
-                If IS_NextFocus Then e.Handled = True
-            End If
+            If Set_New.Is_Enter(e, IS_NextFocus) Then RaiseEvent Z_KeyLost(Me, e)
         End Sub
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
@@ -291,10 +291,7 @@ Namespace ESH.Tools
             If e.KeyChar = "."c AndAlso Text.Remove(SelectionStart, SelectionLength).Contains(".") Then e.Handled = True
             MyBase.OnKeyPress(e)
             RaiseEvent Z_KeyPress(Me, e)
-            If e.KeyChar = ChrW(Keys.Enter) Then
-                RaiseEvent Z_KeyLost(Me, e)
-                If IS_NextFocus Then e.Handled = True
-            End If
+            If Set_New.Is_Enter(e, IS_NextFocus) Then RaiseEvent Z_KeyLost(Me, e)
         End Sub
         Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
             If Formatting Then Exit Sub
@@ -375,10 +372,7 @@ Namespace ESH.Tools
             MDL_Num_Adad(e, "/")
             OnKeyPress(e)
             RaiseEvent Z_KeyPress(Me, e)
-            If e.KeyChar = ChrW(Keys.Enter) Then
-                RaiseEvent Z_KeyLost(Me, e)
-                If IS_NextFocus Then e.Handled = True
-            End If
+            If Set_New.Is_Enter(e, IS_NextFocus) Then RaiseEvent Z_KeyLost(Me, e)
         End Sub
         Private Sub Box_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Box.TextChanged
             OnTextChanged(e)
@@ -413,24 +407,11 @@ Namespace ESH.Tools
         End Sub
     End Class
 
-    ''' <summary>A list of records (code, name from SH_SQL) to tick; ID_Full gives the ticked codes.</summary>
-    Public Class Z_List
+    ''' <summary>The base of the pickers with a caption beside them (Z_List, and RALVELIN's group picker):
+    ''' the caption label, which each adds beside its picker, and the items (code, name) they list.</summary>
+    Public MustInherit Class Z_Picker
         Inherits System.Windows.Forms.UserControl
-        Private ReadOnly Lbl As New Label With {.Dock = DockStyle.Right, .AutoSize = True, .TextAlign = ContentAlignment.MiddleRight}
-        Private WithEvents Btn As New Button With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleRight}
-        Private ReadOnly Lst As New CheckedListBox With {.CheckOnClick = True, .BorderStyle = BorderStyle.None}
-        Private WithEvents Drop As New ToolStripDropDown
-        Private Loaded As Boolean
-        Public Property SH_SQL As String = ""
-        Public Property SH_Caption As String
-        Public Property IS_User_List As Boolean
-        Public Property Noe_SC As Integer
-        Public Property ID As Object
-        Public Property Value As Object
-        Public Sub New()
-            Controls.Add(Btn) : Controls.Add(Lbl)
-            Drop.Items.Add(New ToolStripControlHost(Lst) With {.AutoSize = False, .Size = New Size(250, 200)})
-        End Sub
+        Protected ReadOnly Lbl As New Label With {.Dock = DockStyle.Right, .AutoSize = True, .TextAlign = ContentAlignment.MiddleRight}
         Public Property Caption As String
             Get
                 Return Lbl.Text
@@ -447,12 +428,31 @@ Namespace ESH.Tools
                 Lbl.Visible = value
             End Set
         End Property
-        Private Class Item
+        Protected Class Item
             Public Code As Object, Name As String
             Public Overrides Function ToString() As String
                 Return Name
             End Function
         End Class
+    End Class
+
+    ''' <summary>A list of records (code, name from SH_SQL) to tick; ID_Full gives the ticked codes.</summary>
+    Public Class Z_List
+        Inherits Z_Picker
+        Private WithEvents Btn As New Button With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleRight}
+        Private ReadOnly Lst As New CheckedListBox With {.CheckOnClick = True, .BorderStyle = BorderStyle.None}
+        Private WithEvents Drop As New ToolStripDropDown
+        Private Loaded As Boolean
+        Public Property SH_SQL As String = ""
+        Public Property SH_Caption As String
+        Public Property IS_User_List As Boolean
+        Public Property Noe_SC As Integer
+        Public Property ID As Object
+        Public Property Value As Object
+        Public Sub New()
+            Controls.Add(Btn) : Controls.Add(Lbl)
+            Drop.Items.Add(New ToolStripControlHost(Lst) With {.AutoSize = False, .Size = New Size(250, 200)})
+        End Sub
         Private Sub Load_List()
             If Loaded Then Exit Sub
             Dim DT As DataTable = Set_New.Table(Me, SH_SQL)

@@ -25,7 +25,7 @@ Namespace RALVELIN.Tools
     ''' <summary>Picks a group of the tree table zName_Table (code, name, then the parent code in
     ''' zCode_C_GH); ID is the chosen code and Text its name.</summary>
     Public Class Z_Groh
-        Inherits System.Windows.Forms.UserControl
+        Inherits ESH.Tools.Z_Picker
         Public Event Z_KeyLost(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         Public Event Z_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         Public Event Z_Change(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -37,34 +37,11 @@ Namespace RALVELIN.Tools
         Public Property IS_NextFocus As Boolean = True
         Public Property zName_Table As String = ""
         Public Property zCode_C_GH As String = ""
-        Private ReadOnly Lbl As New Label With {.Dock = DockStyle.Right, .AutoSize = True, .TextAlign = ContentAlignment.MiddleRight}
         Private WithEvents Cmb As New System.Windows.Forms.ComboBox With {.Dock = DockStyle.Fill, .DropDownStyle = ComboBoxStyle.DropDownList}
         Private Loaded As Boolean, Want As String = ""
         Public Sub New()
             Controls.Add(Cmb) : Controls.Add(Lbl)
         End Sub
-        Public Property Caption As String
-            Get
-                Return Lbl.Text
-            End Get
-            Set(ByVal value As String)
-                Lbl.Text = value
-            End Set
-        End Property
-        Public Property Caption_Visible As Boolean
-            Get
-                Return Lbl.Visible
-            End Get
-            Set(ByVal value As Boolean)
-                Lbl.Visible = value
-            End Set
-        End Property
-        Private Class Item
-            Public Code As String, Name As String
-            Public Overrides Function ToString() As String
-                Return Name
-            End Function
-        End Class
         ''' <summary>The groups, without the root (the row that is its own parent).</summary>
         Private Sub Load_List()
             If Loaded OrElse zName_Table = "" Then Exit Sub
@@ -119,10 +96,7 @@ Namespace RALVELIN.Tools
         Private Sub Cmb_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Cmb.KeyPress
             OnKeyPress(e)
             RaiseEvent Z_KeyPress(Me, e)
-            If e.KeyChar = ChrW(Keys.Enter) Then
-                RaiseEvent Z_KeyLost(Me, e)
-                If IS_NextFocus Then e.Handled = True
-            End If
+            If ESH.Tools.Set_New.Is_Enter(e, IS_NextFocus) Then RaiseEvent Z_KeyLost(Me, e)
         End Sub
     End Class
 
