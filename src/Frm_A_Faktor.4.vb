@@ -26,7 +26,7 @@ Partial Public Class Frm_A_Faktor
     End Sub
 
     ''' <summary>Darsad percent of Price, to the rial: 9 percent of 1,250,000 is 112,500.</summary>
-    Private Shared Function Price_Darsad(ByVal Price As Double, ByVal Darsad As Double) As Double
+    Friend Shared Function Price_Darsad(ByVal Price As Double, ByVal Darsad As Double) As Double
         Return Math.Round(Price * Darsad / 100)
     End Function
 

@@ -96,7 +96,7 @@ L0:     E_Error.Error_Box(Err, Me, "L_Data_" & Me.Text)
     ''' <summary>Tax and duty are their rates of the services less the discount, as on the invoices.</summary>
     Private Sub Price_Z_Change(ByVal sender As Object, ByVal e As System.EventArgs) Handles Price_Takhfif.Z_Change, CHB_Mal.CheckedChanged
         Dim Price_Net As Double = Price_Kala.z_Price - Price_Takhfif.z_Price
-        Price_Mal.z_Price = IIf(CHB_Mal.Checked, Math.Round(Price_Net * Darsad_Mal / 100) + Math.Round(Price_Net * Darsad_Avarez / 100), 0)
+        Price_Mal.z_Price = IIf(CHB_Mal.Checked, Frm_A_Faktor.Price_Darsad(Price_Net, Darsad_Mal) + Frm_A_Faktor.Price_Darsad(Price_Net, Darsad_Avarez), 0)
         Price_Mandeh.z_Price = Price_Net + Price_Mal.z_Price
     End Sub
 
@@ -172,8 +172,8 @@ L0:     E_Error.Error_Box(Err, Me, "L_Data_" & Me.Text)
         P.Add("@ID_SYS", SqlDbType.SmallInt, ID_SYS)
         P.Add("@Price_Kol", SqlDbType.BigInt, Price_Mandeh.z_Price)
         P.Add("@IS_Mal", SqlDbType.Bit, CHB_Mal.Checked)
-        P.Add("@Price_Mal", SqlDbType.Money, IIf(CHB_Mal.Checked, Math.Round(Price_Net * Darsad_Mal / 100), 0))
-        P.Add("@Price_Avarez", SqlDbType.Money, IIf(CHB_Mal.Checked, Math.Round(Price_Net * Darsad_Avarez / 100), 0))
+        P.Add("@Price_Mal", SqlDbType.Money, IIf(CHB_Mal.Checked, Frm_A_Faktor.Price_Darsad(Price_Net, Darsad_Mal), 0))
+        P.Add("@Price_Avarez", SqlDbType.Money, IIf(CHB_Mal.Checked, Frm_A_Faktor.Price_Darsad(Price_Net, Darsad_Avarez), 0))
         P.Add("@Code_Shobe", SqlDbType.Int, Z_SH_Shobe.z_ID, True)
         Dim PD As New Databank.ESH_ParametrCollection
         PD.Add("@Code_Old", SqlDbType.Int, TableCode)
