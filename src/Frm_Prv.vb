@@ -107,6 +107,35 @@ Public Class Frm_Prv
         End If
     End Sub
 
+    ''' <summary>The report's pages as PDoc_PrintPage draws them, on A4 pictures (in hundredths of an
+    ''' inch, as a printer's page, with a margin of one inch).</summary>
+    Private Function Pages() As List(Of Bitmap)
+        Dim L As New List(Of Bitmap), Page As New Rectangle(0, 0, 827, 1169), E As PrintPageEventArgs
+        PDoc_BeginPrint(PDoc, Nothing)
+        Do
+            L.Add(New Bitmap(Page.Width, Page.Height))
+            Dim G As Graphics = Graphics.FromImage(L.Last)
+            G.Clear(Color.White)
+            E = New PrintPageEventArgs(G, Rectangle.Inflate(Page, -100, -100), Page, Nothing)
+            PDoc_PrintPage(PDoc, E)
+            G.Dispose()
+        Loop While E.HasMorePages
+        Return L
+    End Function
+
+    ''' <summary>Without a printer the print preview refuses to draw (it only says so in a box): the pages
+    ''' show as pictures in its place. Printing still goes through the print dialog.</summary>
+    Private Sub Frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If PDoc.PrinterSettings.IsValid Then Exit Sub
+        Dim Box As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False, .BackColor = PPC.BackColor}
+        For Each B As Bitmap In Pages()
+            Box.Controls.Add(New PictureBox With {.Image = B, .SizeMode = PictureBoxSizeMode.AutoSize})
+        Next
+        PPC.Visible = False
+        Controls.Add(Box)
+        Box.BringToFront()
+    End Sub
+
     Public Sub CmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdPrint.Click
         Dim D As New PrintDialog
         D.Document = PDoc
