@@ -23,6 +23,7 @@ Public Class Frm_Prv
     ''' <summary>
     ''' Source is the report's view or table; for a cheque's history (zn_K_Ghardesh) it is the
     ''' condition on the treasury vouchers that name the cheque. SQL_Order is the caller's sort.
+    ''' Without a source the caller gives the rows (Report).
     ''' </summary>
     Public Sub New(ByVal zCaption As String, ByVal cNoe_Report As Integer, ByVal Source As String, Optional ByVal cStr_Filter As String = "", Optional ByVal zTop As Long = 0, Optional ByVal zLeft As Long = 0, Optional ByVal SQL_Order As String = "")
         InitializeComponent()
@@ -32,7 +33,7 @@ Public Class Frm_Prv
         Me.Top = zTop
         Me.Left = zLeft
         Dim DS As New DataSet
-        If E_Data.Open_Data(Me, DS, Report_SQL(cNoe_Report, Source, SQL_Order), Nothing, "DB") Then Report = DS.Tables("DB")
+        If Source <> Nothing AndAlso E_Data.Open_Data(Me, DS, Report_SQL(cNoe_Report, Source, SQL_Order), Nothing, "DB") Then Report = DS.Tables("DB")
     End Sub
 
     Public Shared Function Report_SQL(ByVal cNoe_Report As Integer, ByVal Source As String, ByVal SQL_Order As String) As String

@@ -56,8 +56,13 @@ error1:
     Sub MSH_BOX(ByVal Message As String)
         E_Error.MDL_MsgBox(Message)
     End Sub
+    ''' <summary>The print of the sent-SMS report: the rows of Tablename, which the report form shows, in the report preview.</summary>
     Public Sub SMS_Send_Report(ByVal Meform As Object, ByVal Tablename As String)
-
+        Dim FrmPrv As New Frm_Prv(Meform.Text, Zen_Noe_Prv.zn_C_SMS_Send, Nothing)
+        For Each DGW As DataGridView In CType(Meform, Form).Controls.OfType(Of DataGridView)()
+            If TypeOf DGW.DataSource Is DataTable AndAlso DGW.DataSource.TableName = Tablename Then FrmPrv.Report = DGW.DataSource
+        Next
+        MDL_Form_Load(Meform, FrmPrv, Nothing, Nothing, False, True)
     End Sub
 
 End Module

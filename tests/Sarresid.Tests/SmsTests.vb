@@ -40,4 +40,21 @@ Public Class SmsTests
         Assert.Equal("09351112233", R("Mobile"))
         Assert.Equal(SMS_Sarfasl_.Caption, R("Kind"))
     End Sub
+
+    ' The sent-SMS report from the menu: its print button shows the rows it lists in the report preview.
+    <Fact>
+    Public Sub Sent_Report_Prints_Its_Rows_In_The_Preview()
+        Behind_Lock.Open()
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        Dim Matn As String = "گزارش " & Guid.NewGuid.ToString("N")
+        Assert.True(MDL_SMS_Send_Save(Nothing, 2, 4711, "09121234567", Matn))
+        Dim Rows As DataTable = Nothing
+        On_Modal(Of ESH.SMS.frm_SMS_G_Send)(Sub(R)
+                                                On_Modal(Of Frm_Prv)(Sub(P) Rows = P.Report)
+                                                R.Controls.OfType(Of FlowLayoutPanel).SelectMany(Function(B) B.Controls.OfType(Of Button)).Single(Function(B) B.Text = "چاپ").PerformClick()
+                                            End Sub)
+        Sarresid.My.MyProject.Forms.MdiMainForm.Mt_SMS_G_Send.PerformClick()
+        Assert.True(Rows IsNot Nothing, E_Error.Last_Message)
+        Assert.Equal("09121234567", Rows.Select("Matn = '" & Matn & "'").Single()("Mobile"))
+    End Sub
 End Class
