@@ -144,7 +144,8 @@ Public Class Frm_MSH
     End Sub
 
     ''' <summary>The list query: the caller's own SQL when it gives a whole query, otherwise the
-    ''' kind's table (custom columns from S_Costume_MSH where set) with the caller's condition.</summary>
+    ''' kind's table (custom columns from S_Costume_MSH where set) with the caller's condition, which
+    ''' begins with AND as a picker's Z_SQL does.</summary>
     Public Function List_SQL() As String
         If x_SQL <> Nothing AndAlso x_SQL.TrimStart.StartsWith("Select", StringComparison.OrdinalIgnoreCase) Then Return x_SQL
         Dim Cols As String = xCols
@@ -152,7 +153,7 @@ Public Class Frm_MSH
             Dim Custom As String = Custome_SMA(xTable)
             If Custom <> Nothing Then Cols = Custom
         End If
-        Return "Select " & Cols & " From " & xTable & IIf(x_SQL <> Nothing, " Where " & x_SQL, "") & " Order By " & xKey
+        Return "Select " & Cols & " From " & xTable & IIf(x_SQL <> Nothing, " Where 1 = 1 " & x_SQL, "") & " Order By " & xKey
     End Function
 
     Public Sub SMA()

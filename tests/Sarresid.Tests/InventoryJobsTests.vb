@@ -492,4 +492,38 @@ Public Class InventoryJobsTests
         Assert.False(FE.CmdSave.Visible)
         FE.Close()
     End Sub
+
+    ' Warehouse issue from the menu: the receiving person is picked from the picker's list (persons
+    ' shown in sales) and the issue is saved with the person's sales account, its line leaving stock.
+    <Fact>
+    Public Sub Warehouse_Issue_Is_Saved_With_The_Picked_Receiver()
+        Seed()
+        Negative_Stock()
+        Exec("Delete From A_T_Person Where Code_AP = @p0", 5402)
+        Exec("Insert Into A_T_Person(Code_AP,Name_AP,Code_H_F,BGN,Code_User) Values(@p0,@p1,@p2,1,@p3)", 5402, "شخص 5402", "5403", ESH_User.z_User.Code_User)
+        Exec("Delete From A_Faktor_DTL Where Code_F = @p0", 515402)
+        Exec("Delete From A_Faktor Where Code_F = @p0", 515402)
+        On_Modal(Of Frm_A_MSH)(Sub(L)
+                                  On_Modal(Of Frm_A_Havale)(Sub(H)
+                                                               H.txtCode.Text = "5402"
+                                                               On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                                                                            S.Z_S_Anbar.z_ID = 5411 : S.Z_S_Kala.z_ID = 5411 : S.txtNUM.Text = "2"
+                                                                                            E_Error.Answer = MsgBoxResult.Yes    ' to the stock check (negative stock is allowed)
+                                                                                            S.CmdSave.PerformClick()
+                                                                                            E_Error.Answer = MsgBoxResult.Ok
+                                                                                        End Sub)
+                                                               H.CmdSNew.PerformClick()
+                                                               On_Modal(Of Frm_MSH)(Sub(P)
+                                                                                       P.DGW.CurrentCell = P.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells("Code_AP").Value & "") = 5402).Cells(0)
+                                                                                       P.CmdSelect.PerformClick()
+                                                                                   End Sub)
+                                                               CType(H.Z_Person.Controls.Find("CmdSelect", True)(0), Button).PerformClick()
+                                                               H.CmdSave.PerformClick()
+                                                           End Sub)
+                                  L.CmdNew.PerformClick()
+                              End Sub)
+        Sarresid.My.MyProject.Forms.MdiMainForm.Mt_A_H_Forosh.PerformClick()
+        Assert.True("5403" = E_Data.Find_Data(Nothing, "Select Code_H From A_Faktor Where Code_HF = 515402") & "", E_Error.Last_Message)
+        Assert.Equal("-2", Val(E_Data.Find_Data(Nothing, "Select Sum(Num_F * Noe_FF) From A_Faktor_DTL Where Code_F = 515402")).ToString)
+    End Sub
 End Class

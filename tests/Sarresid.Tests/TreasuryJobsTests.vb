@@ -130,7 +130,7 @@ Public Class TreasuryJobsTests
         Frm.CmdSave.PerformClick()
         Frm.Close()
         Assert.Equal("2003", F("Select Num_HB From K_HBank Where Code_HB = 6302"))
-        Dim L As New Frm_MSH(Z_SH.Ze_Noe_Main.zn_K_HBank, False, Nothing, "Code_HB = 6302")
+        Dim L As New Frm_MSH(Z_SH.Ze_Noe_Main.zn_K_HBank, False, Nothing, " AND Code_HB = 6302")
         L.Show() : Application.DoEvents()
         Assert.Equal(6302L, L.Current_Code())
         E_Error.Answer = MsgBoxResult.Yes
@@ -285,7 +285,7 @@ Public Class TreasuryJobsTests
         Assert.True(KS > 0, E_Error.Last_Message)
         Assert.Equal(New Long() {400000, 400000}, Posted(KS))
         Assert.Equal("6301", F("Select Code_H From K_SSanad Where Is_Master = 1 And Bed = 400000 And Code_KS = " & KS) & "")
-        Dim L As New Frm_MSH(Z_SH.Ze_Noe_Main.zn_K_Variz, False, Nothing, "Code_VR = 6401")
+        Dim L As New Frm_MSH(Z_SH.Ze_Noe_Main.zn_K_Variz, False, Nothing, " AND Code_VR = 6401")
         L.Show() : Application.DoEvents()
         Assert.Equal(6401L, L.Current_Code())
         L.Close()
