@@ -230,8 +230,8 @@ Public Class SystemJobsTests
     End Sub
 
     ' The report of users' work lists the log the program keeps of their saves. Its preview window
-    ' opens modal (and under Mono, with no printer, an error box over it): a timer reads the rows
-    ' it was given and closes both.
+    ' opens modal: a timer reads the rows it was given and closes it (and the error box that a
+    ' print preview without a printer would put over it).
     <Fact>
     Public Sub User_Report_Lists_The_Logged_Work()
         Behind_Lock.Open()

@@ -59,7 +59,7 @@ Public Class TreasuryJobsTests
         Dim T As New Timer With {.Interval = 50}
         AddHandler T.Tick, Sub()
                                If Busy Then Exit Sub     ' an answer that opens a dialog of its own
-                               ' The preview's notice on a machine without a printer is acknowledged.
+                               ' The notice of a print preview without a printer, should one show, is acknowledged.
                                Dim Notice As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(X) X.Text = "Error" AndAlso X.Visible)
                                If Notice IsNot Nothing Then Notice.Close() : Exit Sub
                                For Each X As Form In Application.OpenForms
