@@ -11,10 +11,12 @@ Partial Class Frm_HS_Close
         Me.Z_Hesab1.Name = "Z_Hesab1"
         Me.Z_Hesab1.Size = New System.Drawing.Size(460, 27)
         Me.Z_Hesab1.TabIndex = 0
+        Me.Z_Hesab1.z_Caption = "كد حساب:"
         Me.Z_Sarfasl1.Location = New System.Drawing.Point(12, 45)
         Me.Z_Sarfasl1.Name = "Z_Sarfasl1"
         Me.Z_Sarfasl1.Size = New System.Drawing.Size(460, 27)
         Me.Z_Sarfasl1.TabIndex = 1
+        Me.Z_Sarfasl1.z_Caption = "سرفصل:"
         Me.txtSharh.Text = "بستن و انتقال حسابها"
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Z_Hesab1, Me.Z_Sarfasl1})
         Me.Name = "Frm_HS_Close"

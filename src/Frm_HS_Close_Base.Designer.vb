@@ -26,10 +26,12 @@ Partial Class Frm_HS_Close_Base
         Me.Z_Hesab2.Name = "Z_Hesab2"
         Me.Z_Hesab2.Size = New System.Drawing.Size(460, 27)
         Me.Z_Hesab2.TabIndex = 2
+        Me.Z_Hesab2.z_Caption = "به حساب:"
         Me.Z_Sarfasl2.Location = New System.Drawing.Point(12, 118)
         Me.Z_Sarfasl2.Name = "Z_Sarfasl2"
         Me.Z_Sarfasl2.Size = New System.Drawing.Size(460, 27)
         Me.Z_Sarfasl2.TabIndex = 3
+        Me.Z_Sarfasl2.z_Caption = "سرفصل:"
         Me.txtCode.Location = New System.Drawing.Point(362, 158)
         Me.txtCode.Name = "txtCode"
         Me.txtCode.Size = New System.Drawing.Size(110, 24)

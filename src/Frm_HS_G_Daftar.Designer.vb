@@ -12,10 +12,12 @@ Partial Class Frm_HS_G_Daftar
         Me.Z_Hesab1.Name = "Z_Hesab1"
         Me.Z_Hesab1.Size = New System.Drawing.Size(460, 27)
         Me.Z_Hesab1.TabIndex = 0
+        Me.Z_Hesab1.z_Caption = "كد حساب:"
         Me.Z_Sarfasl1.Location = New System.Drawing.Point(12, 45)
         Me.Z_Sarfasl1.Name = "Z_Sarfasl1"
         Me.Z_Sarfasl1.Size = New System.Drawing.Size(460, 27)
         Me.Z_Sarfasl1.TabIndex = 1
+        Me.Z_Sarfasl1.z_Caption = "سرفصل:"
         Me.CmdSaveRepor.Location = New System.Drawing.Point(266, 150)
         Me.CmdSaveRepor.Name = "CmdSaveRepor"
         Me.CmdSaveRepor.Size = New System.Drawing.Size(100, 35)

@@ -17,6 +17,7 @@ Partial Class Frm_K_G_Taghvim
         Me.DGW = New System.Windows.Forms.DataGridView()
         Me.CmdSelect = New System.Windows.Forms.Button()
         Me.CmdExit = New System.Windows.Forms.Button()
+        Me.CmdYaddasht = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'DGW
@@ -41,6 +42,15 @@ Partial Class Frm_K_G_Taghvim
         Me.CmdSelect.Text = "انتخاب"
         Me.CmdSelect.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         '
+        'CmdYaddasht
+        '
+        Me.CmdYaddasht.Location = New System.Drawing.Point(342, 370)
+        Me.CmdYaddasht.Name = "CmdYaddasht"
+        Me.CmdYaddasht.Size = New System.Drawing.Size(100, 35)
+        Me.CmdYaddasht.TabIndex = 3
+        Me.CmdYaddasht.Text = "يادداشت"
+        Me.CmdYaddasht.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        '
         'CmdExit
         '
         Me.CmdExit.Location = New System.Drawing.Point(12, 370)
@@ -57,6 +67,7 @@ Partial Class Frm_K_G_Taghvim
         Me.Controls.Add(Me.DGW)
         Me.Controls.Add(Me.CmdSelect)
         Me.Controls.Add(Me.CmdExit)
+        Me.Controls.Add(Me.CmdYaddasht)
         Me.CancelButton = Me.CmdExit
         Me.Name = "Frm_K_G_Taghvim"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
@@ -69,5 +80,6 @@ Partial Class Frm_K_G_Taghvim
     Friend WithEvents DGW As System.Windows.Forms.DataGridView
     Friend WithEvents CmdSelect As System.Windows.Forms.Button
     Friend WithEvents CmdExit As System.Windows.Forms.Button
+    Friend WithEvents CmdYaddasht As System.Windows.Forms.Button
 
 End Class

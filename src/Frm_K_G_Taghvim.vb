@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The bank calendar: every issued and received cheque by its due date. Opened with a date in
 ''' TableName it starts at that date; picking a row hands its due date back through K_Date_TG.
+''' The note button opens the note of the chosen row's date (today's with no row) in Frm_K_Yaddasht.
 ''' </summary>
 Public Class Frm_K_G_Taghvim
     Public TableCode As Long
@@ -35,5 +36,9 @@ Public Class Frm_K_G_Taghvim
         K_Date_TG = DGW.CurrentRow.Cells("Date_V").Value.ToString
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
+    End Sub
+
+    Public Sub CmdYaddasht_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdYaddasht.Click
+        MDL_Form_Load(Me, New Frm_K_Yaddasht, Nothing, If(DGW.CurrentRow Is Nothing, MeDate, DGW.CurrentRow.Cells("Date_V").Value.ToString), False, True)
     End Sub
 End Class

@@ -12,10 +12,11 @@ Public NotInheritable Class Frm_Splash
         Version.Text = My.Application.Info.Version.ToString
     End Sub
     Public Sub New(ByVal Is_Not_First As Boolean)
-        Me.Is_Not_First = Is_Not_First
+        ' The start shows this login too, before any period is open: its lists choose the first one.
+        Me.Is_Not_First = Is_Not_First AndAlso Mdls_Sarresid.Dore_Code <> 0
         InitializeComponent()
-        CMB_Dore.Visible = False
-        Label1.Visible = False
+        CMB_Dore.Visible = Not Me.Is_Not_First
+        Label1.Visible = Not Me.Is_Not_First
         ProgressBar1.Visible = False
         lblPRG.Visible = False
     End Sub

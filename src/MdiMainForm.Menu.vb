@@ -18,6 +18,10 @@ Partial Public Class MdiMainForm
         Mdi_Dore()
         Load_Report_Short()
         Short_Load()
+        Timer_Dore.Start()
+        notifyIcon1.Icon = Me.Icon
+        notifyIcon1.Visible = True
+        If Alert_Check Then MDL_K_Alert(Me)
     End Sub
 
     ''' <summary>

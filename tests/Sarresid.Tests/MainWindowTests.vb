@@ -1,4 +1,4 @@
-' The way in behind the lock (the login opens the main window) and the main window's menu jobs.
+' The way in behind the lock (the start's login opens the main window) and the main window's jobs.
 Imports Sarresid
 Imports System.Threading
 
@@ -15,16 +15,67 @@ Public Class MainWindowTests
         Next
     End Sub
 
-    <Fact>
-    Public Sub Login_Opens_The_Main_Window_With_Company_And_Period()
+    ' The start's login as subMain shows it (Frm_Splash(True)) before any period is open, on a new
+    ' main window: the splash runs on from its step after the lock (9, the lists); the administrator
+    ' picks the sample company and period there and logs in.
+    Private Shared Function Start_Login() As MdiMainForm
         Behind_Lock.Open()
-        Assert.False(Mdl_UserCheck(Load_Form, 1, 1, 1, "0000"))
-        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123"))
-        Dim Mdi = Sarresid.My.MyProject.Forms.MdiMainForm
-        Mdi.Show()
-        Assert.Contains(Company_Name, Mdi.Text)
-        Assert.Contains(Dore_Name, Mdi.Text)
-        Assert.Contains(ESH_User.z_User.Name_User, Mdi.TslUser.Text)
+        Sarresid.My.MyProject.Forms.MdiMainForm = Nothing
+        Dore_Code = 0 : Company_Code = Nothing
+        Dim F As New Frm_Splash(True)
+        GetType(Frm_Splash).GetField("ID_Order", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(F, 9)
+        F.Show()
+        Dim T As Date = Now.AddSeconds(20)
+        While F.CMB_Dore.Items.Count = 0 AndAlso Now < T
+            Application.DoEvents()
+        End While
+        F.CMB_Co.SelectedItem = ESH_SData.Find_Data(Nothing, "Select Name_Comp From E_Company Where Code_Comp = 1")
+        F.CMB_Dore.SelectedItem = ESH_SData.Find_Data(Nothing, "Select Name_Dore From E_Dore Where Code_Dore = 1")
+        F.TextBoxUsername.Text = "1" : F.TextBoxPassword.Text = "123"
+        F.cmdOK.PerformClick()
+        Return Sarresid.My.MyProject.Forms.MdiMainForm
+    End Function
+
+    <Fact>
+    Public Sub Start_Login_Opens_The_Company_And_Period_Of_Its_Lists()
+        Dim Mdi = Start_Login()
+        Assert.True(Mdi.Visible)
+        Assert.Equal(1L, Dore_Code)
+        Assert.Equal("1", Company_Code)
+        Assert.Contains(Company_Name & " - " & Dore_Name, Mdi.Text)
+        Assert.True(Mdi.TTS_Dore.DropDownItems.Count > 0)
+    End Sub
+
+    ' A user with the right Alert_Check (the administrator has every right) sees the due-cheque alert.
+    <Fact>
+    Public Sub Login_Shows_The_Due_Cheque_Alert()
+        Dim Alerts = Function() Application.OpenForms.OfType(Of Frm_K_Alert).ToList
+        Alerts().ForEach(Sub(X) X.Close())
+        Start_Login()
+        Dim A = Alerts()
+        A.ForEach(Sub(X) X.Close())
+        Assert.True(Alert_Check)
+        Assert.Single(A)
+    End Sub
+
+    ' The main window starts the timer that turns the date at midnight and shows the tray icon (the
+    ' program's icon), whose menu brings the hidden window back.
+    <Fact>
+    Public Sub Main_Window_Turns_The_Date_And_Shows_The_Tray_Icon()
+        Dim Mdi = Start_Login()
+        Dim Today As String = MeDate
+        MeDate = "1300/01/01"
+        Dim T As Date = Now.AddSeconds(5)
+        While MeDate <> Today AndAlso Now < T
+            Application.DoEvents()
+        End While
+        Assert.Equal(Today, MeDate)
+        Assert.Equal(Today, Mdi.TslDate.Text)
+        Assert.True(Mdi.notifyIcon1.Visible)
+        Assert.Same(Mdi.Icon, Mdi.notifyIcon1.Icon)
+        Mdi.Hide()
+        Mdi.notifyIcon1.ContextMenuStrip.Items("cmsTryMax").PerformClick()
+        Assert.True(Mdi.Visible)
     End Sub
 
     ' Every menu item that runs a job opens its form without an error.
