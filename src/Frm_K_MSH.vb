@@ -46,8 +46,9 @@ Public Class Frm_K_MSH
 
     ''' <summary>
     ''' The transfers open Frm_K_V_Bank with their kind (a cheque already there edits its transfer);
-    ''' the pass and the bounce open Frm_K_Vosol with the kind that the state and the operation make
-    ''' (from the cash box 100, passed on 120, at the bank 130; passed + 11, bounced + 14).
+    ''' the pass and the bounce open Frm_K_Vosol with the kind that the state and the operation make:
+    ''' passed + 11, bounced + 14 on 100 for a cheque in the cash box, on its state less 10 for one
+    ''' passed on (V_Kharj_Barghasht) or at the bank (V_Hesab_Vosol, V_Hesab_Barghasht).
     ''' </summary>
     Private Sub Mt_V_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Mt_V_Hesab.Click, Mt_V_Kharj.Click, Mt_V_Vosol.Click, Mt_V_Barghasht.Click
         If Current_Code() = 0 Then Exit Sub
@@ -57,7 +58,7 @@ Public Class Frm_K_MSH
                 Dim Noe As Zen_Noe_Check = IIf(sender.Name = Mt_V_Hesab.Name, Zen_Noe_Check.V_Hesab, Zen_Noe_Check.V_Kharj)
                 MDL_Form_Load(Me, New Frm_K_V_Bank(S = Noe), Current_Code(), CStr(CInt(Noe)), True, True)
             Case Else
-                MDL_K_Vosol(Me, IIf(S < Zen_Noe_Check.V_Kharj, 100, S) + IIf(sender.Name = Mt_V_Vosol.Name, 11, 14), Current_Code(), False, sender.Text)
+                MDL_K_Vosol(Me, IIf(S < Zen_Noe_Check.V_Kharj, 100, S - 10) + IIf(sender.Name = Mt_V_Vosol.Name, 11, 14), Current_Code(), False, sender.Text)
         End Select
         SMA()
     End Sub

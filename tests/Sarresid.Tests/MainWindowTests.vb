@@ -78,6 +78,20 @@ Public Class MainWindowTests
         Assert.True(Mdi.Visible)
     End Sub
 
+    ' An empty account picker of the ledger, closing and profit-and-loss voucher forms names its field.
+    <Fact>
+    Public Sub Empty_Account_Pickers_Name_Their_Field()
+        Behind_Lock.Open()
+        For Each X As Form In {New Frm_HS_G_Daftar, New Frm_HS_Close, New Frm_HS_Sod}
+            X.Show()
+            E_Error.Last_Message = Nothing
+            Dim B As Button = If(TypeOf X Is Frm_HS_G_Daftar, CType(X, Frm_HS_G_Daftar).CmdReport, CType(X, Frm_HS_Close_Base).CmdSave)
+            B.PerformClick()
+            X.Close()
+            Assert.Matches("^لطفا \S.* را وارد كنيد$", E_Error.Last_Message)
+        Next
+    End Sub
+
     ' Every menu item that runs a job opens its form without an error.
     <Fact>
     Public Sub Each_Menu_Item_Opens_Its_Form()

@@ -424,6 +424,61 @@ Public Class TreasuryJobsTests
         Assert.Equal(300000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6303' And Code_KS = " & KS)))
     End Sub
 
+    ' The received cheques' operations from the menu item "عمليات چكهاي دريافتي", on the cheque chosen
+    ' in its list: handed to the bank, then passed there; each marks the cheque and posts its balanced
+    ' voucher, the pass into the bank account's own ledger.
+    <Fact>
+    Public Sub Received_Cheque_Operations_Run_From_The_Menu()
+        Fixture()
+        Receive(6403, 400000)
+        Dim State = Function() CInt(F("Select Code_K_Noe From K_V_Check Where Code_VC = 6403"))
+        Dim To_Bank As Integer
+        With_Dialog(Of Frm_K_MSH)(Sub(L)
+                                      Dim Pick = Sub() L.DGW.CurrentCell = L.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells("Code_VC").Value & "") = 6403).Cells(0)
+                                      Pick()
+                                      With_Dialog(Of Frm_K_V_Bank)(Sub(B)
+                                                                       B.Z_Date_B.Text = Dore_S_Date : B.Z_SH1.z_ID = 6301
+                                                                       Save(B.CmdSave)
+                                                                   End Sub, Sub() L.Mt_V_Hesab.PerformClick())
+                                      To_Bank = State()
+                                      Pick()
+                                      With_Dialog(Of Frm_K_Vosol)(Sub(V)
+                                                                      V.Z_Date1.Text = Dore_S_Date
+                                                                      Save(V.CmdSave)
+                                                                  End Sub, Sub() L.Mt_V_Vosol.PerformClick())
+                                      L.Close()
+                                  End Sub, Sub() Sarresid.My.MyProject.Forms.MdiMainForm.Mt_K_C_Daryaft_Edit.PerformClick())
+        Assert.True(CInt(mdls_Khazaneh.Zen_Noe_Check.V_Hesab) = To_Bank, E_Error.Last_Message)
+        Assert.Equal(CInt(mdls_Khazaneh.Zen_Noe_Check.V_Hesab_Vosol), State())
+        Dim KS As Long = F("Select Code_KS From K_V_Check Where Code_VC = 6403")
+        Assert.Equal(New Long() {400000, 400000}, Posted(KS))
+        Assert.Equal(400000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6301' And Code_KS = " & KS)))
+    End Sub
+
+    ' The bank calendar from the menu opens the note of the chosen row's date, which keeps what is
+    ' written there for that date.
+    <Fact>
+    Public Sub Bank_Calendar_Opens_The_Note_Of_Its_Date()
+        Fixture()
+        Issue(0, 100000, "1405/02/11")
+        Q("Delete From K_Yaddasht Where Date_Y = '1405/02/11'")
+        Dim Note As String = Nothing
+        With_Dialog(Of Frm_K_G_Taghvim)(Sub(X)
+                                            X.DGW.CurrentCell = X.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) R.Cells("Date_V").Value = "1405/02/11").Cells(0)
+                                            With_Dialog(Of Frm_K_Yaddasht)(Sub(Y)
+                                                                               Y.txtMatn.Text = "سررسيد اجاره"
+                                                                               Y.CmdSave.PerformClick()
+                                                                           End Sub, Sub() X.CmdYaddasht.PerformClick())
+                                            With_Dialog(Of Frm_K_Yaddasht)(Sub(Y)
+                                                                               Note = Y.txtMatn.Text
+                                                                               Y.Close()
+                                                                           End Sub, Sub() X.CmdYaddasht.PerformClick())
+                                            X.Close()
+                                        End Sub, Sub() Sarresid.My.MyProject.Forms.MdiMainForm.Mt_K_G_Taghvim.PerformClick())
+        Assert.Equal("سررسيد اجاره", F("Select Matn_Y From K_Yaddasht Where Date_Y = '1405/02/11'") & "")
+        Assert.Equal("سررسيد اجاره", Note)
+    End Sub
+
     ' An issued cheque reopened from its list and edited: its text and due date change, its
     ' voucher is updated in place (no second voucher) and stays balanced.
     <Fact>
