@@ -43,6 +43,7 @@ Public Class MainWindowTests
         Assert.Equal(1L, Dore_Code)
         Assert.Equal("1", Company_Code)
         Assert.Contains(Company_Name & " - " & Dore_Name, Mdi.Text)
+        Assert.Contains(ESH_User.z_User.Name_User, Mdi.TslUser.Text)
         Assert.True(Mdi.TTS_Dore.DropDownItems.Count > 0)
     End Sub
 
@@ -69,7 +70,9 @@ Public Class MainWindowTests
         While MeDate <> Today AndAlso Now < T
             Application.DoEvents()
         End While
-        Assert.Equal(Today, MeDate)
+        Dim Turned As String = MeDate
+        MeDate = Today
+        Assert.Equal(Today, Turned)
         Assert.Equal(Today, Mdi.TslDate.Text)
         Assert.True(Mdi.notifyIcon1.Visible)
         Assert.Same(Mdi.Icon, Mdi.notifyIcon1.Icon)
