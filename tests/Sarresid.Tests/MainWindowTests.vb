@@ -81,10 +81,19 @@ Public Class MainWindowTests
         Assert.True(Mdi.Visible)
     End Sub
 
+    ' The reports and closings need one account level, which a person defines first.
+    Private Shared Sub One_Level()
+        Behind_Lock.Open()
+        If E_Data.Find_Data(Load_Form, "Select Code_Sath From H_Sotoh Where Code_Sath = 1") Is Nothing Then
+            Assert.True(E_Data.Sql_Command(Load_Form, "Insert Into H_Sotoh Values(1,'كل',4,0)"))
+        End If
+        MDL_Hesab_Sotoh_Load(Load_Form)
+    End Sub
+
     ' An empty account picker of the ledger, closing and profit-and-loss voucher forms names its field.
     <Fact>
     Public Sub Empty_Account_Pickers_Name_Their_Field()
-        Behind_Lock.Open()
+        One_Level()
         For Each X As Form In {New Frm_HS_G_Daftar, New Frm_HS_Close, New Frm_HS_Sod}
             X.Show()
             E_Error.Last_Message = Nothing
@@ -98,12 +107,7 @@ Public Class MainWindowTests
     ' Every menu item that runs a job opens its form without an error.
     <Fact>
     Public Sub Each_Menu_Item_Opens_Its_Form()
-        Behind_Lock.Open()
-        ' The reports need one account level, which a person defines first.
-        If E_Data.Find_Data(Load_Form, "Select Code_Sath From H_Sotoh Where Code_Sath = 1") Is Nothing Then
-            Assert.True(E_Data.Sql_Command(Load_Form, "Insert Into H_Sotoh Values(1,'كل',4,0)"))
-        End If
-        MDL_Hesab_Sotoh_Load(Load_Form)
+        One_Level()
         Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123"))
         Dim Mdi = Sarresid.My.MyProject.Forms.MdiMainForm
         Mdi.Show()
