@@ -15,13 +15,13 @@ Public Class Frm_HS_Sanad_L
     Private Find_Num As String
     Private StrFind As String
     Private isMid As Boolean
-    Private Name_TMP_Data As String
+    Protected Name_TMP_Data As String
     Public isSelect As Boolean
     Public isSave As Boolean
     Private DB_Adp As New SqlClient.SqlDataAdapter
     Private DB_Data As New DataSet
     Private is_Save_Form As Boolean
-    Private Code_Sanad As Long
+    Protected Code_Sanad As Long
     Private Code_Sabt As Long
     Dim XX_Sharh As String = "شرح"
     Dim XX_Code_KS As String = "Code_KS"
@@ -41,6 +41,11 @@ Public Class Frm_HS_Sanad_L
     Dim XX_Code_Hz As String = "هزینه"
     Dim xSave_Print As Boolean
     Dim xCode_S_PN As Long
+    ''' <summary>
+    ''' The order of the staged lines in the grid and as saved: ID_SS, the order they were staged in.
+    ''' Frm_HS_Sanad puts them by their place (RowNumber).
+    ''' </summary>
+    Protected Sabt_Order As String = "ID_SS"
 
     ''' <summary>
     ''' Asks before closing only when the grid has rows, isSave marks unsaved edits, and saving is
@@ -202,7 +207,7 @@ Public Class Frm_HS_Sanad_L
         SMA()
     End Sub
     ''' <summary>
-    ''' Not bound to any event. Lines with a foreign Source or a matched ID_Mach are refused.
+    ''' The delete button of Frm_HS_Sanad. Lines with a foreign Source or a matched ID_Mach are refused.
     ''' Deletion affects only the temp table until the voucher is saved.
     ''' </summary>
     Public Sub CmdSDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -210,9 +215,9 @@ Public Class Frm_HS_Sanad_L
             Exit Sub
         ElseIf MSH.RowCount = 0 Then
             Exit Sub
-        ElseIf Mdls_Sanad.Mdl_Sabt_Edit(MSH.CurrentValue(XX_Source), True) = False Then
+        ElseIf Mdls_Sanad.Mdl_Sabt_Edit(MSH.CurrentValue(XX_Source), True) Then
             Exit Sub
-        ElseIf Mdls_Sanad.Mdl_IS_Sabt_Mach(ESH_Public.Null_Load(MSH.CurrentValue(XX_ID_Mach)), True) = False Then
+        ElseIf Mdls_Sanad.Mdl_IS_Sabt_Mach(ESH_Public.Null_Load(MSH.CurrentValue(XX_ID_Mach)), True) Then
             Exit Sub
         End If
         If E_Data.MsgBox_Delete(Me, Name_TMP_Data, "ID_SS", MSH.CurrentValue(XX_ID_SS), , " آيا مايل به حذف " & vbCrLf & "'" & MSH.CurrentValue(XX_Sharh) & "'" & vbCrLf & " هستيد؟", True) = False Then Exit Sub
@@ -249,7 +254,7 @@ Public Class Frm_HS_Sanad_L
     ''' Each call flips the state rather than setting it, so calls must come in pairs. All these
     ''' controls must share one state beforehand, or they drift apart.
     ''' </summary>
-    Public Sub MDL_Ob_ENTM()
+    Public Overridable Sub MDL_Ob_ENTM()
         CmdSave.Enabled = IIf(CmdSave.Enabled, False, True)
         cmdsSave.Enabled = IIf(cmdsSave.Enabled, False, True)
         CmdNew.Enabled = IIf(CmdNew.Enabled, False, True)
@@ -366,11 +371,11 @@ L0:
         If E_Data.Begin_Transaction("SN" & ID_SYS_TMP) = False Then
             Exit Function
         End If
-        ' Old lines are removed and the staged lines copied in ID_SS order. This keeps entry order
+        ' Old lines are removed and the staged lines copied in their order (Sabt_Order). This keeps it
         ' in HS_SSanad.
         COM_Write_2 = "Delete From HS_SSanad Where Code_S = " & Val(txtCode.Text)
         COM_Write_3 = "INSERT INTO HS_SSanad (Code_S, Code_H, Code_SF, Sharh, Bed, Bes, Code_Pr, Code_Hz, Source, ID_SH, Code_FA, Code_KS,Code_KH,ID_A_RI,ID_Mach, BGN,Code_ZHS,Date_ZHS,SN_ZHS) " &
-                        "Select " & Val(txtCode.Text) & ", Code_H, Code_SF, Sharh, Bed, Bes, Code_Pr, Code_Hz, Source, ID_SH, Code_FA, Code_KS,Code_KH,ID_A_RI,ID_Mach,BGN,Code_ZHS,Date_ZHS,SN_ZHS From " & Name_TMP_Data & " Order By ID_SS"
+                        "Select " & Val(txtCode.Text) & ", Code_H, Code_SF, Sharh, Bed, Bes, Code_Pr, Code_Hz, Source, ID_SH, Code_FA, Code_KS,Code_KH,ID_A_RI,ID_Mach,BGN,Code_ZHS,Date_ZHS,SN_ZHS From " & Name_TMP_Data & " Order By " & Sabt_Order
         ' Header, delete and insert run as one batch inside the transaction, so a failure rolls
         ' back all three.
         If E_Data.Sql_Command(Me, COM_Write_1 & vbCrLf & COM_Write_2 & vbCrLf & COM_Write_3) = False Then
@@ -533,7 +538,7 @@ LL:
         ' Renaming one must match both places.
         COM_Grid = "Select Code_H as [" & XX_Code_H & "],Code_SF as [" & XX_Code_SF & "],Code_Pr as [" & XX_Code_Pr & "],Code_HZ as [" & XX_Code_Hz & "],Sharh as [" & XX_Sharh & "],Bed as [" & XX_Bed & "],Bes as [" & XX_Bes & "]"
         COM_Grid &= " ,Source,ID_SS,Code_FA,Code_KS,Code_KH,ID_A_RI,ID_SH,ID_Mach,ID_SSp"
-        COM_Grid &= " from " & Name_TMP_Data & " "
+        COM_Grid &= " from " & Name_TMP_Data & " Order By " & Sabt_Order
         DT = New DataTable
         If E_Data.Open_Data(Me, DT, COM_Grid) Then
             MSH.Initialize_DB(DT, True, "5", "6")
@@ -584,7 +589,7 @@ LL:
     ''' <summary>
     ''' Opens the grid for add, edit and delete, then moves to the first row.
     ''' </summary>
-    Private Sub MSH_Edit_X()
+    Protected Overridable Sub MSH_Edit_X()
         MSH.ReadOnlyAll = False
         MSH.Grid.RootTable.AllowAddNew = Janus.Windows.GridEX.InheritableBoolean.True
         MSH.Grid.RootTable.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.True

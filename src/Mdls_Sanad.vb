@@ -107,11 +107,9 @@ Public Module Mdls_Sanad
   If ESH_User.z_User.Level_User > Z_Level_U Then
    E_Error.MDL_MsgBox("اين سند طبقه بندي شده است و توسط شما قابل تغيير نمي باشد", ESH.Error.ESH_Error.Noe_Msgbox.MsgBox_Info, "سند حسابداري")
    Return True
-  ElseIf xCode_U <> ESH_User.z_User.Code_User And ESH_User.z_User.Level_User = Z_Level_U Then
-   If ESH_User.z_User.Level_User <> ZS_User_Levle.S_L_Admin Then
-    E_Error.MDL_MsgBox("اين سند توسط کاربر دیگر صادر شده و توسط شما قابل تغيير نمي باشد", ESH.Error.ESH_Error.Noe_Msgbox.MsgBox_Info, "سند حسابداري")
-    Return True
-   End If
+  ElseIf xCode_U <> ESH_User.z_User.Code_User And ESH_User.z_User.Level_User = Z_Level_U And ESH_User.z_User.Level_User <> ZS_User_Levle.S_L_Admin Then
+   E_Error.MDL_MsgBox("اين سند توسط کاربر دیگر صادر شده و توسط شما قابل تغيير نمي باشد", ESH.Error.ESH_Error.Noe_Msgbox.MsgBox_Info, "سند حسابداري")
+   Return True
   ElseIf HS_Check_Sanad_Open(Meform, cCode_SD) Then
    E_Error.MDL_MsgBox("اين سند توسط کاربر دیگری در حال اصلاح می باشد و توسط شما قابل تغيير نمي باشد", ESH.Error.ESH_Error.Noe_Msgbox.MsgBox_Info, "سند حسابداري")
    Return True

@@ -69,9 +69,9 @@ Public Class AccountingJobsTests
         Return T.Select(Col & " = '" & Value & "'").FirstOrDefault
     End Function
 
-    ' Types the lines into the voucher's grid as a person does, then saves it as final.
-    Private Shared Function Voucher(ByVal Code_S As Long, ByVal Lines As Object()()) As Frm_HS_Sanad
-        Dim S As New Frm_HS_Sanad(0, 0)
+    ' Types the lines into the list editor's grid (Frm_HS_Sanad_L) as a person does, then saves it as final.
+    Private Shared Function Voucher(ByVal Code_S As Long, ByVal Lines As Object()()) As Frm_HS_Sanad_L
+        Dim S As New Frm_HS_Sanad_L(0, 0)
         S.Show()
         S.txtCode.Text = Code_S
         S.Z_Date1.Text = Dore_S_Date
@@ -131,7 +131,7 @@ Public Class AccountingJobsTests
         Assert.Equal(10, CInt(F("Select BGM From HS_Sanad Where Code_S = 7201")))
         Assert.Equal(90, CInt(F("Select Min(Source) From HS_SSanad Where Code_S = 7201")))
         E_Error.Last_Message = Nothing
-        Dim U As Frm_HS_Sanad = Voucher(7203, {New Object() {"7201", 300, 0}, New Object() {"7202", 0, 100}})
+        Dim U As Frm_HS_Sanad_L = Voucher(7203, {New Object() {"7201", 300, 0}, New Object() {"7202", 0, 100}})
         Assert.Equal("سند شما تراز نمي باشد", E_Error.Last_Message)
         Assert.Null(F("Select Code_S From HS_Sanad Where Code_S = 7203"))
         U.Close()
