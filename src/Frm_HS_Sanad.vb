@@ -45,6 +45,10 @@ Public Class Frm_HS_Sanad
             Mdls_Sanad.HS_Sanad_Open(Me, Code_Open)
         End If
     End Sub
+    ''' <summary>A voucher saved under another number has taken its mark along (HS_Open follows HS_Sanad.Code_S).</summary>
+    Private Sub Saved(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click, cmdsSave.Click
+        If Code_Open > 0 And Not Mdls_Sanad.HS_Check_Sanad_Open(Me, Code_Open) Then Code_Open = Val(txtCode.Text)
+    End Sub
     Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
         If Code_Open > 0 Then Mdls_Sanad.HS_Sanad_Close(Me, Code_Open)
         MyBase.OnFormClosed(e)

@@ -1,7 +1,7 @@
 Imports Sarresid
 
 ' The voucher editor of the default setting (issue 20): Frm_HS_Sanad, its lines through the line
-' dialog Frm_HS_Sabt_New. Records: group 7601, accounts 7601 and 7602, voucher 7601.
+' dialog Frm_HS_Sabt_New. Records: group 7601, accounts 7601 and 7602, vouchers 7601 and 7602.
 Public Class VoucherEditorTests
 
     Private Shared Function F(ByVal Sql As String) As Object
@@ -12,8 +12,8 @@ Public Class VoucherEditorTests
         Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
         Assert.True(Exec("Update HS_Setting Set IS_Sanad_List = 0"))
         Assert.True(Exec("Delete From HS_Open"))
-        Assert.True(Exec("Delete From HS_SSanad Where Code_S = 7601"))
-        Assert.True(Exec("Delete From HS_Sanad Where Code_S = 7601"))
+        Assert.True(Exec("Delete From HS_SSanad Where Code_S In (7601,7602)"))
+        Assert.True(Exec("Delete From HS_Sanad Where Code_S In (7601,7602)"))
         Assert.True(Exec("Delete From H_Hesab Where Code_H In ('7601','7602')"))
         Assert.True(Exec("Delete From H_Groh Where Code_Groh = 7601"))
         If F("Select Code_Sath From H_Sotoh Where Code_Sath = 1") Is Nothing Then Assert.True(Exec("Insert Into H_Sotoh Values(1,'كل',4,0)"))
@@ -27,17 +27,18 @@ Public Class VoucherEditorTests
     ' One line through the dialog that the button opens: the account (none: as loaded), the amounts
     ' and a description, saved with the dialog's own button.
     Private Shared Sub Line(ByVal Button As Button, ByVal Code_H As String, ByVal Bed As Long, ByVal Bes As Long)
-        On_Modal(Of Frm_HS_Sabt_New)(Sub(D)
-            If Code_H IsNot Nothing Then D.Z_Hesab1.z_ID = Code_H
-            D.Price_Bed.z_Price = Bed : D.Price_Bes.z_Price = Bes
-            D.txtSharh.Text = "ثبت " & Bed & "/" & Bes
-            D.CmdSave.PerformClick()
-                                     End Sub)
+        On_Modal(Of Frm_HS_Sabt_New)(
+            Sub(D)
+                If Code_H IsNot Nothing Then D.Z_Hesab1.z_ID = Code_H
+                D.Price_Bed.z_Price = Bed : D.Price_Bes.z_Price = Bes
+                D.txtSharh.Text = "ثبت " & Bed & "/" & Bes
+                D.CmdSave.PerformClick()
+            End Sub)
         Button.PerformClick()
     End Sub
     Private Shared Function Lines() As String
         Dim DS As New DataSet
-        Assert.True(E_Data.Open_Data(Load_Form, DS, "Select Code_H,Bed,Bes From HS_SSanad Where Code_S = 7601 Order By ID_SS"))
+        Assert.True(E_Data.Open_Data(Load_Form, DS, "Select Code_H,Bed,Bes From HS_SSanad Where Code_S In (7601,7602) Order By ID_SS"))
         Return String.Join(" ", DS.Tables(0).Rows.Cast(Of DataRow).Select(Function(R) R(0).ToString.Trim & ":" & R(1) & "/" & R(2)))
     End Function
 
@@ -48,21 +49,22 @@ Public Class VoucherEditorTests
     Public Sub New_Voucher_From_The_Menu_Takes_Its_Lines_Through_The_Dialog()
         Open()
         Dim Totals As New List(Of String)
-        On_Modal(Of Frm_HS_Sanad)(Sub(S)
-                                      S.txtCode.Text = "7601" : S.txtSharh.Text = "سند 7601" : S.ComboBox1.SelectedIndex = 2
-                                      Line(S.CmdSNew, "7601", 500, 0)
-                                      Line(S.CmdSNew, "7602", 0, 300)
-                                      S.MSH.CurrentRowIndex = 1
-                                      Line(S.CmdSMid, "7602", 0, 100)
-                                      Totals.Add(S.TxtBed.z_Price & "/" & S.TxtBes.z_Price)
-                                      S.CmdSave.PerformClick()
-                                      Totals.Add(E_Error.Last_Message)
-                                      S.MSH.CurrentRowIndex = 2
-                                      Line(S.CmdSEdit, Nothing, 0, 400)
-                                      Totals.Add(S.TxtBed.z_Price & "/" & S.TxtBes.z_Price)
-                                      S.CmdSave.PerformClick()
-                                      E_Error.Answer = MsgBoxResult.Yes ' a voucher left unsaved closes
-                                  End Sub)
+        On_Modal(Of Frm_HS_Sanad)(
+            Sub(S)
+                S.txtCode.Text = "7601" : S.txtSharh.Text = "سند 7601" : S.ComboBox1.SelectedIndex = 2
+                Line(S.CmdSNew, "7601", 500, 0)
+                Line(S.CmdSNew, "7602", 0, 300)
+                S.MSH.CurrentRowIndex = 1
+                Line(S.CmdSMid, "7602", 0, 100)
+                Totals.Add(S.TxtBed.z_Price & "/" & S.TxtBes.z_Price)
+                S.CmdSave.PerformClick()
+                Totals.Add(E_Error.Last_Message)
+                S.MSH.CurrentRowIndex = 2
+                Line(S.CmdSEdit, Nothing, 0, 400)
+                Totals.Add(S.TxtBed.z_Price & "/" & S.TxtBes.z_Price)
+                S.CmdSave.PerformClick()
+                E_Error.Answer = MsgBoxResult.Yes ' a voucher left unsaved closes
+            End Sub)
         Sarresid.My.MyProject.Forms.MdiMainForm.Mt_H_ST_Sanad.PerformClick()
         E_Error.Answer = MsgBoxResult.Ok
         Assert.Equal({"500/400", "سند شما تراز نمي باشد", "500/500"}, Totals)
@@ -78,7 +80,7 @@ Public Class VoucherEditorTests
 
     ' A saved voucher opened from the voucher list is marked open, and another user's edit of it is
     ' refused with the program's message; a line put between the loaded lines, one deleted and one
-    ' added keep their places when saved, and closing frees the voucher.
+    ' added keep their places when saved under a new number, and closing frees the voucher.
     <Fact>
     Public Sub Voucher_Open_From_The_List_Is_Refused_To_Another_User()
         Open()
@@ -104,6 +106,7 @@ Public Class VoucherEditorTests
                         S.CmdSDelete.PerformClick()
                         E_Error.Answer = MsgBoxResult.Ok
                         Line(S.CmdSNew, "7602", 0, 300)
+                        S.txtCode.Text = "7602"
                         S.CmdSave.PerformClick()
                         E_Error.Answer = MsgBoxResult.Yes ' a voucher left unsaved closes
                     End Sub)
