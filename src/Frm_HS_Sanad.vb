@@ -2,8 +2,8 @@
 ''' The voucher that Mdl_Edit_Sanad opens when HS_Setting.IS_Sanad_List is 0 and that the "new
 ''' voucher" shortcut names: the header, totals, checks and save of Frm_HS_Sanad_L, with the lines
 ''' entered through the line dialog Frm_HS_Sabt_New (new, put between, edited) instead of in the
-''' grid, kept by their place (RowNumber). A saved voucher open here is marked in HS_Open until the
-''' form closes, so another user's Mdl_Sanad_Level refuses it.
+''' grid, kept by their place (RowNumber). A saved voucher open here is marked in HS_Open while it
+''' is, so another user's Mdl_Sanad_Level refuses it.
 ''' </summary>
 Public Class Frm_HS_Sanad
     Inherits Frm_HS_Sanad_L
@@ -40,14 +40,23 @@ Public Class Frm_HS_Sanad
         CmdSEdit.Visible = CmdSave.Visible : CmdSDelete.Visible = CmdSave.Visible
         ' After the voucher's own load: its Mdl_Sanad_Level refuses a voucher marked open, this
         ' form's mark included.
-        If Code_Sanad > 0 And CmdSave.Visible Then
+        If CmdSave.Visible Then Mark_Open(Me, e)
+    End Sub
+    ''' <summary>
+    ''' Keeps the HS_Open mark on the saved voucher the form has open: after New none is open; one
+    ''' saved under another number has taken its mark along (HS_Open follows HS_Sanad.Code_S); one
+    ''' loaded, or first saved here by the temporary save, is marked.
+    ''' </summary>
+    Private Sub Mark_Open(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click, cmdsSave.Click, CmdNew.Click
+        If Code_Open > 0 And Code_Sanad = 0 Then
+            Mdls_Sanad.HS_Sanad_Close(Me, Code_Open)
+            Code_Open = 0
+        ElseIf Code_Open > 0 Then
+            If Not Mdls_Sanad.HS_Check_Sanad_Open(Me, Code_Open) Then Code_Open = Val(txtCode.Text)
+        ElseIf Code_Sanad > 0 Then
             Code_Open = Code_Sanad
             Mdls_Sanad.HS_Sanad_Open(Me, Code_Open)
         End If
-    End Sub
-    ''' <summary>A voucher saved under another number has taken its mark along (HS_Open follows HS_Sanad.Code_S).</summary>
-    Private Sub Saved(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click, cmdsSave.Click
-        If Code_Open > 0 And Not Mdls_Sanad.HS_Check_Sanad_Open(Me, Code_Open) Then Code_Open = Val(txtCode.Text)
     End Sub
     Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
         If Code_Open > 0 Then Mdls_Sanad.HS_Sanad_Close(Me, Code_Open)
