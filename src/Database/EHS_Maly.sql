@@ -420,33 +420,6 @@ Begin
  Return
 End
 GO
--- The Persian word for a two-digit number from its digits, as Mdl_Setting_Update_Dore_98 alters it.
-CREATE Function [dbo].[Get_AH_Dah](@Adad_1 nvarchar(1),@Adad_2 nvarchar(1)) returns nvarchar(6) As
-begin
- Declare @Ret as nvarchar(10)
- If @Adad_1='2' set @Ret='بيست'
- If @Adad_1='3' set @Ret='سي'
- If @Adad_1='4' set @Ret='چهل'
- If @Adad_1='5' set @Ret='پنجاه'
- If @Adad_1='6' set @Ret='شصت'
- If @Adad_1='7' set @Ret='هفتاد'
- If @Adad_1='8' set @Ret='هشتاد'
- If @Adad_1='9' set @Ret='نود'
- Return (@Ret)
-End
-GO
--- Copies a purchase invoice into a new sales invoice (Noe_F 21) and returns the new code.
-CREATE PROCEDURE [dbo].[PR_Forosh_Kharid](@Code_F int) AS
-BEGIN
- Declare @Code_F_Faktor int
- Select @Code_F_Faktor = isnull(Max(Code_F)+1,211) From A_Faktor Where Noe_F = 21
- insert into A_Faktor (Code_F,Date_F,SN_F,Code_H,Code_SF,Code_Pr,Code_Hz,Level_U,Sharh_F,Name_F,Tavasot,Tel,Takhfif_F,Code_User,ID_SYS,Noe_F,BGN,BGM,Price_Kol,Code_F_B,Code_AN)
-  SELECT @Code_F_Faktor,Date_F,Substring(ltrim(@Code_F),2,10),Code_H,NULL,Code_Pr,Code_Hz,Level_U,Sharh_F,Name_F,Tavasot,Tel,Takhfif_F,Code_User,ID_SYS,21,0,0,Price_Kol,Null,Code_AN From A_Faktor Where Code_F = @Code_F
- insert into A_Faktor_DTL (Code_F,Code_K,Sharh_K,Code_VH,Num_F,Zarib,Price,Takhfif,Price_M,Noe_FF,ID_FF_B)
-  SELECT @Code_F_Faktor,Code_K,Sharh_K,Code_VH,Num_F,Zarib,Price,Takhfif,Price_M,-1,ID_FF_B FROM A_Faktor_DTL Where Code_F = @Code_F
- Select @Code_F_Faktor
-END
-GO
 -- Seeds: the administrator (user 1, password 123, level 1, every job of the user form) and the
 -- fixed treasury document kinds and texts the treasury forms read.
 Insert into User_Setting (Code_User,Name_User,Pass,ID_S,EN_H,EN_A,EN_K,PLW,LVU,Pic_User,EN_M) values (1,'مدير سيستم','','6CRHzBl506yHM6/TJx5DSg==',

@@ -228,6 +228,14 @@ Namespace ESH.Data
                         L.InsertRange(i + 2, {New Tok(TK.Word, "cast"), New Tok(TK.Sym, "(")})
                     End If
                 End If
+                ' ROUND(x, n) also takes a float in T-SQL: x is rounded as a numeric.
+                If L(i).U = "ROUND" AndAlso L(i + 1).T = "(" Then
+                    Dim args As List(Of List(Of Tok)) = SplitArgs(L, i + 2, SkipParens(L, i + 1) - 1)
+                    If args.Count = 2 Then
+                        L.InsertRange(i + 2 + args(0).Count, {New Tok(TK.Word, "as"), New Tok(TK.Word, "numeric"), New Tok(TK.Sym, ")")})
+                        L.InsertRange(i + 2, {New Tok(TK.Word, "cast"), New Tok(TK.Sym, "(")})
+                    End If
+                End If
                 If L(i).U = "CONVERT" AndAlso L(i + 1).T = "(" Then
                     Dim e As Integer = SkipParens(L, i + 1) - 1
                     Dim args As List(Of List(Of Tok)) = SplitArgs(L, i + 2, e)
@@ -382,9 +390,8 @@ Namespace ESH.Data
                     If u1 = "VIEW" Then Return "CREATE OR REPLACE " & Join(TopLimit(st.GetRange(1, st.Count - 1)))
                     If u1 = "UNIQUE" OrElse u1 = "INDEX" Then Return Join(st)
                 Case "ALTER"
-                    If u1 = "VIEW" Then
-                        Return "DROP VIEW IF EXISTS " & st(2).T & ";CREATE VIEW " & Join(TopLimit(st.GetRange(2, st.Count - 2)))
-                    End If
+                    ' The views that read it stay, as SQL Server keeps them (its columns stay the same).
+                    If u1 = "VIEW" Then Return "CREATE OR REPLACE VIEW " & Join(TopLimit(st.GetRange(2, st.Count - 2)))
                     If u1 = "TABLE" Then Return AlterTable(st)
                 Case "DROP"
                     If u1 = "INDEX" Then
