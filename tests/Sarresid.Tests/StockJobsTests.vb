@@ -28,6 +28,7 @@ Public Class StockJobsTests
         For Each H As String In {"5801", "5802", "5803"}
             Exec("Insert Into H_Hesab(Code_H,Name_H,Code_GH,Code_HT,Code_Sath) Values(@p0,@p1,@p0,@p0,1)", H, "حساب " & H)
         Next
+        Exec("Insert Into A_T_Person(Code_AP,Name_AP,Code_H_K,Code_H_F,BGN,Code_User) Values(5801,'شخص 5801','5802','5802',1,@p0)", ESH_User.z_User.Code_User)
         Exec("Insert Into A_Vahed(Code_VH,Name_VH) Values(58,'عدد')")
         Exec("Insert Into A_T_Kaka_Noe(Code_A_KNoe,Name_A_KNoe) Values(58,'كالا')")
         Exec("Insert Into A_Masol(Code_A_Masol,Name_A_Masol) Values(58,'مسئول')")
@@ -132,6 +133,118 @@ Public Class StockJobsTests
         Finally
             Drop_Faktor(215802)
             Exec("Delete From A_Price_List Where Code_K = 5801")
+        End Try
+    End Sub
+
+    ' A sale of more than the stock, where the settings refuse negative stock, shows the program's message
+    ' and keeps no line.
+    <Fact>
+    Public Sub Sale_Of_More_Than_The_Stock_Is_Refused()
+        Seed()
+        Dim Msg As String = Nothing, Rows As Integer = -1
+        Exec("Update A_Setting Set Is_Mojody = 0") : Mdls_Anbar.MDL_A_FSetting()
+        Try
+            Menu(Of Frm_A_Faktor)(Mdi.Mt_A_F_Forosh, Sub(FK)
+                                                         FK.txtCode.Text = "5803"
+                                                         On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                                                                      S.Z_S_Anbar.z_ID = 5801 : S.Z_S_Kala.z_ID = 5801 : S.txtNUM.Text = "8" : S.Price_Vahed.z_Price = 1000
+                                                                                      S.CmdSave.PerformClick()
+                                                                                      Msg = E_Error.Last_Message
+                                                                                  End Sub)
+                                                         FK.CmdSNew.PerformClick()
+                                                         Rows = FK.DGW.RowCount
+                                                     End Sub)
+        Finally
+            Exec("Update A_Setting Set Is_Mojody = 1") : Mdls_Anbar.MDL_A_FSetting()
+        End Try
+        Assert.Contains("موجودي كالاي 5801", Msg)
+        Assert.Equal(0, Rows)
+    End Sub
+
+    ' Warehouse issue (51) from its list: 2 of goods 5801 to person 5801 leave 5.
+    <Fact>
+    Public Sub Warehouse_Issue_Takes_Its_Goods_Out()
+        Seed()
+        Drop_Faktor(515801)
+        Try
+            Menu(Of Frm_A_MSH)(Mdi.Mt_A_H_Forosh, Sub(L)
+                                                      On_Modal(Of Frm_A_Havale)(Sub(H)
+                                                                                    H.txtCode.Text = "5801" : H.Z_Person.z_ID = 5801
+                                                                                    On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                                                                                                 S.Z_S_Anbar.z_ID = 5801 : S.Z_S_Kala.z_ID = 5801 : S.txtNUM.Text = "2"
+                                                                                                                 S.CmdSave.PerformClick()
+                                                                                                             End Sub)
+                                                                                    H.CmdSNew.PerformClick()
+                                                                                    H.CmdSave.PerformClick()
+                                                                                End Sub)
+                                                      L.CmdNew.PerformClick()
+                                                  End Sub)
+            Assert.True(Stock(5801, 5801) = 5, E_Error.Last_Message)
+        Finally
+            Drop_Faktor(515801)
+        End Try
+    End Sub
+
+    ' Sales return from its list: the sale is picked first, then 1 of its line comes back: 8 are there.
+    <Fact>
+    Public Sub Sales_Return_Brings_Back_Part_Of_The_Sale()
+        Seed()
+        Drop_Faktor(225801)
+        Try
+            Menu(Of Frm_A_MSH)(Mdi.Mt_A_B_Forosh, Sub(L)
+                                                      On_Modal(Of Frm_A_MSH)(Sub(P)
+                                                                                 P.DGW.CurrentCell = P.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells("Code_F").Value & "") = 215801).Cells(0)
+                                                                                 P.CmdSelect.PerformClick()
+                                                                                 On_Modal(Of Frm_A_Faktor)(Sub(BK)
+                                                                                                               BK.txtCode.Text = "5801"
+                                                                                                               On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                                                                                                                            Mdls_Anbar.A_Code_FF = Val(E_Data.Find_Data(Nothing, "Select Min(ID_FF) From A_Faktor_DTL Where Code_F = 215801"))
+                                                                                                                                            S.Z_S_Anbar.z_ID = 5801 : S.Z_S_Kala.z_ID = 5801 : S.txtNUM.Text = "1" : S.Price_Vahed.z_Price = 1000
+                                                                                                                                            S.CmdSave.PerformClick()
+                                                                                                                                        End Sub)
+                                                                                                               BK.CmdSNew.PerformClick()
+                                                                                                               Save(BK)
+                                                                                                           End Sub)
+                                                                             End Sub)
+                                                      L.CmdNew.PerformClick()
+                                                  End Sub)
+            Assert.True(Stock(5801, 5801) = 8, E_Error.Last_Message)
+            Assert.Equal("215801", E_Data.Find_Data(Nothing, "Select Code_F_B From A_Faktor Where Code_F = 225801") & "")
+        Finally
+            Drop_Faktor(225801)
+        End Try
+    End Sub
+
+    ' A production slip from its list with its lines entered by hand: Noe 30 makes the header's goods
+    ' from the lines' goods, part production (31) makes the lines' goods, at their price, from the header's.
+    Private Shared Sub Production(ByVal Item As ToolStripMenuItem, ByVal Head_AN As Integer, ByVal Head_K As Integer, ByVal Head_Num As Integer, ByVal Line_AN As Integer, ByVal Line_K As Integer, ByVal Line_Num As Integer)
+        Exec("Delete From A_Tolid_DTL Where Code_T = 5801") : Exec("Delete From A_Tolid Where Code_T = 5801")
+        Menu(Of Frm_A_MSH)(Item, Sub(L)
+                                     On_Modal(Of Frm_A_Tolid)(Sub(T)
+                                                                  T.txtCode.Text = "5801" : T.Z_S_Anbar.z_ID = Head_AN : T.Z_S_Kala.z_ID = Head_K : T.txtNUM.Text = Head_Num
+                                                                  On_Modal(Of Frm_A_Tolid_Sabt)(Sub(S)
+                                                                                                   S.Z_S_Anbar.z_ID = Line_AN : S.Z_S_Kala.z_ID = Line_K : S.txtNUM.Text = Line_Num : S.Price_Vahed.z_Price = 500
+                                                                                                   S.CmdSave.PerformClick()
+                                                                                               End Sub)
+                                                                  T.CmdSNew.PerformClick()
+                                                                  T.CmdSave.PerformClick()
+                                                              End Sub)
+                                     L.CmdNew.PerformClick()
+                                 End Sub)
+    End Sub
+    <Fact>
+    Public Sub Production_And_Part_Production_Move_Their_Goods()
+        Seed()
+        Try
+            Production(Mdi.Mt_A_F_Tolid, 5802, 5802, 2, 5801, 5801, 4)
+            Assert.True(Stock(5801, 5801) = 3 AndAlso Stock(5802, 5802) = 2, E_Error.Last_Message)
+            ' The line's stock is asked of the goods made as well; a person answers that it is saved.
+            E_Error.Answer = MsgBoxResult.Yes
+            Production(Mdi.Mt_A_F_Tolid_Riz, 5801, 5801, 1, 5802, 5802, 5)
+            Assert.True(Stock(5801, 5801) = 6 AndAlso Stock(5802, 5802) = 5, E_Error.Last_Message)
+        Finally
+            E_Error.Answer = MsgBoxResult.Ok
+            Exec("Delete From A_Tolid_DTL Where Code_T = 5801") : Exec("Delete From A_Tolid Where Code_T = 5801")
         End Try
     End Sub
 End Class
