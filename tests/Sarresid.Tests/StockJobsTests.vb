@@ -247,4 +247,100 @@ Public Class StockJobsTests
             Exec("Delete From A_Tolid_DTL Where Code_T = 5801") : Exec("Delete From A_Tolid Where Code_T = 5801")
         End Try
     End Sub
+
+    ' Reads the preview (Frm_Prv) that the job shows, then closes it; the preview's notice on a machine
+    ' without a printer is acknowledged, also while the preview is painted.
+    Private Shared Sub On_Prv(ByVal Act As Action(Of Frm_Prv))
+        Dim Tm As New Timer With {.Interval = 50}, Done As Frm_Prv = Nothing
+        AddHandler Tm.Tick, Sub()
+                                Dim N As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(X) X.Text = "Error" AndAlso X.Visible)
+                                If N IsNot Nothing Then N.Close() : Exit Sub
+                                If Done IsNot Nothing Then
+                                    If Done.IsDisposed OrElse Not Done.Visible Then Tm.Stop() Else Done.Close()
+                                    Exit Sub
+                                End If
+                                Dim P As Frm_Prv = Application.OpenForms.OfType(Of Frm_Prv).LastOrDefault
+                                If P Is Nothing OrElse Not P.Modal Then Exit Sub
+                                Done = P
+                                Act(P)
+                            End Sub
+        Tm.Start()
+    End Sub
+    ' The first list of the printed goods invoice (Mdl_Reprot_Load's form HS_A_FF), read when it shows.
+    Private Shared Sub On_Print(ByVal Act As Action(Of DataTable))
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                Dim F As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(X) X.Name = "HS_A_FF" AndAlso X.Modal)
+                                If F Is Nothing Then Exit Sub
+                                Tm.Stop()
+                                Act(CType(F.Controls.OfType(Of TabControl).First.TabPages(0).Controls(0), DataGridView).DataSource)
+                                F.Close()
+                            End Sub
+        Tm.Start()
+    End Sub
+    ' Opens the sale 215801 from the list of sales.
+    Private Shared Sub Edit_Sale(ByVal Act As Action(Of Frm_A_Faktor))
+        Menu(Of Frm_A_MSH)(Mdi.Mt_A_F_Forosh_Edit, Sub(L)
+                                                       L.DGW.CurrentCell = L.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells("Code_F").Value & "") = 215801).Cells(0)
+                                                       On_Modal(Of Frm_A_Faktor)(Act)
+                                                       L.CmdEdit.PerformClick()
+                                                   End Sub)
+    End Sub
+
+    ' The general report: goods 5801 in warehouse 5801 ticked, its count and rial kinds show 7 left; its
+    ' invoices kind prints the two invoices.
+    <Fact>
+    Public Sub Stock_Report_Shows_What_Is_Left()
+        Seed()
+        Dim Left As New List(Of Double), Printed As Integer
+        Menu(Of Frm_A_G_Report)(Mdi.Mt_A_G_Report, Sub(R)
+                                                       R.CHB_Kala.Checked = True : R.Z_S_Kala1.z_ID = 5801 : R.Z_S_Kala2.z_ID = 5801
+                                                       R.CHB_Anbar.Checked = True : R.Z_S_Anbar1.z_ID = 5801 : R.Z_S_Anbar2.z_ID = 5801
+                                                       For Each I As Integer In {0, 1}
+                                                           R.CMB_Report.SelectedIndex = I
+                                                           On_Prv(Sub(P) Left.Add(Val(P.Report.Rows(0)("Num_M") & "")))
+                                                           R.CmdReport.PerformClick()
+                                                       Next
+                                                       R.CMB_Report.SelectedIndex = 2
+                                                       On_Print(Sub(T) Printed = T.Rows.Count)
+                                                       R.CmdReport.PerformClick()
+                                                   End Sub)
+        Assert.Equal({7.0, 7.0}, Left)
+        Assert.True(Printed = 2, E_Error.Last_Message)
+    End Sub
+
+    ' The kardex, from its menu and from the sale's line (TMI_RPT_Kartex): 10 in, 3 out, 7 left.
+    <Fact>
+    Public Sub Kardex_Shows_The_Purchase_And_The_Sale()
+        Seed()
+        Dim Kardex As New List(Of DataTable)
+        Menu(Of Frm_A_G_Kardex)(Mdi.Mt_A_G_Kardex, Sub(K)
+                                                       K.Z_S_Kala1.z_ID = 5801 : K.Z_S_Anbar1.z_ID = 5801
+                                                       On_Prv(Sub(P) Kardex.Add(P.Report))
+                                                       K.CmdReport.PerformClick()
+                                                   End Sub)
+        Edit_Sale(Sub(FE)
+                      FE.DGW.CurrentCell = FE.DGW.Rows(0).Cells(1)
+                      On_Prv(Sub(P) Kardex.Add(P.Report))
+                      FE.TMI_RPT_Kartex.PerformClick()
+                  End Sub)
+        Assert.Equal(2, Kardex.Count)
+        For Each T As DataTable In Kardex
+            Assert.Equal({"10", "-3"}, T.Rows.Cast(Of DataRow).Select(Function(R) (Val(R("Num_F") & "") * Val(R("Noe_FF") & "")).ToString))
+            Assert.Equal("7", Val(T.Rows(T.Rows.Count - 1)("Num_M") & "").ToString)
+        Next
+    End Sub
+
+    ' Printing the sale (its cmdPrint saves it, then prints): the amount in words (Get_AH_Harf).
+    <Fact>
+    Public Sub Printed_Invoice_Says_Its_Amount_In_Words()
+        Seed()
+        Dim Words As String = Nothing
+        Edit_Sale(Sub(FE)
+                      On_Modal(Of Frm_HS_Auto)(Sub(A) A.CmdSave.PerformClick())
+                      On_Print(Sub(T) Words = T.Rows(0)("مبلغ به حروف") & "")
+                      FE.cmdPrint.PerformClick()
+                  End Sub)
+        Assert.Equal("سه هزار ریال", Words)
+    End Sub
 End Class
