@@ -343,4 +343,47 @@ Public Class StockJobsTests
                   End Sub)
         Assert.Equal("سه هزار ریال", Words)
     End Sub
+
+    ' The transfers of the accounting settings: the line of voucher 58001 moves from account 5804 to 5805,
+    ' from heading 5801 to 5802, then, account and heading at once, back.
+    <Fact>
+    Public Sub Account_And_Heading_Transfers_Move_The_Lines()
+        Seed()
+        Exec("Delete From HS_Sanad Where Code_S = 58001")
+        For Each C As Integer In {5801, 5802}
+            Exec("Delete From H_Sarfasl_H Where Code_SF = @p0", C) : Exec("Delete From H_Sarfasl Where Code_SF = @p0", C)
+            Exec("Insert Into H_Sarfasl (Code_SF,Name_SF,IS_SFM,Mobile_SF,SF_SMS_Name,Serial_SF) Values(@p0,@p1,0,'','','')", C, "سرفصل " & C)
+        Next
+        For Each H As String In {"5804", "5805"}
+            Exec("Delete From H_Hesab Where Code_H = @p0", H)
+            Exec("Insert Into H_Hesab(Code_H,Name_H,Code_GH,Code_HT,Code_Sath) Values(@p0,@p1,@p0,@p0,1)", H, "حساب " & H)
+            Exec("Insert Into H_Sarfasl_H(Code_SF,Code_H,HL) Values(@p0,@p1,@p2)", If(H = "5804", 5801, 5802), H, H & "_" & If(H = "5804", 5801, 5802))
+        Next
+        Exec("Insert Into HS_Sanad(Code_S,Date_S,Sharh_S,Code_User,BGN,BGM,Source,Level_U,ID_SYS) Values(58001,'1405/01/05','انتقال',1,1,1,90,1,1)")
+        Exec("Insert Into HS_SSanad(Code_S,Code_H,Code_SF,Sharh,Bed,Bes,Source,BGN) Values(58001,'5804',5801,'انتقال',100,0,90,1)")
+        Dim Line = Function() E_Data.Find_Data(Nothing, "Select Code_H + ',' + ltrim(Code_SF) From HS_SSanad Where Code_S = 58001") & ""
+        Dim Lines As New List(Of String)
+        E_Error.Answer = MsgBoxResult.Yes
+        Try
+            Menu(Of Frm_HS_Convert)(Mdi.Mt_H_ST_Convert, Sub(F)
+                                                             F.Z_Hesab1.z_ID = "5804" : F.Z_Hesab2.z_ID = "5805"
+                                                             F.CmdSave.PerformClick()
+                                                         End Sub)
+            Lines.Add(Line())
+            Menu(Of Frm_HS_Convert_SF)(Mdi.Mt_H_ST_Convert_SF, Sub(F)
+                                                                   F.Z_Sarfasl1.z_ID = 5801 : F.Z_Sarfasl2.z_ID = 5802
+                                                                   F.CmdSave.PerformClick()
+                                                               End Sub)
+            Lines.Add(Line())
+            Menu(Of Frm_HS_Convert_HSF)(Mdi.Mt_H_ST_Convert_HSF, Sub(F)
+                                                                     F.Z_Hesab1.z_ID = "5805" : F.Z_Sarfasl1.z_ID = 5802 : F.Z_Hesab2.z_ID = "5804" : F.Z_Sarfasl2.z_ID = 5801
+                                                                     F.CmdSave.PerformClick()
+                                                                 End Sub)
+            Lines.Add(Line())
+        Finally
+            E_Error.Answer = MsgBoxResult.Ok
+            Exec("Delete From HS_Sanad Where Code_S = 58001")
+        End Try
+        Assert.Equal({"5805,5801", "5805,5802", "5804,5801"}, Lines)
+    End Sub
 End Class
