@@ -28,6 +28,7 @@ Public Class StockJobsTests
         For Each H As String In {"5801", "5802", "5803"}
             Exec("Insert Into H_Hesab(Code_H,Name_H,Code_GH,Code_HT,Code_Sath) Values(@p0,@p1,@p0,@p0,1)", H, "حساب " & H)
         Next
+        Exec("Update A_Setting Set Code_H_K = '5802'") ' the purchase account, which the carry-forward's invoice takes
         Exec("Insert Into A_T_Person(Code_AP,Name_AP,Code_H_K,Code_H_F,BGN,Code_User) Values(5801,'شخص 5801','5802','5802',1,@p0)", ESH_User.z_User.Code_User)
         Exec("Insert Into A_Vahed(Code_VH,Name_VH) Values(58,'عدد')")
         Exec("Insert Into A_T_Kaka_Noe(Code_A_KNoe,Name_A_KNoe) Values(58,'كالا')")
@@ -385,5 +386,57 @@ Public Class StockJobsTests
             Exec("Delete From HS_Sanad Where Code_S = 58001")
         End Try
         Assert.Equal({"5805,5801", "5805,5802", "5804,5801"}, Lines)
+    End Sub
+
+    ' Rials, in a period of its own (the job refuses while any warehouse issue or receipt is open): the
+    ' sale is valued at the average purchase price before it (Sp_Rialy) and its rial voucher books it.
+    <Fact>
+    Public Sub Rials_Value_The_Sale_At_Its_Purchase_Price()
+        Seed()
+        Dim Price_M As Double, Baha As Double
+        New_Period(5802, "1405", True, Sub()
+                                           Seed()
+                                           Exec("Update A_Faktor Set Date_F = '1405/01/01' Where Code_F = 115801")
+                                           E_Error.Answer = MsgBoxResult.Yes
+                                           Try
+                                               Menu(Of Frm_A_Rialy)(Mdi.Mt_A_S_Rialy, Sub(R)
+                                                                                          R.DGW.CurrentCell = R.DGW.Rows.Cast(Of DataGridViewRow).First(Function(X) Val(X.Cells(1).Value & "") = 5801).Cells(0)
+                                                                                          On_Modal(Of Frm_MSH)(Sub(L)
+                                                                                                                   On_Modal(Of Frm_A_Rialy_New)(Sub(N)
+                                                                                                                                                    On_Modal(Of Frm_HS_Auto)(Sub(A) A.CmdSave.PerformClick())
+                                                                                                                                                    N.CmdSave.PerformClick()
+                                                                                                                                                End Sub)
+                                                                                                                   L.CmdNew.PerformClick()
+                                                                                                               End Sub)
+                                                                                          R.cmdNext.PerformClick()
+                                                                                      End Sub)
+                                           Finally
+                                               E_Error.Answer = MsgBoxResult.Ok
+                                           End Try
+                                           Price_M = Val(E_Data.Find_Data(Nothing, "Select Price_M From A_Faktor_DTL Where Code_F = 215801") & "")
+                                           Baha = Val(E_Data.Find_Data(Nothing, "Select Sum(Bed) From HS_SSanad Where Code_H = '5803' And ID_A_RI Is Not Null") & "")
+                                       End Sub)
+        New_Period(5802, "1405", False)
+        Assert.True(Price_M = 1000, E_Error.Last_Message)
+        Assert.Equal(3000.0, Baha)
+    End Sub
+
+    ' The warehouse carried to the next year: the 7 left enter period 5801 as its opening invoice.
+    <Fact>
+    Public Sub Warehouse_Is_Carried_To_The_Next_Year()
+        Seed()
+        New_Period(5801, "1406", True)
+        Try
+            E_Error.Answer = MsgBoxResult.Yes
+            Menu(Of Frm_A_Dore)(Mdi.Mt_A_S_Dore, Sub(D)
+                                                     D.CMB_Dore.SelectedIndex = D.CMB_Dore.FindString("دوره 5801")
+                                                     D.CmdSave.PerformClick()
+                                                 End Sub)
+            E_Error.Answer = MsgBoxResult.Ok
+            Assert.True(7 = Val(E_Data.Find_Data(Nothing, "Select Sum(Num_F * Noe_FF) From EHS_Maly_1_5801.dbo.A_Faktor_DTL Where Code_K = 5801 And Code_AN = 5801") & ""), E_Error.Last_Message)
+        Finally
+            E_Error.Answer = MsgBoxResult.Ok
+            New_Period(5801, "1406", False)
+        End Try
     End Sub
 End Class

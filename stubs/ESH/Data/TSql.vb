@@ -193,7 +193,7 @@ Namespace ESH.Data
                         Case "NULL"
                             ' A bare NULL in a UNION's select list is an int in T-SQL (PostgreSQL would make it text).
                             If hasUnion AndAlso depth = 0 AndAlso pv IsNot Nothing AndAlso (pv.T = "," OrElse pv.U = "SELECT") AndAlso
-                                (nx Is Nothing OrElse nx.T = "," OrElse nx.U = "FROM" OrElse nx.U = "WHERE" OrElse nx.U = "UNION") Then t = New Tok(TK.Word, "cast(NULL as int)")
+                                (nx Is Nothing OrElse nx.T = "," OrElse nx.U = "AS" OrElse nx.U = "FROM" OrElse nx.U = "WHERE" OrElse nx.U = "UNION") Then t = New Tok(TK.Word, "cast(NULL as int)")
                     End Select
                     If Types.ContainsKey(t.T) AndAlso (nx Is Nothing OrElse nx.T <> ".") AndAlso (pv Is Nothing OrElse pv.T <> ".") Then
                         L.Add(New Tok(TK.Word, Types(t.T))) : i += 1 : Continue While
