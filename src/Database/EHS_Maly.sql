@@ -252,8 +252,9 @@ ALTER TABLE [dbo].[HS_SSanad]  WITH CHECK ADD  CONSTRAINT [FK_HS_SSanad_A_Faktor
 GO
 ALTER TABLE [dbo].[HS_SSanad]  WITH CHECK ADD  CONSTRAINT [FK_HS_SSanad_HS_Mach] FOREIGN KEY([ID_Mach]) REFERENCES [dbo].[HS_Mach] ([ID_Mach])
 GO
--- The stock movements that A_Mojody and the stock reports read: invoice lines (Kind F) and the
--- consumed (TD) and produced (TM) goods of production.
+-- The stock movements as they stand before the updates: invoice lines (Kind F) and the consumed (TD)
+-- and produced (TM) goods of production. Frm_ST_Load's script A_Mojody_List alters it, A_Mojody is made
+-- again by its script txt_A_Mojody.
 CREATE VIEW [dbo].[A_Mojody_List] AS
 SELECT b.ID_FF, a.Date_F, a.Code_AN, a.Code_F, b.Code_K, b.Num_F * b.Zarib AS Num_F, b.Noe_FF, a.Noe_F, 'F' AS Kind, a.Noe_F AS Noe, a.Sharh_F,
  CASE WHEN b.Noe_FF > 0 THEN b.Num_F * b.Zarib ELSE 0 END AS Num_V, CASE WHEN b.Noe_FF < 0 THEN b.Num_F * b.Zarib ELSE 0 END AS Num_S, b.ID_FF AS Code_FF, a.BGN AS XBGN,
