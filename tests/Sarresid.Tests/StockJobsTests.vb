@@ -1,7 +1,7 @@
 Imports Sarresid
 
 ' The stock jobs that the update scripts of Frm_ST_Load serve (issue 18), from the main window's menus:
-' goods 5801 and 5802 in warehouses 5801 and 5802, 10 of goods 5801 bought into warehouse 5801.
+' goods 5801 and 5802 in warehouses 5801 and 5802, 10 of goods 5801 bought into warehouse 5801 and 3 sold.
 Public Class StockJobsTests
     Private Shared ReadOnly Property Mdi As MdiMainForm
         Get
@@ -10,7 +10,7 @@ Public Class StockJobsTests
     End Property
 
     ' The accounts, unit, kind, keeper and group the definitions point at (as InventoryJobsTests sets
-    ' them up), the warehouses and goods through their forms, and the purchase of 10.
+    ' them up), the warehouses and goods through their forms, the purchase of 10 and the sale of 3: 7 left.
     Private Shared Sub Seed()
         Behind_Lock.Open()
         With ESH_User.z_User
