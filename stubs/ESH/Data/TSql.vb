@@ -193,7 +193,7 @@ Namespace ESH.Data
                         Case "NULL"
                             ' A bare NULL in a UNION's select list is an int in T-SQL (PostgreSQL would make it text).
                             If hasUnion AndAlso depth = 0 AndAlso pv IsNot Nothing AndAlso (pv.T = "," OrElse pv.U = "SELECT") AndAlso
-                                (nx Is Nothing OrElse nx.T = "," OrElse nx.U = "FROM" OrElse nx.U = "WHERE" OrElse nx.U = "UNION") Then t = New Tok(TK.Word, "cast(NULL as int)")
+                                (nx Is Nothing OrElse nx.T = "," OrElse nx.U = "AS" OrElse nx.U = "FROM" OrElse nx.U = "WHERE" OrElse nx.U = "UNION") Then t = New Tok(TK.Word, "cast(NULL as int)")
                     End Select
                     If Types.ContainsKey(t.T) AndAlso (nx Is Nothing OrElse nx.T <> ".") AndAlso (pv Is Nothing OrElse pv.T <> ".") Then
                         L.Add(New Tok(TK.Word, Types(t.T))) : i += 1 : Continue While
@@ -225,6 +225,14 @@ Namespace ESH.Data
                     Dim args As List(Of List(Of Tok)) = SplitArgs(L, i + 2, SkipParens(L, i + 1) - 1)
                     If args.Count = 2 AndAlso args(1).Exists(Function(x) x.K = TK.Str) AndAlso Not args(0).Exists(Function(x) x.K = TK.Str) Then
                         L.InsertRange(i + 2 + args(0).Count, {New Tok(TK.Word, "as"), New Tok(TK.Word, "text"), New Tok(TK.Sym, ")")})
+                        L.InsertRange(i + 2, {New Tok(TK.Word, "cast"), New Tok(TK.Sym, "(")})
+                    End If
+                End If
+                ' ROUND(x, n) also takes a float in T-SQL: x is rounded as a numeric.
+                If L(i).U = "ROUND" AndAlso L(i + 1).T = "(" Then
+                    Dim args As List(Of List(Of Tok)) = SplitArgs(L, i + 2, SkipParens(L, i + 1) - 1)
+                    If args.Count = 2 Then
+                        L.InsertRange(i + 2 + args(0).Count, {New Tok(TK.Word, "as"), New Tok(TK.Word, "numeric"), New Tok(TK.Sym, ")")})
                         L.InsertRange(i + 2, {New Tok(TK.Word, "cast"), New Tok(TK.Sym, "(")})
                     End If
                 End If
@@ -382,9 +390,8 @@ Namespace ESH.Data
                     If u1 = "VIEW" Then Return "CREATE OR REPLACE " & Join(TopLimit(st.GetRange(1, st.Count - 1)))
                     If u1 = "UNIQUE" OrElse u1 = "INDEX" Then Return Join(st)
                 Case "ALTER"
-                    If u1 = "VIEW" Then
-                        Return "DROP VIEW IF EXISTS " & st(2).T & ";CREATE VIEW " & Join(TopLimit(st.GetRange(2, st.Count - 2)))
-                    End If
+                    ' The views that read it stay, as SQL Server keeps them (its columns stay the same).
+                    If u1 = "VIEW" Then Return "CREATE OR REPLACE VIEW " & Join(TopLimit(st.GetRange(2, st.Count - 2)))
                     If u1 = "TABLE" Then Return AlterTable(st)
                 Case "DROP"
                     If u1 = "INDEX" Then
