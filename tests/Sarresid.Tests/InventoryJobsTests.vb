@@ -221,8 +221,7 @@ Public Class InventoryJobsTests
         Definition_Job(Z_SH.Ze_Noe_Main.zn_KH_T_DTL, "KH_T_DTL", "Code_KHS", "Name_KHS", Function() New Frm_KH_T_Dtl)
     End Sub
 
-    ' Pricing: a price needs its goods; it is stored, listed, edited and deleted. The stock shown
-    ' beside it reads A_Mojody, which the missing update scripts would create.
+    ' Pricing: a price needs its goods; it is stored, listed, edited and deleted.
     <Fact>
     Public Sub Price_Needs_Its_Goods_Then_Is_Kept()
         Seed()
