@@ -1,5 +1,6 @@
 ' Tests of ESH.Data.Databank: the program's T-SQL, translated, runs on PostgreSQL and answers as SQL Server would.
 Imports ESH.Data
+Imports Sarresid
 
 Public Class DatabankTests
     ' A fresh database (schema) of its own, on the server that Setting\Server.ini names.
@@ -71,5 +72,84 @@ Public Class DatabankTests
         Assert.True(D.Sql_Command(Nothing, "Delete K_Poshtiban"))
         Assert.True(D.RollBack_Transaction(Nothing, "T1"))
         Assert.Equal(1, CInt(D.Find_Data(Nothing, "Select count(*) From V_PS")))
+    End Sub
+
+    ' Issue 19, 8: a grid is headed by the names its SQL wrote (PostgreSQL would give date_v, noe_k).
+    <Fact>
+    Public Sub Bank_Calendar_Heads_Its_Columns_As_Its_SQL_Writes_Them()
+        Behind_Lock.Open()
+        Dim F As New Frm_K_G_Taghvim
+        F.Show()
+        Assert.Equal({"Date_V", "Noe", "Code", "Price", "Noe_K"}, F.DGW.Columns.Cast(Of DataGridViewColumn).Select(Function(C) C.HeaderText).ToArray)
+        F.Close()
+    End Sub
+
+    ' 9: the user report's filter by record code casts the empty Code_SU of a login row to 0.
+    <Fact>
+    Public Sub User_Report_Filters_By_Record_Code_Past_Login_Rows()
+        Behind_Lock.Open()
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        AddHandler ESH_Public.User_Log_Event, AddressOf MdlUser.Sarresid_User_Log
+        ESH_Public.User_Log(ESH.Public.User.ZS_User_Log.Login, "", "ورود")
+        ESH_Public.User_Log(4, "8119", "گزارش 8119")
+        RemoveHandler ESH_Public.User_Log_Event, AddressOf MdlUser.Sarresid_User_Log
+        Dim Rows As DataTable = Nothing
+        On_Modal(Of Frm_Prv)(Sub(P) Rows = P.Report)
+        Dim F As New Frm_ST_G_User
+        F.Show()
+        F.CHB_Delete.Checked = True : F.TxTCode1.Text = "8119" : F.TxTCode2.Text = "8119"
+        F.CmdReport_Click(F.CmdReport, Nothing)
+        F.Close()
+        Assert.Equal("گزارش 8119", Rows.Rows(0)("Matn_SU"))
+    End Sub
+
+    ' 10: an automatic voucher whose lines fail leaves its transaction open, and the next command still runs.
+    <Fact>
+    Public Sub Command_After_Failed_Voucher_Lines_Runs_In_The_Open_Transaction()
+        Behind_Lock.Open()
+        Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
+        E_Data.Sql_Command(Nothing, "Delete From HS_Sanad Where Code_S = 9910")
+        Assert.False(MDL_HS_SAVE_SANAD_AUTO(Load_Form, Zen_Noe_Sanad_BGN.zn_Hs_Movaghat, 9910, 0, "1400/01/01", "خودكار", 1, 9910, 1, "Code_FA", "TMP_No_Lines", 0))
+        Try
+            Assert.Equal(1, CInt(E_Data.Find_Data(Nothing, "Select Count(*) From HS_Sanad Where Code_S = 9910")))
+        Finally
+            E_Data.RollBack_Transaction(Nothing, "SNA")
+        End Try
+    End Sub
+
+    ' 11: the start reads the graphic setting before the splash's server step; both work on the database Server.ini names.
+    <Fact>
+    Public Sub Start_Works_On_The_Database_That_Server_Ini_Names()
+        Behind_Lock.Open()
+        Dim Was As Databank = ESH_SData
+        ESH_SData = New Databank("EHS_Setting", "sa", "<DB_PASSWORD>", ESH_Public, E_Error, 300)
+        Try
+            Mdl_Graphic_Setting_Load()
+            Assert.True(ESH_SData.Dir_Server(ID_Server))
+            Assert.Equal(ESH_SData.db_Database, ESH_SData.Find_Data(Nothing, "Select current_database()"))
+        Finally
+            ESH_SData = Was
+        End Try
+    End Sub
+
+    ' 13: the invoice's cost list reckons through dbo.VH_Jame (a money Darsad for its int parameter);
+    ' the warehouse documents' next number compares left(Code_HF,2) with the kind.
+    <Fact>
+    Public Sub Cost_List_And_Warehouse_Number_Convert_Types_As_SQL_Server_Does()
+        Behind_Lock.Open()
+        Exec("Delete From A_T_Hazine Where Code_AHZ = @p0", 9913)
+        Exec("Insert Into A_T_Hazine(Code_AHZ,Name_AHZ,BGN) Values(@p0,@p1,1)", 9913, "حمل")
+        Dim FK As New Frm_A_Faktor() With {.TableName = CInt(Zen_Noe_Faktor.F_Kharid)}
+        FK.Show()
+        Dim Tmp As String = GetType(Frm_A_Faktor).GetField("Tmp_Hazine_Filde", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(FK)
+        Assert.True(E_Data.Sql_Command(Nothing, "Insert Into " & Tmp & " (Code_AHZ,Name_FHZ,Ravesh,Darsad,Noe) Values(9913,'حمل',0,250,1)"))
+        Dim Prices As Object() = Nothing
+        On_Modal(Of Frm_A_T_List)(Sub(L) Prices = L.DGW.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(5).Value).ToArray)
+        FK.cmd_Hazine.Enabled = True : FK.cmd_Hazine.PerformClick()
+        FK.Close()
+        Assert.Equal({250L}, Prices.Select(Function(V) CLng(V)))
+        E_Error.Last_Message = ""
+        Assert.True(Mdl_AN_Max_Faktor_H(Load_Form, Zen_Noe_Faktor.H_Forosh) > 0)
+        Assert.Equal("", E_Error.Last_Message)
     End Sub
 End Class

@@ -109,6 +109,7 @@ Namespace ESH.Data
             Get
                 If xCon Is Nothing OrElse xCon.State <> ConnectionState.Open Then
                     xTran = Nothing
+                    If db_ServerName Is Nothing Then Dir_Server() ' a use before the start reads the setting goes to its server too
                     Try
                         xCon = New NpgsqlConnection(ConString(db_Database))
                         xCon.Open()
@@ -168,7 +169,19 @@ Namespace ESH.Data
 
         ' The PostgreSQL text of one T-SQL batch.
         Public Function Translate(ByVal Sql As String) As String
-            Return TSql.Translate(Sql, AddressOf Insert_Columns)
+            Return TSql.Translate(Sql, AddressOf Insert_Columns, AddressOf Arg_Types)
+        End Function
+
+        ' The parameter types of the one function Name of Schema (or of this database) that takes Count arguments.
+        Private Function Arg_Types(ByVal Schema As String, ByVal Name As String, ByVal Count As Integer) As String()
+            Using Cmd As New NpgsqlCommand("SELECT array_to_string(proargtypes::regtype[], '|') FROM pg_proc WHERE proname = lower(@n) AND pronargs = @k AND pronamespace = coalesce(to_regnamespace(nullif(@s, '')), current_schema()::regnamespace)", CType(Con, NpgsqlConnection))
+                Cmd.Parameters.AddWithValue("n", Name) : Cmd.Parameters.AddWithValue("k", CShort(Count)) : Cmd.Parameters.AddWithValue("s", Schema)
+                Using R = Cmd.ExecuteReader()
+                    If Not R.Read() Then Return Nothing
+                    Dim T As String() = R.GetString(0).Split("|"c)
+                    Return If(R.Read(), Nothing, T)
+                End Using
+            End Using
         End Function
 
         ' Columns of a table that has an identity column, without it (a positional INSERT skips it, as SQL Server does).
@@ -189,6 +202,14 @@ Namespace ESH.Data
             Return Cmd
         End Function
 
+        ' Inside a transaction each command runs under a savepoint ("", "RELEASE ", "ROLLBACK TO "): a failed
+        ' one is undone alone and the transaction goes on, as on SQL Server (PostgreSQL refuses all after it).
+        Private Function Savepoint(ByVal What As String) As Boolean
+            If xTran Is Nothing OrElse xTran.Connection Is Nothing Then Return False
+            Run_Pg(xCon, What & "SAVEPOINT esh_cmd")
+            Return True
+        End Function
+
         Private Sub Show_Error(ByVal Meform As Object, ByVal ex As Exception, ByVal Sql As String, ByVal IS_Msg As Boolean, ByVal Msg As String, ByVal Obj As Object)
             E_Error.Error_Box(New Exception(ex.Message & vbCrLf & Sql, ex), Meform, IS_Msg, Msg, Obj)
         End Sub
@@ -204,8 +225,10 @@ Namespace ESH.Data
 
         ' Runs Sql with those of Params that it names; a failure is told through Show_Error.
         Private Function Run_Command(ByVal Meform As Object, ByVal Sql As String, ByVal Params As List(Of Common.DbParameter), ByVal IS_Msg As Boolean, ByVal Msg As String, ByVal Obj As Object, ByVal TimeOut As Integer) As Boolean
+            Dim Sp As Boolean = False
             Try
                 Using Cmd As NpgsqlCommand = New_Command(Sql)
+                    Sp = Savepoint("")
                     If TimeOut > 0 Then Cmd.CommandTimeout = TimeOut
                     If Params IsNot Nothing Then
                         For Each P As NpgsqlParameter In Params
@@ -214,8 +237,10 @@ Namespace ESH.Data
                     End If
                     If Cmd.CommandText <> "" Then Cmd.ExecuteNonQuery()
                 End Using
+                If Sp Then Savepoint("RELEASE ")
                 Return True
             Catch ex As Exception
+                If Sp Then Savepoint("ROLLBACK TO ")
                 Show_Error(Meform, ex, Sql, IS_Msg, Msg, Obj)
                 Return False
             End Try
@@ -230,8 +255,10 @@ Namespace ESH.Data
         ' Like Find_Data; the following columns of the row come back in V2..V7.
         Public Function Find_Dual_Data(ByVal Meform As Object, ByVal Sql As String, Optional ByRef V2 As Object = Nothing, Optional ByRef V3 As Object = Nothing, Optional ByRef V4 As Object = Nothing,
                                        Optional ByRef V5 As Object = Nothing, Optional ByRef V6 As Object = Nothing, Optional ByRef V7 As Object = Nothing) As Object
+            Dim Sp As Boolean = False
             Try
                 Using Cmd As NpgsqlCommand = New_Command(Sql)
+                    Sp = Savepoint("")
                     Using R = Cmd.ExecuteReader()
                         If Not R.Read() Then Return Nothing
                         Dim V(5) As Object
@@ -248,8 +275,11 @@ Namespace ESH.Data
                     End Using
                 End Using
             Catch ex As Exception
+                If Sp Then Savepoint("ROLLBACK TO ") : Sp = False
                 Show_Error(Meform, ex, Sql, True, "", Nothing)
                 Return Nothing
+            Finally
+                If Sp Then Savepoint("RELEASE ")
             End Try
         End Function
 
@@ -259,15 +289,26 @@ Namespace ESH.Data
 
         ' Fills DS with the rows of Sql in table TableName ("DB").
         Public Function Open_Data(ByVal Meform As Object, ByVal DS As DataSet, ByVal Sql As String, Optional ByVal Adp As Object = Nothing, Optional ByVal TableName As String = "DB", Optional ByVal IS_Msg As Boolean = True) As Boolean
+            Dim Sp As Boolean = False
             Try
                 If DS.Tables.Contains(TableName) Then DS.Tables.Remove(TableName)
                 Using Cmd As NpgsqlCommand = New_Command(Sql)
+                    Sp = Savepoint("")
                     Using A As New NpgsqlDataAdapter(Cmd)
                         A.Fill(DS, TableName)
                     End Using
                 End Using
+                If Sp Then Savepoint("RELEASE ")
+                ' PostgreSQL names a column in lower case unless quoted; SQL Server as the SQL spells it.
+                Dim Names As Dictionary(Of String, String) = TSql.Spellings(Sql), N As String = Nothing
+                If DS.Tables.Contains(TableName) Then
+                    For Each C As DataColumn In DS.Tables(TableName).Columns
+                        If Names.TryGetValue(C.ColumnName, N) Then C.ColumnName = N
+                    Next
+                End If
                 Return True
             Catch ex As Exception
+                If Sp Then Savepoint("ROLLBACK TO ")
                 Show_Error(Meform, ex, Sql, IS_Msg, "", Nothing)
                 Return False
             End Try

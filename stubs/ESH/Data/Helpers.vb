@@ -15,6 +15,16 @@ CREATE FUNCTION {S}.space(int) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT re
 CREATE FUNCTION {S}.str_plus(text, text) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT $1 || $2';
 CREATE OPERATOR {S}.+ (LEFTARG = text, RIGHTARG = text, FUNCTION = {S}.str_plus);
 DO $$ BEGIN CREATE CAST (varchar AS integer) WITH INOUT AS ASSIGNMENT; EXCEPTION WHEN duplicate_object THEN NULL; END $$;
+CREATE FUNCTION {S}.str_num(text) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT CASE WHEN btrim($1) = '''' THEN ''0'' ELSE $1 END';
+CREATE FUNCTION {S}.str_num(anyelement) RETURNS anyelement LANGUAGE sql IMMUTABLE AS 'SELECT $1';
+DO $$ DECLARE o text[] := ARRAY['=', '<>', '<', '>', '<=', '>=']; BEGIN
+  FOR i IN 1 .. 6 LOOP -- a string compared with a number is read as a number, as SQL Server does
+    EXECUTE format('CREATE FUNCTION {S}.%I(text, numeric) RETURNS boolean LANGUAGE sql IMMUTABLE AS %L', 'tn_' || i, 'SELECT {S}.str_num($1)::numeric ' || o[i] || ' $2');
+    EXECUTE format('CREATE FUNCTION {S}.%I(numeric, text) RETURNS boolean LANGUAGE sql IMMUTABLE AS %L', 'nt_' || i, 'SELECT $1 ' || o[i] || ' {S}.str_num($2)::numeric');
+    EXECUTE format('CREATE OPERATOR {S}.%s (LEFTARG = text, RIGHTARG = numeric, FUNCTION = {S}.%I)', o[i], 'tn_' || i);
+    EXECUTE format('CREATE OPERATOR {S}.%s (LEFTARG = numeric, RIGHTARG = text, FUNCTION = {S}.%I)', o[i], 'nt_' || i);
+  END LOOP;
+END $$;
 CREATE VIEW {S}.sysobjects AS
   SELECT c.oid::int AS id, c.relname::varchar AS name, (CASE c.relkind WHEN 'v' THEN 'V ' ELSE 'U ' END)::char(2) AS xtype
     FROM pg_class c WHERE c.relnamespace = '{s}'::regnamespace AND c.relkind IN ('r', 'v', 'p')

@@ -16,6 +16,7 @@ Namespace ESH.Data
             Public K As TK
             Public T As String
             Public Tmp As Boolean
+            Public Udf As Boolean ' dbo.F( : a call of the program's own function
             Public Sub New(ByVal k As TK, ByVal t As String)
                 Me.K = k : Me.T = t
             End Sub
@@ -132,13 +133,13 @@ Namespace ESH.Data
                         t = New Tok(TK.Word, t.T)
                     Else
                         ' [dbo]. is dropped like dbo.
-                        If t.T.ToUpperInvariant() = "DBO" AndAlso nx IsNot Nothing AndAlso nx.T = "." Then i += 2 : Continue While
-                        L.Add(New Tok(TK.QName, Quote(t.T))) : i += 1 : Continue While
+                        If t.T.ToUpperInvariant() = "DBO" AndAlso nx IsNot Nothing AndAlso nx.T = "." Then Mark_Udf(src, i + 2) : i += 2 : Continue While
+                        L.Add(New Tok(TK.QName, Quote(t.T)) With {.Udf = t.Udf}) : i += 1 : Continue While
                     End If
                 End If
                 If t.K = TK.Word Then
                     Dim u As String = t.U
-                    If u = "DBO" AndAlso nx IsNot Nothing AndAlso nx.T = "." Then i += 2 : Continue While
+                    If u = "DBO" AndAlso nx IsNot Nothing AndAlso nx.T = "." Then Mark_Udf(src, i + 2) : i += 2 : Continue While
                     If nx IsNot Nothing AndAlso nx.T = "." AndAlso i + 2 < src.Count AndAlso src(i + 2).T = "." Then
                         ' Other_DB..Table
                         L.Add(t) : L.Add(New Tok(TK.Sym, ".")) : i += 3 : Continue While
@@ -205,6 +206,61 @@ Namespace ESH.Data
                 L.Add(t) : i += 1
             End While
             Return ConvertCalls(L)
+        End Function
+
+        ' T-SQL calls the program's scalar functions by schema (dbo.F(...)); a name that is defined or
+        ' takes a column list here is none.
+        Private Shared Sub Mark_Udf(ByVal src As List(Of Tok), ByVal i As Integer)
+            If i >= 3 AndAlso {"FUNCTION", "PROCEDURE", "PROC", "TABLE", "INTO", "REFERENCES", "VIEW", "ON"}.Contains(src(i - 3).U) Then Exit Sub
+            If i + 1 < src.Count AndAlso src(i + 1).T = "(" Then src(i).Udf = True
+        End Sub
+
+        ' SQL Server converts each argument of dbo.F(...) to the parameter's type; PostgreSQL only
+        ' widens, so each argument is cast to the type that argTypes gives (schema, name, count).
+        Private Shared Sub Cast_Args(ByVal L As List(Of Tok), ByVal argTypes As Func(Of String, String, Integer, String()))
+            For i As Integer = L.Count - 2 To 0 Step -1
+                If Not L(i).Udf OrElse L(i + 1).T <> "(" Then Continue For
+                Dim e As Integer = SkipParens(L, i + 1) - 1
+                Dim args As List(Of List(Of Tok)) = SplitArgs(L, i + 2, e)
+                If args(0).Count = 0 Then Continue For
+                Dim ty As String() = argTypes(If(i > 1 AndAlso L(i - 1).T = ".", L(i - 2).T.Trim(""""c), ""), L(i).T.Trim(""""c), args.Count)
+                If ty Is Nothing Then Continue For
+                Dim R As New List(Of Tok)
+                For k As Integer = 0 To args.Count - 1
+                    If k > 0 Then R.Add(New Tok(TK.Sym, ","))
+                    R.Add(New Tok(TK.Word, "cast")) : R.Add(New Tok(TK.Sym, "(")) : R.AddRange(args(k))
+                    R.Add(New Tok(TK.Word, "as")) : R.Add(New Tok(TK.Word, ty(k))) : R.Add(New Tok(TK.Sym, ")"))
+                Next
+                L.RemoveRange(i + 2, e - i - 2)
+                L.InsertRange(i + 2, R)
+            Next
+        End Sub
+
+        ' SQL Server casts a blank string to a number as 0 (PostgreSQL refuses it): the value goes
+        ' through str_num first (Helpers).
+        Private Shared Sub Blank_Zero(ByVal L As List(Of Tok))
+            For i As Integer = L.Count - 2 To 0 Step -1
+                If L(i).U <> "CAST" OrElse L(i + 1).T <> "(" Then Continue For
+                Dim e As Integer = SkipParens(L, i + 1) - 1, a As Integer = -1, d As Integer = 0
+                For k As Integer = i + 2 To e - 1
+                    If L(k).K = TK.Sym AndAlso L(k).T = "(" Then d += 1
+                    If L(k).K = TK.Sym AndAlso L(k).T = ")" Then d -= 1
+                    If d = 0 AndAlso L(k).U = "AS" Then a = k
+                Next
+                If a < 0 OrElse Not Regex.IsMatch(Join(L.GetRange(a + 1, e - a - 1)), "^(int|integer|bigint|smallint|real|double precision|numeric|decimal)\b", RegexOptions.IgnoreCase) Then Continue For
+                L.Insert(a, New Tok(TK.Sym, ")"))
+                L.InsertRange(i + 2, {New Tok(TK.Word, "str_num"), New Tok(TK.Sym, "(")})
+            Next
+        End Sub
+
+        ' Each name as the SQL spells it, by its lower-case form (the first spelling wins).
+        Friend Shared Function Spellings(ByVal sql As String) As Dictionary(Of String, String)
+            Dim D As New Dictionary(Of String, String)
+            For Each t As Tok In Tokenize(sql)
+                Dim N As String = If(t.K = TK.Str, t.T.Trim("'"c), t.T)
+                If t.K <> TK.Num AndAlso t.K <> TK.Sym AndAlso Not D.ContainsKey(N.ToLowerInvariant()) Then D.Add(N.ToLowerInvariant(), N)
+            Next
+            Return D
         End Function
 
         Private Shared Function SkipParens(ByVal L As List(Of Tok), ByVal i As Integer) As Integer
@@ -729,10 +785,12 @@ Namespace ESH.Data
 
         '--------------------------------------------------------------------- entry
         ' Translates one T-SQL batch. tableInfo gives the non-identity column list of a table (for positional INSERTs).
-        Friend Shared Function Translate(ByVal sql As String, Optional ByVal tableInfo As Func(Of String, String) = Nothing) As String
+        Friend Shared Function Translate(ByVal sql As String, Optional ByVal tableInfo As Func(Of String, String) = Nothing, Optional ByVal argTypes As Func(Of String, String, Integer, String()) = Nothing) As String
             If sql Is Nothing OrElse sql.Trim() = "" Then Return ""
             Dim L As List(Of Tok) = Normalize(Tokenize(sql))
             If L.Count = 0 Then Return ""
+            If argTypes IsNot Nothing Then Cast_Args(L, argTypes)
+            Blank_Zero(L)
             If (L(0).U = "CREATE" OrElse L(0).U = "ALTER") AndAlso L.Count > 2 AndAlso (L(1).U = "FUNCTION" OrElse L(1).U = "PROCEDURE" OrElse L(1).U = "PROC") Then
                 Return RoutineDef(L)
             End If
