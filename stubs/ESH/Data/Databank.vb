@@ -169,7 +169,21 @@ Namespace ESH.Data
 
         ' The PostgreSQL text of one T-SQL batch.
         Public Function Translate(ByVal Sql As String) As String
+            If Text.RegularExpressions.Regex.IsMatch(Sql & "", "^\s*(CREATE|ALTER)\s", Text.RegularExpressions.RegexOptions.IgnoreCase) Then Learn(Sql)
             Return TSql.Translate(Sql, AddressOf Insert_Columns, AddressOf Arg_Types)
+        End Function
+
+        ' Names as the program's own DDL spells them (the templates, then each CREATE or ALTER run here): a
+        ' SELECT * gets its columns as its table or view was written, as on SQL Server.
+        Private Shared Spelled As Dictionary(Of String, String)
+        Private Shared Function Learn(ByVal Sql As String) As Dictionary(Of String, String)
+            If Spelled Is Nothing Then
+                Spelled = New Dictionary(Of String, String)
+                Dim Dir As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database")
+                If Directory.Exists(Dir) Then Array.ForEach(Directory.GetFiles(Dir, "*.sql"), Sub(F) Learn(File.ReadAllText(F)))
+            End If
+            For Each P As KeyValuePair(Of String, String) In TSql.Spellings(Sql) : Spelled(P.Key) = P.Value : Next
+            Return Spelled
         End Function
 
         ' The parameter types of the one function Name of Schema (or of this database) that takes Count arguments.
@@ -300,10 +314,10 @@ Namespace ESH.Data
                 End Using
                 If Sp Then Savepoint("RELEASE ")
                 ' PostgreSQL names a column in lower case unless quoted; SQL Server as the SQL spells it.
-                Dim Names As Dictionary(Of String, String) = TSql.Spellings(Sql), N As String = Nothing
+                Dim Names As Dictionary(Of String, String) = TSql.Spellings(Sql, True), N As String = Nothing
                 If DS.Tables.Contains(TableName) Then
                     For Each C As DataColumn In DS.Tables(TableName).Columns
-                        If Names.TryGetValue(C.ColumnName, N) Then C.ColumnName = N
+                        If Names.TryGetValue(C.ColumnName, N) OrElse Learn("").TryGetValue(C.ColumnName, N) Then C.ColumnName = N
                     Next
                 End If
                 Return True

@@ -253,10 +253,13 @@ Namespace ESH.Data
             Next
         End Sub
 
-        ' Each name as the SQL spells it, by its lower-case form (the first spelling wins).
-        Friend Shared Function Spellings(ByVal sql As String) As Dictionary(Of String, String)
-            Dim D As New Dictionary(Of String, String)
+        ' Each name as the SQL spells it, by its lower-case form (the first spelling wins); with
+        ' Select_List, the names before the first FROM of the statement only.
+        Friend Shared Function Spellings(ByVal sql As String, Optional ByVal Select_List As Boolean = False) As Dictionary(Of String, String)
+            Dim D As New Dictionary(Of String, String), depth As Integer = 0
             For Each t As Tok In Tokenize(sql)
+                If t.K = TK.Sym Then depth += If(t.T = "(", 1, If(t.T = ")", -1, 0))
+                If Select_List AndAlso depth = 0 AndAlso t.U = "FROM" Then Exit For
                 Dim N As String = If(t.K = TK.Str, t.T.Trim("'"c), t.T)
                 If t.K <> TK.Num AndAlso t.K <> TK.Sym AndAlso Not D.ContainsKey(N.ToLowerInvariant()) Then D.Add(N.ToLowerInvariant(), N)
             Next
