@@ -109,7 +109,7 @@ Namespace ESH.Data
             Get
                 If xCon Is Nothing OrElse xCon.State <> ConnectionState.Open Then
                     xTran = Nothing
-                    If db_ServerName Is Nothing Then Dir_Server() ' a use before the start reads the setting goes to its server too
+                    If db_ServerName Is Nothing Then Dir_Server() ' used before the start reads the server setting: read it now
                     Try
                         xCon = New NpgsqlConnection(ConString(db_Database))
                         xCon.Open()
@@ -192,7 +192,7 @@ Namespace ESH.Data
                 Cmd.Parameters.AddWithValue("n", Name) : Cmd.Parameters.AddWithValue("k", CShort(Count)) : Cmd.Parameters.AddWithValue("s", Schema)
                 Using R = Cmd.ExecuteReader()
                     If Not R.Read() Then Return Nothing
-                    Dim T As String() = R.GetString(0).Split("|"c)
+                    Dim T As String() = R.GetString(0).Split("|"c).Select(Function(X) If(X = "character", "bpchar", X)).ToArray ' char(n) unbounded, not char(1)
                     Return If(R.Read(), Nothing, T)
                 End Using
             End Using
