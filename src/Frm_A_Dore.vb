@@ -62,7 +62,7 @@ Public Class Frm_A_Dore
         KP.Add("@ID_SYS", SqlDbType.Int, ID_SYS)
         KP.Add("@Sharh_F", SqlDbType.VarChar, "موجودي اول دوره")
         Dim S As New List(Of String)
-        For Each T As String() In {New String() {"H_Hesab", "Code_H"}, New String() {"A_Vahed", "Code_VH"}, New String() {"A_T_Groh", "Code_A_Groh"},
+        For Each T As String() In {New String() {"H_Groh", "Code_Groh"}, New String() {"H_Hesab", "Code_H"}, New String() {"A_Vahed", "Code_VH"}, New String() {"A_T_Groh", "Code_A_Groh"},
                                    New String() {"A_T_Kaka_Noe", "Code_A_KNoe"}, New String() {"A_T_Hesab", "Code_AT"}, New String() {"A_T_Kala", "Code_K"}, New String() {"A_T_Anbar", "Code_AN"}}
             S.Add(String.Format("insert into {0}.dbo.{1} Select T1.* From {1} T1 Left Join {0}.dbo.{1} T2 On T1.{2} = T2.{2} Where T2.{2} is null", DB2, T(0), T(1)))
         Next
