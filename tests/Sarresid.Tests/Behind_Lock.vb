@@ -38,9 +38,6 @@ Module Behind_Lock
     Public Sub On_Modal(Of T As Form)(ByVal Act As Action(Of T))
         Dim Tm As New Timer With {.Interval = 50}
         AddHandler Tm.Tick, Sub()
-                                ' The preview's notice on a machine without a printer is acknowledged.
-                                Dim N As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(X) X.Text = "Error" AndAlso X.Visible)
-                                If N IsNot Nothing Then N.Close() : Exit Sub
                                 Dim F As T = Application.OpenForms.OfType(Of T).LastOrDefault
                                 If F Is Nothing OrElse Not F.Modal Then Exit Sub
                                 Tm.Stop()
