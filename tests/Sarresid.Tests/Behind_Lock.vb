@@ -27,6 +27,14 @@ Module Behind_Lock
         Assert.True(Mdls_Sarresid.Mdl_Dore_Open(1, 1, True))
         Opened = True
     End Sub
+    ' The rights a login of the administrator gives.
+    Public Sub As_Admin()
+        With ESH_User.z_User
+            .User_New = True : .User_Edit = True : .User_Delete = True : .Level_User = ESH.Public.User.ZS_User_Levle.zAdmin
+            .Code_User = Val(E_Data.Find_Data(Nothing, "Select Min(Code_User) From User_Setting"))
+            .Sanad_New = True : .Sanad_Edit = True : .Sanad_Delete = True : .Sanad_View = True
+        End With
+    End Sub
     Public Function Exec(ByVal Sql As String, ParamArray V As Object()) As Boolean
         Dim P As New ESH.Data.Databank.ESH_ParametrCollection
         For i As Integer = 0 To V.Length - 1

@@ -5,12 +5,7 @@ Public Class InventoryJobsTests
     ' The accounts, unit and kind the definitions point at.
     Private Shared Sub Seed()
         Behind_Lock.Open()
-        ' The rights a login of the administrator gives.
-        With ESH_User.z_User
-            .User_New = True : .User_Edit = True : .User_Delete = True : .Level_User = ESH.Public.User.ZS_User_Levle.zAdmin
-            .Code_User = Val(E_Data.Find_Data(Nothing, "Select Min(Code_User) From User_Setting"))
-            .Sanad_New = True : .Sanad_Edit = True : .Sanad_Delete = True : .Sanad_View = True
-        End With
+        As_Admin()
         ' A new period has no inventory settings row until the settings form first loads.
         If E_Data.Find_Data(Nothing, "Select Count(*) From A_Setting") = 0 Then
             Dim S As New Frm_A_Setting

@@ -24,11 +24,7 @@ Public Class ServicesJobsTests
     <Fact>
     Public Sub Services_Invoice_Is_Saved_With_Its_Voucher_And_Edited()
         Behind_Lock.Open()
-        With ESH_User.z_User
-            .User_New = True : .User_Edit = True : .User_Delete = True : .Level_User = ESH.Public.User.ZS_User_Levle.zAdmin
-            .Code_User = Val(E_Data.Find_Data(Nothing, "Select Min(Code_User) From User_Setting"))
-            .Sanad_New = True : .Sanad_Edit = True : .Sanad_Delete = True : .Sanad_View = True
-        End With
+        As_Admin()
         Dim Code_S As Object = E_Data.Find_Data(Nothing, "Select Max(Code_S) From HS_SSanad Where Code_KH = 5601")
         Exec("Delete From HS_SSanad Where Code_KH = @p0", 5601)
         If Val(Code_S & "") > 0 Then Exec("Delete From HS_Sanad Where Code_S = @p0", CInt(Code_S))

@@ -13,11 +13,7 @@ Public Class StockJobsTests
     ' them up), the warehouses and goods through their forms, the purchase of 10 and the sale of 3: 7 left.
     Private Shared Sub Seed()
         Behind_Lock.Open()
-        With ESH_User.z_User
-            .User_New = True : .User_Edit = True : .User_Delete = True : .Level_User = ESH.Public.User.ZS_User_Levle.zAdmin
-            .Code_User = Val(E_Data.Find_Data(Nothing, "Select Min(Code_User) From User_Setting"))
-            .Sanad_New = True : .Sanad_Edit = True : .Sanad_Delete = True : .Sanad_View = True
-        End With
+        As_Admin()
         If E_Data.Find_Data(Nothing, "Select Count(*) From A_Setting") = 0 Then
             Dim S As New Frm_A_Setting
             S.Show() : S.Close()
