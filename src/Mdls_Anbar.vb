@@ -565,19 +565,15 @@ Laxeh:
         Select Case Noe_Faktor
             Case Zen_Noe_Faktor.F_T_Tolid_Riz
                 If E_Data.Open_Data(Meform, D_Faktor, "Select Code_T as [شماره حواله],Date_T as [تاريخ فاكتور],SN_T as [سريال],Sharh_T as [شرح],Code_AN as [کد انبار ماده اولیه],Code_K as [کد کالای اولیه],Num_K as [تعداد],Price_M as [نرخ ماده اولیه],Code_Pr as [کد پروژه],Code_Hz as [مرکز هزینه] From A_Tolid Where Code_T =" & Code_F, , "حواله") = False Then Exit Function
-                Sqla.SelectCommand = New SqlClient.SqlCommand("Select ID_FT as [شماره ثبت],Code_T as [شماره حواله],Code_AN as [کد انبار],Code_K as [كد كالا],Num_F as [تعداد], Price_M as [نرخ] From A_Tolid_DTL Where Code_T = " & Code_F, E_Data.Con)
-                Sqla.Fill(D_Faktor, "اقلام حواله")
+                E_Data.Open_Data(Meform, D_Faktor, "Select ID_FT as [شماره ثبت],Code_T as [شماره حواله],Code_AN as [کد انبار],Code_K as [كد كالا],Num_F as [تعداد], Price_M as [نرخ] From A_Tolid_DTL Where Code_T = " & Code_F, Sqla, "اقلام حواله")
                 Return Mdls_Report.Mdl_Reprot_Load(Meform, D_Faktor, "HS_A_TR", Onvan, False)
             Case Zen_Noe_Faktor.F_T_Tolid
                 If E_Data.Open_Data(Meform, D_Faktor, "Select Code_T as [شماره حواله],Date_T as [تاريخ فاكتور],SN_T as [سريال],Sharh_T as [شرح],Code_AN as [کد انبار ماده تولیدی],Code_K as [کد کالای تولیدی],Num_K as [تعداد],Price_M as [نرخ ماده تولیدی],Code_Pr as [کد پروژه],Code_Hz as [مرکز هزینه],Code_AN as [کد انبار ماده اولیه],Code_K as [کد کالای اولیه],Price_M as [نرخ ماده اولیه] From A_Tolid Where Code_T =" & Code_F, , "حواله") = False Then Exit Function
-                Sqla.SelectCommand = New SqlClient.SqlCommand("Select ID_FT as [شماره ثبت],Code_T as [شماره حواله],Code_AN as [کد انبار],Code_K as [كد كالا],Num_F as [تعداد], Price_M as [نرخ],Code_AN2 as [کد انبار ضایعات],Code_K2 as [كد كالا ضایعات],Num_F2 as [تعداد ضایعات], Price_M2 as [نرخ ضایعات] From A_Tolid_DTL Where Code_T = " & Code_F, E_Data.Con)
-
-                Sqla.Fill(D_Faktor, "اقلام حواله")
+                E_Data.Open_Data(Meform, D_Faktor, "Select ID_FT as [شماره ثبت],Code_T as [شماره حواله],Code_AN as [کد انبار],Code_K as [كد كالا],Num_F as [تعداد], Price_M as [نرخ],Code_AN2 as [کد انبار ضایعات],Code_K2 as [كد كالا ضایعات],Num_F2 as [تعداد ضایعات], Price_M2 as [نرخ ضایعات] From A_Tolid_DTL Where Code_T = " & Code_F, Sqla, "اقلام حواله")
                 Return Mdl_Reprot_Load(Meform, D_Faktor, "HS_A_TL", Onvan, False)
             Case Zen_Noe_Faktor.F_T_Tabdil
                 If E_Data.Open_Data(Meform, D_Faktor, "Select Code_TB as [شماره حواله], Date_TB as [تاريخ فاكتور],SN_TB as [سريال],Sharh_TB as [شرح],Code_AN as [كد انبار مبدا],Code_AN2 as [كد انبار مقصد]  From A_Tabdil  Where Code_TB =" & Code_F, , "حواله") = False Then Exit Function
-                Sqla.SelectCommand = New SqlClient.SqlCommand("Select ID_FTB as [شماره ثبت],Code_TB as [شماره حواله],Code_K as [كد كالا],Num_F as [تعداد] From A_Tabdil_DTL Where Code_TB = " & Code_F, E_Data.Con)
-                Sqla.Fill(D_Faktor, "اقلام حواله")
+                E_Data.Open_Data(Meform, D_Faktor, "Select ID_FTB as [شماره ثبت],Code_TB as [شماره حواله],Code_K as [كد كالا],Num_F as [تعداد] From A_Tabdil_DTL Where Code_TB = " & Code_F, Sqla, "اقلام حواله")
                 Return Mdl_Reprot_Load(Meform, D_Faktor, "HS_A_TA", Onvan, False)
         End Select
 
@@ -590,21 +586,16 @@ Laxeh:
         Name_Report = "HS_A_FF"
         Dim Code_SF As Long = ESH_Public.Null_Load(D_Faktor.Tables(0).Rows(0)("كد سرفصل"))
 
-        Sqla.SelectCommand = New SqlClient.SqlCommand("Select ID_FF as [شماره ثبت], Right(Code_F,Len(Code_F)-2) as [كد فاكتور],Code_K as [كد كالا],Code_AN as [كد انبار], Sharh_K as [شرح كالا],Code_VH as [واحد],Num_F as [تعداد],Zarib as [ضريب],Price as [مبلغ],Takhfif as [تخفيف],Takhfif_P as [تخفیف درصدی],Price_M as [بهاي تمام شده],Fild1 as [" & A_Fild_1 & "],Fild2 as [" & A_Fild_2 & "],Code_F From A_Faktor_DTL " & Where, E_Data.Con)
-        Sqla.Fill(D_Faktor, "اقلام فاكتور")
+        E_Data.Open_Data(Meform, D_Faktor, "Select ID_FF as [شماره ثبت], Right(Code_F,Len(Code_F)-2) as [كد فاكتور],Code_K as [كد كالا],Code_AN as [كد انبار], Sharh_K as [شرح كالا],Code_VH as [واحد],Num_F as [تعداد],Zarib as [ضريب],Price as [مبلغ],Takhfif as [تخفيف],Takhfif_P as [تخفیف درصدی],Price_M as [بهاي تمام شده],Fild1 as [" & A_Fild_1 & "],Fild2 as [" & A_Fild_2 & "],Code_F From A_Faktor_DTL " & Where, Sqla, "اقلام فاكتور")
 
 
-        Sqla.SelectCommand = New SqlClient.SqlCommand("Select A_Hazine.Code_AHZ as [كد],Name_AHZ as [عنوان هزينه],Name_FHZ as [شرح هزينه],Ravesh as [روش],Darsad as [درصد],Noe as [نوع],Price_H as [مبلغ] From A_Hazine Inner Join A_T_Hazine ON A_Hazine.Code_AHZ = A_T_Hazine.Code_AHZ " & Where, E_Data.Con)
-        Sqla.Fill(D_Faktor, "هزينه ها")
+        E_Data.Open_Data(Meform, D_Faktor, "Select A_Hazine.Code_AHZ as [كد],Name_AHZ as [عنوان هزينه],Name_FHZ as [شرح هزينه],Ravesh as [روش],Darsad as [درصد],Noe as [نوع],Price_H as [مبلغ] From A_Hazine Inner Join A_T_Hazine ON A_Hazine.Code_AHZ = A_T_Hazine.Code_AHZ " & Where, Sqla, "هزينه ها")
 
-        Sqla.SelectCommand = New SqlClient.SqlCommand("Select A_Vizit.Code_AV as [كد],Name_AV as [نام واسطه],Ravesh as [روش],Darsad as [درصد],Noe as [نوع],Vaset as [به حساب واسط] From A_Vizit Inner Join A_T_Vizitor ON A_Vizit.Code_AV = A_T_Vizitor.Code_AV Where isnull(chap,0) <> 0 " & Replace(Where, "Where", "AND", 1), E_Data.Con)
-        Sqla.Fill(D_Faktor, "واسطه ها")
+        E_Data.Open_Data(Meform, D_Faktor, "Select A_Vizit.Code_AV as [كد],Name_AV as [نام واسطه],Ravesh as [روش],Darsad as [درصد],Noe as [نوع],Vaset as [به حساب واسط] From A_Vizit Inner Join A_T_Vizitor ON A_Vizit.Code_AV = A_T_Vizitor.Code_AV Where isnull(chap,0) <> 0 " & Replace(Where, "Where", "AND", 1), Sqla, "واسطه ها")
 
-        Sqla.SelectCommand = New SqlClient.SqlCommand("Select Darsad_Mal as [درصد مالیات],Darsad_Avarez as [درصد عوارض],Cast(Darsad_Mal + Darsad_Avarez as Money) as [مجموع مالیات و عوارض] From A_Setting ", E_Data.Con)
-        Sqla.Fill(D_Faktor, "تنظیمات مالیات بر ارزش افزوده")
+        E_Data.Open_Data(Meform, D_Faktor, "Select Darsad_Mal as [درصد مالیات],Darsad_Avarez as [درصد عوارض],Cast(Darsad_Mal + Darsad_Avarez as Money) as [مجموع مالیات و عوارض] From A_Setting ", Sqla, "تنظیمات مالیات بر ارزش افزوده")
 
-        Sqla.SelectCommand = New SqlClient.SqlCommand("Select Code_AP as [کد اشخاص],Name_AP as [نام اشخاص] from A_T_Person", E_Data.Con)
-        Sqla.Fill(D_Faktor, "اشخاص")
+        E_Data.Open_Data(Meform, D_Faktor, "Select Code_AP as [کد اشخاص],Name_AP as [نام اشخاص] from A_T_Person", Sqla, "اشخاص")
 
         Return Mdl_Reprot_Load(Meform, D_Faktor, Name_Report, Onvan, True, True, True, True, , Code_SF)
     End Function

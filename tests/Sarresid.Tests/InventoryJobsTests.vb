@@ -3,7 +3,7 @@ Imports Sarresid
 ' The inventory and services menu jobs (issue 14), through the forms the menus open. Codes 54xx.
 Public Class InventoryJobsTests
     ' The accounts, unit and kind the definitions point at.
-    Private Shared Sub Seed()
+    Friend Shared Sub Seed()
         Behind_Lock.Open()
         ' The rights a login of the administrator gives.
         With ESH_User.z_User
@@ -130,7 +130,7 @@ Public Class InventoryJobsTests
         FK.CmdSNew.PerformClick()
         Return True
     End Function
-    Private Shared Sub Save_With_Voucher(ByVal FK As Frm_A_Faktor)
+    Friend Shared Sub Save_With_Voucher(ByVal FK As Frm_A_Faktor)
         On_Modal(Of Frm_HS_Auto)(Sub(A) A.CmdSave.PerformClick())
         FK.CmdSave.PerformClick()
     End Sub
@@ -309,7 +309,7 @@ Public Class InventoryJobsTests
     End Sub
 
     ' The documents below need stock checks only where the setting forbids negative stock.
-    Private Shared Sub Negative_Stock()
+    Friend Shared Sub Negative_Stock()
         Exec("Update A_Setting Set Is_Mojody = 1")
         Mdls_Anbar.MDL_A_FSetting() : Mdls_Anbar.A_Is_Editble = True
         For Each C As Integer In {5411, 5412}
@@ -423,14 +423,14 @@ Public Class InventoryJobsTests
 
     ' An invoice of the given kind with one line of goods 5411 in warehouse 5411, saved through its
     ' form; a return's line comes from its invoice (Code_F_B) and that invoice's line (A_Code_FF), as the line picker sets.
-    Private Shared Function Invoice(ByVal Noe As Zen_Noe_Faktor, ByVal Num As Integer) As Frm_A_Faktor
+    Friend Shared Function Invoice(ByVal Noe As Zen_Noe_Faktor, ByVal Num As Integer) As Frm_A_Faktor
         Dim FK As New Frm_A_Faktor() With {.TableName = CInt(Noe)}
         FK.Show()
         FK.Z_S_Hesab.z_ID = "5402"
         Invoice_Line(FK, 0, Num)
         Return FK
     End Function
-    Private Shared Sub Invoice_Line(ByVal FK As Frm_A_Faktor, ByVal Code_F_B As Long, ByVal Num As Integer)
+    Friend Shared Sub Invoice_Line(ByVal FK As Frm_A_Faktor, ByVal Code_F_B As Long, ByVal Num As Integer)
         FK.txtCode.Text = "5411"
         On_Modal(Of Frm_A_F_Sabt)(Sub(S)
                                      If Code_F_B > 0 Then Mdls_Anbar.A_Code_FF = Val(E_Data.Find_Data(Nothing, "Select Min(ID_FF) From A_Faktor_DTL Where Code_F = " & Code_F_B))
