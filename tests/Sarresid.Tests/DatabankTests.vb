@@ -74,7 +74,8 @@ Public Class DatabankTests
         Assert.Equal(1, CInt(D.Find_Data(Nothing, "Select count(*) From V_PS")))
     End Sub
 
-    ' Issue 19, 8: a grid is headed by the names its SQL wrote (PostgreSQL would give date_v, noe_k).
+    ' Issue 19, 8: a grid is headed by the names its SQL wrote (PostgreSQL would give date_v, noe_k), a
+    ' Select * by the names of its table's DDL.
     <Fact>
     Public Sub Bank_Calendar_Heads_Its_Columns_As_Its_SQL_Writes_Them()
         Behind_Lock.Open()
@@ -82,6 +83,11 @@ Public Class DatabankTests
         F.Show()
         Assert.Equal({"Date_V", "Noe", "Code", "Price", "Noe_K"}, F.DGW.Columns.Cast(Of DataGridViewColumn).Select(Function(C) C.HeaderText).ToArray)
         F.Close()
+        ' A later start has not run the update that made S_Shobe: Select * still gives its DDL's names.
+        GetType(ESH.Data.Databank).GetField("Spelled", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
+        Dim DS As New DataSet
+        Assert.True(E_Data.Open_Data(Nothing, DS, "Select * From S_Shobe"))
+        Assert.Equal("Code_Shobe", DS.Tables(0).Columns(0).ColumnName)
     End Sub
 
     ' 9: the user report's filter by record code casts the empty Code_SU of a login row to 0.

@@ -173,16 +173,32 @@ Namespace ESH.Data
             Return TSql.Translate(Sql, AddressOf Insert_Columns, AddressOf Arg_Types)
         End Function
 
-        ' Names as the program's own DDL spells them (the templates, then each CREATE or ALTER run here): a
-        ' SELECT * gets its columns as its table or view was written, as on SQL Server.
+        ' Names as the program's own DDL spells them (the templates, then each CREATE or ALTER run on this
+        ' database, kept in public.esh_spelling for later starts): a SELECT * gets its columns as its table or
+        ' view was written, as on SQL Server.
         Private Shared Spelled As Dictionary(Of String, String)
-        Private Shared Function Learn(ByVal Sql As String) As Dictionary(Of String, String)
+        Private Function Learn(ByVal Sql As String) As Dictionary(Of String, String)
+            Dim C As NpgsqlConnection = CType(Con, NpgsqlConnection)
             If Spelled Is Nothing Then
                 Spelled = New Dictionary(Of String, String)
                 Dim Dir As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database")
-                If Directory.Exists(Dir) Then Array.ForEach(Directory.GetFiles(Dir, "*.sql"), Sub(F) Learn(File.ReadAllText(F)))
+                If Directory.Exists(Dir) Then
+                    For Each F As String In Directory.GetFiles(Dir, "*.sql")
+                        For Each P As KeyValuePair(Of String, String) In TSql.Spellings(File.ReadAllText(F)) : Spelled(P.Key) = P.Value : Next
+                    Next
+                End If
+                Run_Pg(C, "CREATE TABLE IF NOT EXISTS public.esh_spelling (name text PRIMARY KEY, spelled text NOT NULL)")
+                Using Cmd As New NpgsqlCommand("SELECT name, spelled FROM public.esh_spelling", C), R = Cmd.ExecuteReader()
+                    While R.Read() : Spelled(R.GetString(0)) = R.GetString(1) : End While
+                End Using
             End If
-            For Each P As KeyValuePair(Of String, String) In TSql.Spellings(Sql) : Spelled(P.Key) = P.Value : Next
+            Dim D As Dictionary(Of String, String) = TSql.Spellings(Sql)
+            If D.Count = 0 Then Return Spelled
+            For Each P As KeyValuePair(Of String, String) In D : Spelled(P.Key) = P.Value : Next
+            Using Cmd As New NpgsqlCommand("INSERT INTO public.esh_spelling SELECT * FROM unnest(@n, @s) ON CONFLICT (name) DO UPDATE SET spelled = EXCLUDED.spelled", C)
+                Cmd.Parameters.AddWithValue("n", D.Keys.ToArray) : Cmd.Parameters.AddWithValue("s", D.Values.ToArray)
+                Cmd.ExecuteNonQuery()
+            End Using
             Return Spelled
         End Function
 
