@@ -192,7 +192,8 @@ Namespace ESH.Data
                     While R.Read() : Spelled(R.GetString(0)) = R.GetString(1) : End While
                 End Using
             End If
-            Dim D As Dictionary(Of String, String) = TSql.Spellings(Sql)
+            ' Only what is new is kept (the templates' names are read from their files at each start).
+            Dim D As Dictionary(Of String, String) = TSql.Spellings(Sql).Where(Function(P) Not Spelled.Contains(P)).ToDictionary(Function(P) P.Key, Function(P) P.Value)
             If D.Count = 0 Then Return Spelled
             For Each P As KeyValuePair(Of String, String) In D : Spelled(P.Key) = P.Value : Next
             Using Cmd As New NpgsqlCommand("INSERT INTO public.esh_spelling SELECT * FROM unnest(@n, @s) ON CONFLICT (name) DO UPDATE SET spelled = EXCLUDED.spelled", C)
