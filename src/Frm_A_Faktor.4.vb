@@ -199,6 +199,9 @@ Partial Public Class Frm_A_Faktor
                     E_Data.Commit_Transaction("FK" & ID_SYS_TMP)
                     TableCode = Code_F
                     Back_SMA = DialogResult.Yes
+                    ' The heading is told of a posted invoice, as the treasury forms tell of theirs; its
+                    ' balance counts this invoice on the side its voucher posts it.
+                    If Noe_Faktor <> Zen_Noe_Faktor.F_F_PishFaktor Then Mdl_A_SMS(Me, Code_SF, Price_Kol, -Noe_FF * Price_Kol, Val(txtCode.Text), Z_Date1.Text, Me.Text, Code_F)
                     Return True
                 End If
             End If

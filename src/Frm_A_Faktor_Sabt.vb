@@ -73,8 +73,9 @@ Partial Public Class Frm_A_Faktor
 
         If Darsad_Mal > 0 Then
             CHB_Mal.Enabled = True
-            ' A new invoice defaults to taxed whenever a tax percent is set.
-            If TableCode = Nothing Then
+            ' A new invoice defaults to taxed whenever a tax percent is set; a new return keeps its
+            ' source invoice's flag.
+            If TableCode = Nothing And Not Is_Barghasht Then
                 CHB_Mal.Checked = True
             End If
         Else

@@ -26,6 +26,21 @@ Public Class DatabankTests
         Assert.Equal(2, CInt(Second))
     End Sub
 
+    ' A UNION without ORDER BY comes back sorted on its columns, as SQL Server's sort gives it; one with
+    ' its own ORDER BY keeps it, and a UNION ALL keeps its rows as they come.
+    <Fact>
+    Public Sub Union_Comes_Back_In_The_Order_SQL_Server_Gives()
+        Dim D As Databank = New_Db("EHS_Test_Union")
+        Dim Rows = Function(Sql As String) As String
+                       Dim DS As New DataSet
+                       Assert.True(D.Open_Data(Nothing, DS, Sql))
+                       Return String.Join(",", DS.Tables("DB").Rows.Cast(Of DataRow).Select(Function(R) R(0) & R(1)))
+                   End Function
+        Assert.Equal("1a,2a,2b", Rows("Select 2, 'b' Union Select 1, (Select 'a') Union Select 2, 'a'"))
+        Assert.Equal("2b,1a", Rows("Select 2 as N, 'b' as M Union Select 1, 'a' Order By N Desc"))
+        Assert.Equal("2b,1a", Rows("Select 2, 'b' Union All Select 1, 'a'"))
+    End Sub
+
     <Fact>
     Public Sub Function_From_The_Updates_Computes_As_Its_Comment_Says()
         Dim D As Databank = New_Db("EHS_Test_Func")

@@ -468,8 +468,25 @@ Namespace ESH.Data
             If u = "SELECT" AndAlso ii > 0 AndAlso ii + 1 < st.Count AndAlso st(ii + 1).Tmp Then
                 st.Insert(ii + 1, New Tok(TK.Word, "TEMP"))
             End If
+            If u = "SELECT" AndAlso ii < 0 Then Union_Order(st)
             Return Join(TopLimit(st))
         End Function
+
+        ' SQL Server removes a UNION's duplicates by sorting on its columns, so a UNION without ORDER BY
+        ' comes back in that order; PostgreSQL may hash it instead. The same order is asked for here.
+        Private Shared Sub Union_Order(ByVal st As List(Of Tok))
+            Dim d As Integer = 0, Cols As Integer = 1, In_List As Boolean = True, Is_Union As Boolean = False
+            For i As Integer = 1 To st.Count - 1
+                If st(i).K = TK.Sym AndAlso st(i).T = "(" Then d += 1
+                If st(i).K = TK.Sym AndAlso st(i).T = ")" Then d -= 1
+                If d <> 0 Then Continue For
+                If st(i).U = "ORDER" Then Return
+                If st(i).U = "FROM" OrElse st(i).U = "UNION" Then In_List = False
+                If In_List AndAlso st(i).K = TK.Sym AndAlso st(i).T = "," Then Cols += 1
+                If st(i).U = "UNION" AndAlso (i + 1 = st.Count OrElse st(i + 1).U <> "ALL") Then Is_Union = True
+            Next
+            If Is_Union Then st.Add(New Tok(TK.Word, "ORDER BY " & String.Join(",", Enumerable.Range(1, Cols))))
+        End Sub
 
         ' EXEC proc args / proc args  ->  CALL proc(args)
         Private Shared Function ExecStmt(ByVal st As List(Of Tok)) As String
