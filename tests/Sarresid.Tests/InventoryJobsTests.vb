@@ -134,9 +134,7 @@ Public Class InventoryJobsTests
     Public Sub Purchase_Invoice_Is_Saved_With_Its_Voucher_Listed_Edited()
         Seed()
         Dim Code_F As Long = CLng(CInt(Zen_Noe_Faktor.F_Kharid) & "5501")
-        Exec("Delete From HS_SSanad Where Code_FA = @p0", Code_F)
-        Exec("Delete From A_Faktor_DTL Where Code_F = @p0", Code_F)
-        Exec("Delete From A_Faktor Where Code_F = @p0", Code_F)
+        StockJobsTests.Drop_Faktor(Code_F)
         Save_Anbar(5501, 54) : Save_Kala(5501) : Save_Kala(5502)
         Mdls_Anbar.MDL_A_FSetting() : Mdls_Anbar.A_Is_Editble = True
         Dim FK As New Frm_A_Faktor()
@@ -434,6 +432,23 @@ Public Class InventoryJobsTests
         FK.CmdSNew.PerformClick()
     End Sub
 
+    ' A return of Num from the invoice Code_F_B: the returns list's New asks for the invoice first, then
+    ' opens the return on it.
+    Friend Shared Sub Return_Of(ByVal Noe As Zen_Noe_Faktor, ByVal Code_F_B As Long, ByVal Num As Integer)
+        Dim L As New Frm_A_MSH(Noe)
+        L.Show()
+        On_Modal(Of Frm_A_MSH)(Sub(P)
+                                  P.DGW.CurrentCell = P.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells("Code_F").Value & "") = Code_F_B).Cells(0)
+                                  P.CmdSelect.PerformClick()
+                                  On_Modal(Of Frm_A_Faktor)(Sub(BK)
+                                                               Invoice_Line(BK, Code_F_B, Num)
+                                                               Save_With_Voucher(BK)
+                                                           End Sub)
+                              End Sub)
+        L.CmdNew.PerformClick()
+        L.Close()
+    End Sub
+
     ' Pro-forma: kept with its lines and no voucher.
     <Fact>
     Public Sub Pro_Forma_Is_Kept_Without_A_Voucher()
@@ -454,28 +469,11 @@ Public Class InventoryJobsTests
     Public Sub Purchase_Return_Takes_Back_Part_Of_Its_Invoice()
         Seed()
         Negative_Stock()
-        For Each C As Long In {125411, 115411}
-            Exec("Delete From HS_SSanad Where Code_FA = @p0", C)
-            Exec("Delete From A_Faktor_DTL Where Code_F = @p0", C)
-            Exec("Delete From A_Faktor Where Code_F = @p0", C)
-        Next
+        StockJobsTests.Drop_Faktor(125411) : StockJobsTests.Drop_Faktor(115411)
         Dim FK As Frm_A_Faktor = Invoice(Zen_Noe_Faktor.F_Kharid, 10)
         Save_With_Voucher(FK)
         FK.Close()
-        ' The returns list's New asks for the invoice first, then opens the return on it.
-        Dim L As New Frm_A_MSH(Zen_Noe_Faktor.F_K_Barghasht)
-        L.Show()
-        On_Modal(Of Frm_A_MSH)(Sub(P)
-                                  P.DGW.CurrentCell = P.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells("Code_F").Value & "") = 115411).Cells(0)
-                                  P.CmdSelect.PerformClick()
-                                  On_Modal(Of Frm_A_Faktor)(Sub(BK)
-                                                               Invoice_Line(BK, 115411, 3)
-                                                               E_Error.Last_Message = ""
-                                                               Save_With_Voucher(BK)
-                                                           End Sub)
-                              End Sub)
-        L.CmdNew.PerformClick()
-        L.Close()
+        Return_Of(Zen_Noe_Faktor.F_K_Barghasht, 115411, 3)
         Assert.Equal("115411", E_Data.Find_Data(Nothing, "Select Code_F_B From A_Faktor Where Code_F = 125411") & "")
         Assert.Equal("-3", Val(E_Data.Find_Data(Nothing, "Select Sum(Num_F * Noe_FF) From A_Faktor_DTL Where Code_F = 125411")).ToString)
         Assert.Equal("3000", Val(E_Data.Find_Data(Nothing, "Select Sum(Bed) From HS_SSanad Where Code_H = '5402' And Code_FA = 125411")).ToString)

@@ -9,11 +9,7 @@ Public Class InvoiceTests
     Public Sub Purchase_Line_Is_Kept_In_The_Goods_Own_Unit()
         InventoryJobsTests.Seed()
         InventoryJobsTests.Negative_Stock()
-        For Each C As Long In {125411, 115411}
-            Exec("Delete From HS_SSanad Where Code_FA = @p0", C)
-            Exec("Delete From A_Faktor_DTL Where Code_F = @p0", C)
-            Exec("Delete From A_Faktor Where Code_F = @p0", C)
-        Next
+        StockJobsTests.Drop_Faktor(125411) : StockJobsTests.Drop_Faktor(115411)
         If E_Data.Find_Data(Nothing, "Select Count(*) From A_Vahed Where Code_VH = 55") = 0 Then Exec("Insert Into A_Vahed(Code_VH,Name_VH) Values(55,@p0)", "جعبه")
         Exec("Delete From A_Vahed_K Where Code_K = 5411")
         Exec("Insert Into A_Vahed_K(Code_K,Num_KVH,Code_VH,Zarib,Tolerans,BGN) Values(5411,12,55,12,0,1)")
@@ -43,29 +39,14 @@ Public Class InvoiceTests
     Public Sub New_Return_Keeps_Its_Invoice_Untaxed()
         InventoryJobsTests.Seed()
         InventoryJobsTests.Negative_Stock()
-        For Each C As Long In {125411, 115411}
-            Exec("Delete From HS_SSanad Where Code_FA = @p0", C)
-            Exec("Delete From A_Faktor_DTL Where Code_F = @p0", C)
-            Exec("Delete From A_Faktor Where Code_F = @p0", C)
-        Next
+        StockJobsTests.Drop_Faktor(125411) : StockJobsTests.Drop_Faktor(115411)
         Exec("Update A_Setting Set Darsad_Mal = 9, Darsad_Avarez = 0, Code_H_Mal = @p0, Code_H_Avarez = @p0", "5403")
         Try
             Dim FK As Frm_A_Faktor = InventoryJobsTests.Invoice(Zen_Noe_Faktor.F_Kharid, 10)
             FK.CHB_Mal.Checked = False
             InventoryJobsTests.Save_With_Voucher(FK)
             FK.Close()
-            Dim L As New Frm_A_MSH(Zen_Noe_Faktor.F_K_Barghasht)
-            L.Show()
-            On_Modal(Of Frm_A_MSH)(Sub(P)
-                                      P.DGW.CurrentCell = P.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells("Code_F").Value & "") = 115411).Cells(0)
-                                      P.CmdSelect.PerformClick()
-                                      On_Modal(Of Frm_A_Faktor)(Sub(BK)
-                                                                   InventoryJobsTests.Invoice_Line(BK, 115411, 2)
-                                                                   InventoryJobsTests.Save_With_Voucher(BK)
-                                                               End Sub)
-                                  End Sub)
-            L.CmdNew.PerformClick()
-            L.Close()
+            InventoryJobsTests.Return_Of(Zen_Noe_Faktor.F_K_Barghasht, 115411, 2)
         Finally
             Exec("Update A_Setting Set Darsad_Mal = 0")
         End Try
@@ -80,11 +61,7 @@ Public Class InvoiceTests
     Public Sub Sale_Sends_Its_Heading_The_Invoice_Message_And_A_Pro_Forma_Does_Not()
         InventoryJobsTests.Seed()
         InventoryJobsTests.Negative_Stock()
-        For Each C As Long In {215411, 205411}
-            Exec("Delete From HS_SSanad Where Code_FA = @p0", C)
-            Exec("Delete From A_Faktor_DTL Where Code_F = @p0", C)
-            Exec("Delete From A_Faktor Where Code_F = @p0", C)
-        Next
+        StockJobsTests.Drop_Faktor(215411) : StockJobsTests.Drop_Faktor(205411)
         Exec("Delete From H_Sarfasl Where Code_SF = 5431")
         Exec("Insert Into H_Sarfasl (Code_SF,Name_SF,IS_SFM,LName_SF,Fame_SF,Mobile_SF,SF_SMS_Name,SF_SMS_Noe,Serial_SF) Values(5431,@p0,0,@p1,@p2,'09125431000',@p3,1,'')", "خريدار", "علي", "رضايي", "جناب آقای")
         Exec("Delete From H_Hesab Where Code_H = '5404'")

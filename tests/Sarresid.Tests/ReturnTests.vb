@@ -9,11 +9,7 @@ Public Class ReturnTests
     Public Sub Purchase_Return_From_The_Menu_Is_Saved_And_Printed()
         InventoryJobsTests.Seed()
         InventoryJobsTests.Negative_Stock()
-        For Each C As Long In {125411, 115411}
-            Exec("Delete From HS_SSanad Where Code_FA = @p0", C)
-            Exec("Delete From A_Faktor_DTL Where Code_F = @p0", C)
-            Exec("Delete From A_Faktor Where Code_F = @p0", C)
-        Next
+        StockJobsTests.Drop_Faktor(125411) : StockJobsTests.Drop_Faktor(115411)
         Dim FK As Frm_A_Faktor = InventoryJobsTests.Invoice(Zen_Noe_Faktor.F_Kharid, 10)
         InventoryJobsTests.Save_With_Voucher(FK)
         FK.Close()

@@ -83,7 +83,7 @@ Public Class StockJobsTests
         On_Modal(Of T)(Act)
         Item.PerformClick()
     End Sub
-    Private Shared Sub Drop_Faktor(ByVal Code_F As Long)
+    Friend Shared Sub Drop_Faktor(ByVal Code_F As Long)
         Exec("Delete From HS_SSanad Where Code_FA = @p0", Code_F)
         Exec("Delete From A_Faktor_DTL Where Code_F = @p0", Code_F)
         Exec("Delete From A_Faktor Where Code_F = @p0", Code_F)
