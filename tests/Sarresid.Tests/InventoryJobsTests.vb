@@ -31,7 +31,7 @@ Public Class InventoryJobsTests
         Exec("Insert Into A_T_Groh(Code_A_Groh,Name_A_Groh,Code_A_GH,NG) Values(@p0,@p1,0,@p2)", 54, "گروه 54", "0-54")
     End Sub
 
-    Private Shared Sub Save_Anbar(ByVal C As Integer, ByVal Masol As Integer)
+    Friend Shared Sub Save_Anbar(ByVal C As Integer, ByVal Masol As Integer)
         Exec("Delete From A_T_Anbar Where Code_AN = @p0", C)
         Dim F As New Frm_A_T_Anbar
         F.Show()
@@ -39,12 +39,13 @@ Public Class InventoryJobsTests
         F.CmdSave.PerformClick()
         F.Close()
     End Sub
-    Private Shared Sub Save_Kala(ByVal C As Integer)
+    ' Goods C of the unit, class and kind numbered Code (54 here, 58 in StockJobsTests).
+    Friend Shared Sub Save_Kala(ByVal C As Integer, Optional ByVal Code As Integer = 54)
         Exec("Delete From A_T_Kala Where Code_K = @p0", C)
-        Dim K As New Frm_A_T_Kala(54)
+        Dim K As New Frm_A_T_Kala(Code)
         K.Show()
         K.txtCode.Text = C : K.txtName.Text = "كالا " & C
-        K.Z_S_Vahed.z_ID = 54 : K.Z_S_Hesab.z_ID = 54 : K.Z_S_Noe.z_ID = 54
+        K.Z_S_Vahed.z_ID = Code : K.Z_S_Hesab.z_ID = Code : K.Z_S_Noe.z_ID = Code
         K.CmdSave.PerformClick()
         K.Close()
     End Sub

@@ -33,17 +33,7 @@ Public Class StockJobsTests
         If E_Data.Find_Data(Nothing, "Select Count(*) From A_T_Groh Where Code_A_Groh = 0") = 0 Then Exec("Insert Into A_T_Groh(Code_A_Groh,Name_A_Groh,Code_A_GH,NG) Values(0,'گروهها',0,'0-0')")
         Exec("Insert Into A_T_Groh(Code_A_Groh,Name_A_Groh,Code_A_GH,NG) Values(58,'گروه 58',0,'0-58')")
         For Each C As Integer In {5801, 5802}
-            Dim F As New Frm_A_T_Anbar
-            F.Show()
-            F.txtCode.Text = C : F.txtName.Text = "انبار " & C : F.Z_Select1.z_ID = 58
-            F.CmdSave.PerformClick()
-            F.Close()
-            Dim K As New Frm_A_T_Kala(58)
-            K.Show()
-            K.txtCode.Text = C : K.txtName.Text = "كالا " & C
-            K.Z_S_Vahed.z_ID = 58 : K.Z_S_Hesab.z_ID = 58 : K.Z_S_Noe.z_ID = 58
-            K.CmdSave.PerformClick()
-            K.Close()
+            InventoryJobsTests.Save_Anbar(C, 58) : InventoryJobsTests.Save_Kala(C, 58)
         Next
         For Each Noe As Zen_Noe_Faktor In {Zen_Noe_Faktor.F_Kharid, Zen_Noe_Faktor.F_Forosh}
             Dim FK As New Frm_A_Faktor() With {.TableName = CInt(Noe)}
