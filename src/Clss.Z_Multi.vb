@@ -104,7 +104,7 @@ Public Class Z_Multi
             End Select
 
             local_SQL = "Update " & x_Filde_Name & " Set  "
-            local_SQL &= " ROWNUMBER= " & DGW.RowCount
+            local_SQL &= " ROWNUMBER= ROWNUMBER "
             local_SQL &= ", Code_H  ='" & Replace(K_Sabt.Code_H, "'", "''") & "' "
             local_SQL += ", Code_SF = " & IIf(Val(K_Sabt.Sarfasl) = 0, " null ", Val(K_Sabt.Sarfasl) & " ")
             local_SQL &= ", Sharh   ='" & Replace(K_Sabt.Sharh, "'", "''") & "' "
