@@ -230,6 +230,7 @@ Public Class Frm_A_F_Sabt
                     Exit Sub
                 End If
         End Select
+        CmdSave.Enabled = True
         If DS.Tables("DB").Rows.Count = 0 Then Exit Sub
         cmbVahed.Items.Add(DS.Tables("DB").Rows(0).Item("Name_VH"))
         Name_VH2 = DS.Tables("DB").Rows(0).Item("Name_VH")
@@ -300,9 +301,9 @@ Public Class Frm_A_F_Sabt
         Dim E_ST = DS_DT.Tables("DB")
         If E_ST.Rows.Count = 0 Then Exit Sub
         EditMode = True
-        Z_S_Kala.z_ID = Val(E_ST.Rows(0).Item("Code_K").ToString)
         Code_AN = Val(E_ST.Rows(0).Item("Code_AN").ToString)
         Z_S_Anbar.z_ID = Code_AN
+        Z_S_Kala.z_ID = Val(E_ST.Rows(0).Item("Code_K").ToString)
         txtSharh.Text = E_ST.Rows(0).Item("Sharh_K").ToString
         ' zVahed must already hold this item's units here. If no Code_VH matches, the selection is
         ' left unchanged.
@@ -344,8 +345,8 @@ L0:
                 ' next query takes the quantity on sales invoice "21" followed by cCode_F. Their
                 ' difference goes to the stock check with NUM, and a False result cancels the
                 ' save.
-                Dim Number_Ch As Double = E_Data.Find_Data(Me, "Select Num_F*Zarib from " & TableName & " Where Code_K = " & Val(Z_S_Kala.z_ID) & " AND ID_FF <> " & Val(TableCode))
-                Dim Forosh_Be As Double = E_Data.Find_Data(Me, "Select Num_F*Zarib from A_Faktor_DTL Where Code_K = " & Val(Z_S_Kala.z_ID) & " AND Code_F = 21" & cCode_F)
+                Dim Number_Ch As Double = E_Data.Find_Data(Me, "Select isnull(Sum(Num_F*Zarib),0) from " & TableName & " Where Code_K = " & Val(Z_S_Kala.z_ID) & " AND ID_FF <> " & Val(TableCode))
+                Dim Forosh_Be As Double = E_Data.Find_Data(Me, "Select isnull(Sum(Num_F*Zarib),0) from A_Faktor_DTL Where Code_K = " & Val(Z_S_Kala.z_ID) & " AND Code_F = 21" & cCode_F)
                 If Not Mdl_A_Mojodi(Me, NUM, Number_Ch - Forosh_Be, Val(Z_S_Kala.z_ID), Z_S_Anbar.z_ID, 0, cDate_F, True) Then
                     txtNUM.Focus()
                     Exit Function
@@ -387,7 +388,7 @@ L0:
         Dim Sql As String = Nothing
         Select Case TableCode
             Case Is > 0
-                Sql = "UPDATE " & TableName & " SET Code_AN=@Code_AN,Code_K=@Code_K,Code_VH=@Code_VH,Num_F=@Num_F,Zarib=@Zarib,Price=@Price,Takhfif=@Takhfif,Takhfif_P=@Takhfif_P,Price_M=@Price_M,ID_FF_B=@ID_FF_B,Fild1=@Fild1,Fild2=@Fild2 WHERE ID_FF = @STID "
+                Sql = "UPDATE " & TableName & " SET Code_AN=@Code_AN,Code_K=@Code_K,Sharh_K=@Sharh_K,Code_VH=@Code_VH,Num_F=@Num_F,Zarib=@Zarib,Price=@Price,Takhfif=@Takhfif,Takhfif_P=@Takhfif_P,Price_M=@Price_M,ID_FF_B=@ID_FF_B,Fild1=@Fild1,Fild2=@Fild2 WHERE ID_FF = @STID "
             Case 0
                 Sql = "INSERT INTO " & TableName & "("
                 Sql &= "Code_AN,Code_K,Sharh_K,Code_VH,Num_F,Zarib,Price,Takhfif,Takhfif_P,Price_M,ID_FF_B,Fild1,Fild2"
@@ -396,7 +397,7 @@ L0:
                 Sql &= ")"
         End Select
         Dim Parametr As New Databank.ESH_ParametrCollection
-        Parametr.Add("@STID", SqlDbType.SmallInt, TableCode, False, 0)
+        Parametr.Add("@STID", SqlDbType.BigInt, TableCode, False, 0)
         Parametr.Add("@Code_AN", SqlDbType.Int, Val(Z_S_Anbar.z_ID), False, 0)
         Parametr.Add("@Code_K", SqlDbType.Int, Val(Z_S_Kala.z_ID), False, 0)
         Parametr.Add("@Sharh_K", SqlDbType.VarChar, txtSharh.Text.Trim, False, 0)
@@ -503,7 +504,8 @@ L0:
     Private Sub Price_Jame_Z_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Price_Jame.Z_KeyPress
         ' This derives the unit price back from the total. For example, a total of 5,000 for
         ' quantity 5 with discount 200 gives 5,000 / 5 + 200 = 1,200.
-        Price_Vahed.z_Price = Math.Round((Price_Jame.z_Price / Val(txtNUM.Text)) + Price_Takhfif.z_Price)
+        If Val(txtNUM.Text) * Val(txtZarib.Z_Val_Ashar) = 0 Then Exit Sub
+        Price_Vahed.z_Price = Math.Round((Price_Jame.z_Price / (Val(txtNUM.Text) * Val(txtZarib.Z_Val_Ashar))) + Price_Takhfif.z_Price)
     End Sub
 
     Private Sub CmdSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSelect.Click
