@@ -21,8 +21,11 @@ Public Class Frm_A_G_Kardex
     CMB_Faktor.SelectedIndex = 0
     Z_Date1.Text = Dore_S_Date
     Z_Date2.Text = Dore_E_Date
-    CHB_Shobe.Enabled = Z_SH_Shobe.Visible
     Z_SH_Shobe.Enabled = False
+  End Sub
+
+  Private Sub Frm_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+    CHB_Shobe.Enabled = Z_SH_Shobe.Visible
   End Sub
 
   Private Sub CheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _

@@ -28,9 +28,12 @@ Partial Public Class Frm_A_G_Report
         Z_Date1.Text = Dore_S_Date
         Z_Date2.Text = Dore_E_Date
 
-        ' The branch checkbox is usable only when the branch selector is shown; the selector
-        ' itself always starts disabled.
-        CHB_Shobe.Enabled = Z_SH_Shobe.Visible
+        ' The branch selector itself always starts disabled.
         Z_SH_Shobe.Enabled = False
+    End Sub
+
+    Private Sub Frm_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        ' The branch checkbox is usable only when the branch selector is shown.
+        CHB_Shobe.Enabled = Z_SH_Shobe.Visible
     End Sub
 End Class
