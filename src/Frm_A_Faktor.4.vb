@@ -155,7 +155,7 @@ Partial Public Class Frm_A_Faktor
                    "VALUES (@Code_F,@Date_F,@Code_AP,@Code_H,@Code_SF,@Code_Pr,@Code_Hz,@Takhfif_F,@Sharh_F,@SN_F,@Name_F,@Tavasot,@Tel,@Code_User,@BGN,@Noe_F,@Level_U,@ID_Sys,@Price_Kol,@Code_F_B,@IS_MAL,@Price_Mal,@Price_Avarez,@Code_Shobe)"
         Else
             S_HF = "Update A_Faktor Set Code_F=@Code_F,Date_F=@Date_F,Code_AP=@Code_AP,Code_H=@Code_H,Code_SF=@Code_SF,Code_Pr=@Code_Pr,Code_Hz=@Code_Hz,Takhfif_F=@Takhfif_F,Sharh_F=@Sharh_F,SN_F=@SN_F," &
-                   "Name_F=@Name_F,Tavasot=@Tavasot,Tel=@Tel,Code_User=@Code_User,BGN=@BGN,Noe_F=@Noe_F,Level_U=@Level_U,ID_Sys=@ID_Sys,Price_Kol=@Price_Kol,Code_F_B=@Code_F_B,IS_MAL=@IS_MAL," &
+                   "Name_F=@Name_F,Tavasot=@Tavasot,Tel=@Tel,Code_User=@Code_User,BGN=@BGN,Noe_F=@Noe_F,Level_U=IsNull(@Level_U,Level_U),ID_Sys=@ID_Sys,Price_Kol=@Price_Kol,Code_F_B=@Code_F_B,IS_MAL=@IS_MAL," &
                    "Price_Mal=@Price_Mal,Price_Avarez=@Price_Avarez,Code_Shobe=@Code_Shobe Where Code_F = @Code_Old"
         End If
         Dim P As New Databank.ESH_ParametrCollection
@@ -176,7 +176,7 @@ Partial Public Class Frm_A_Faktor
         P.Add("@Code_User", SqlDbType.Int, ESH_User.z_User.Code_User)
         P.Add("@BGN", SqlDbType.TinyInt, Math.Max(cmbBGN.SelectedIndex, 0))
         P.Add("@Noe_F", SqlDbType.TinyInt, CInt(Noe_Faktor))
-        P.Add("@Level_U", SqlDbType.TinyInt, ESH_User.z_User.Level_User + cmbUser.SelectedIndex)
+        P.Add("@Level_U", SqlDbType.TinyInt, IIf(cmbUser.SelectedIndex < 0, Nothing, ESH_User.z_User.Level_User + cmbUser.SelectedIndex))
         P.Add("@ID_Sys", SqlDbType.SmallInt, ID_SYS)
         P.Add("@Price_Kol", SqlDbType.Money, Price_Kol)
         P.Add("@Code_F_B", SqlDbType.BigInt, Code_F_B, True)

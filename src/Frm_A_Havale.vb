@@ -590,7 +590,7 @@ L0:
                 For i As Integer = 0 To DGW.RowCount - 1
                     ' Stock is checked in base units, quantity times factor. For example, 3 boxes
                     ' with a factor of 12 checks 36.
-                    num = E_Data.Find_Data(Me, "Select Num_F*Zarib from " & Me.Name_TMP_Data & " Where Code_K = " & Val(DGW.Rows(i).Cells(2).Value))
+                    num = CDbl(DGW.Rows(i).Cells(5).Value) * CDbl(DGW.Rows(i).Cells(7).Value)
                     ' A failed stock check returns False before any SQL is built, so nothing is
                     ' written.
                     If Not Mdl_A_Mojodi(Me, Val(DGW.Rows(i).Cells(5).Value), num, DGW.Rows(i).Cells(2).Value, DGW.Rows(i).Cells(1).Value, 0, Z_Date1.Text, False) Then Exit Function
@@ -665,7 +665,7 @@ L0:
             S_HF = S_HF & ", Code_User= " & ESH_User.z_User.Code_User & " "
             S_HF = S_HF & ", BGN= 1"
             S_HF = S_HF & ", Noe_F= " & Noe_Faktor & " "
-            S_HF = S_HF & ", Level_U= " & ESH_User.z_User.Level_User + Me.cmbUser.SelectedIndex & " "
+            S_HF = S_HF & ", Level_U= " & IIf(Me.cmbUser.SelectedIndex < 0, "Level_U", ESH_User.z_User.Level_User + Me.cmbUser.SelectedIndex) & " "
             S_HF = S_HF & ", ID_SYS= " & ID_SYS & " "
             S_HF = S_HF & ", Price_Kol= 0"
 

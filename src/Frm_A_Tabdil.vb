@@ -384,7 +384,7 @@ L0:
             Sql_Main = Sql_Main & ", Code_User= " & ESH_User.z_User.Code_User & " "
             Sql_Main = Sql_Main & ", BGN= " & 1 & " "
             Sql_Main = Sql_Main & ", Noe_F= " & 40 & " "
-            Sql_Main = Sql_Main & ", Level_U= " & (ESH_User.z_User.Level_User + cmbUser.SelectedIndex) & " "
+            Sql_Main = Sql_Main & ", Level_U= " & IIf(cmbUser.SelectedIndex < 0, "Level_U", ESH_User.z_User.Level_User + cmbUser.SelectedIndex) & " "
             Sql_Main = Sql_Main & ", ID_SYS= " & MdlsLock.ID_SYS & " "
 
             Sql_Main &= ",Code_Shobe = " & Z_SH_Shobe.Null_String()

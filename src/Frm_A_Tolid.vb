@@ -365,7 +365,7 @@ L0:
             SQLString = SQLString & ", Code_User= " & ESH_User.z_User.Code_User & " "
             SQLString = SQLString & ", BGN= " & 1 & " "
             SQLString = SQLString & ", Noe_F= " & Noe_Faktor & " "
-            SQLString = SQLString & ", Level_U= " & ESH_User.z_User.Level_User + cmbUser.SelectedIndex & " "
+            SQLString = SQLString & ", Level_U= " & IIf(cmbUser.SelectedIndex < 0, "Level_U", ESH_User.z_User.Level_User + cmbUser.SelectedIndex) & " "
             SQLString = SQLString & ", ID_SYS= " & ID_SYS & " "
             SQLString = SQLString & ", Code_Shobe = " & Z_SH_Shobe.Null_String
             SQLString = SQLString & " Where Code_T = " & TableCode

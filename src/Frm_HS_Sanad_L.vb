@@ -361,7 +361,7 @@ L0:
             COM_Write_1 &= ",BGN= " & 1 & " "
             COM_Write_1 &= ",BGM= " & L_BGN & " "
             COM_Write_1 &= ",Source= " & 90 & " "
-            COM_Write_1 &= ",Level_U= " & ESH_User.z_User.Level_User + ComboBox2.SelectedIndex & " "
+            COM_Write_1 &= ",Level_U= " & IIf(ComboBox2.SelectedIndex < 0, "Level_U", ESH_User.z_User.Level_User + ComboBox2.SelectedIndex) & " "
             COM_Write_1 &= ",ID_SYS= " & ID_SYS & " "
             COM_Write_1 &= ",Date_Update=Getdate() "
             COM_Write_1 &= " Where Code_S = " & Code_Sanad
