@@ -194,7 +194,7 @@ Public Class Frm_A_Kala
 
     Private Sub TMI_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TMI_Delete.Click
 
-        If Val(TRV.SelectedNode.Tag) = 0 Then Exit Sub
+        If TRV.SelectedNode.Tag.ToString = "0" Then Exit Sub
 
         If E_Data.MsgBox_Delete(Me, "A_T_Groh", "NG", "'" & Replace(TRV.SelectedNode.Tag.ToString, "'", "''") & "'", "", "", True, False) = True Then
             TRV.Nodes.Remove(TRV.SelectedNode)
@@ -211,7 +211,7 @@ Public Class Frm_A_Kala
         DB_View.RowFilter = " Code_A_Groh = Code_A_GH AND Code_A_GH = 0"
         TRV.Nodes.Clear()
         TRV.Nodes.Add(DB_View(0).Row(1))
-        ' A root Tag of 0 makes the NG prefix filter left(NG,1)='0' match every group.
+        ' A root Tag of 0 makes the NG prefix filter NG like '0-%' match every group.
         TRV.Nodes(0).Tag = 0
         Call SubList("0", TRV.Nodes(0), DB_View, True)
     End Sub
@@ -244,8 +244,8 @@ Public Class Frm_A_Kala
             Else
                 Code_NG = TRV.SelectedNode.Tag.ToString.Trim
                 ' This keeps items whose group path starts with the selected path. For example,
-                ' tag "0-3" gives left(NG,3)='0-3'.
-                SQL_Where = SQL_Where & " AND left(NG," & Code_NG.ToString.Length & ") = '" & Replace(TRV.SelectedNode.Tag.ToString, "'", "''") & "' "
+                ' tag "0-3" matches NG '0-3' and '0-3-7' but not '0-31'.
+                SQL_Where = SQL_Where & " AND (NG = '" & Replace(Code_NG, "'", "''") & "' OR NG like '" & Replace(Code_NG, "'", "''") & "-%') "
             End If
 
             ' An empty search box gives like '%%', which does not narrow the list.
