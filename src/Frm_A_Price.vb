@@ -103,6 +103,7 @@ L0:     : E_Error.Error_Box(Err, Me, "L_Data_" & Me.Text, True, "")
             If E_Data.Open_Data(Me, DT, "SELECT Price_Pish,Price_Pish_2,Price_Pish_3,'' From A_T_Kala " & _
                 "Where Code_K = " & Val(Z_S_Kala.z_ID), True) = False Then CmdSave.Enabled = False : Exit Sub
         End If
+        CmdSave.Enabled = True
         If DT.Rows.Count > 0 Then
             Z_Price_1.z_Price = Val(RALVELIN_Public.Null_Load(DT.Rows(0).Item(0)))
             Z_Price_2.z_Price = Val(RALVELIN_Public.Null_Load(DT.Rows(0).Item(1)))
