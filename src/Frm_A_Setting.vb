@@ -180,7 +180,7 @@ ERR_:
     Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles _
     Sharh_A_Faktor_1.KeyPress, Sharh_A_Faktor_11.KeyPress, Sharh_A_Faktor_12.KeyPress, Sharh_A_Faktor_21.KeyPress, Sharh_A_Faktor_22.KeyPress, Sharh_A_Faktor_30.KeyPress, Sharh_A_Faktor_30.KeyPress, Sharh_A_K_Ebtal.KeyPress, Sharh_A_F_Ebtal.KeyPress, _
             txtCode.KeyPress, cmbNoe.KeyPress, _
-    Z_Hesab1.Z_KeyLost, Z_Hesab2.Z_KeyLost, Z_Hesab3.Z_KeyLost, Z_Hesab4.Z_KeyLost, _
+    Z_Hesab1.Z_KeyLost, Z_Hesab2.Z_KeyLost, Z_Hesab3.Z_KeyLost, Z_Hesab4.Z_KeyLost, Z_Hesab5.Z_KeyLost, Z_Sarfasl5.Z_KeyLost, _
     Z_Sarfasl1.Z_KeyLost, Z_Sarfasl2.Z_KeyLost, Z_Sarfasl3.Z_KeyLost, Z_Sarfasl4.Z_KeyLost, _
     Z_S_Hesab.Z_KeyLost, Z_S_Hesab2.Z_KeyLost
         '----- منع ورود کلیه حروف بجز اعداد
