@@ -169,8 +169,8 @@ err: : E_Error.Error_Box(Err, Me, "L_Data_" & Me.Text, True, "")
             StrSQlUpdate = StrSQlUpdate & ",'" & SqlText(Z_Hesab2.z_ID) & "'," & ESH_Public.Null_Save(Z_Sarfasl2.z_ID)
             StrSQlUpdate = StrSQlUpdate & ",'" & SqlText(Z_Hesab3.z_ID) & "'," & ESH_Public.Null_Save(Z_Sarfasl3.z_ID)
 
-            StrSQlUpdate = StrSQlUpdate & ",'" & ESH_Public.Null_Save(SqlText(Z_Hesab4.z_ID)) & "'," & ESH_Public.Null_Save(Z_Sarfasl4.z_ID)
-            StrSQlUpdate = StrSQlUpdate & ",'" & ESH_Public.Null_Save(SqlText(Z_Hesab5.z_ID)) & "'," & ESH_Public.Null_Save(Z_Sarfasl5.z_ID)
+            StrSQlUpdate = StrSQlUpdate & IIf(Z_Hesab4.Text = "", ",Null", ",'" & SqlText(Z_Hesab4.z_ID) & "'") & "," & ESH_Public.Null_Save(Z_Sarfasl4.z_ID)
+            StrSQlUpdate = StrSQlUpdate & IIf(Z_Hesab5.Text = "", ",Null", ",'" & SqlText(Z_Hesab5.z_ID) & "'") & "," & ESH_Public.Null_Save(Z_Sarfasl5.z_ID)
 
 
             ' This 1 fills the BGN column, which sits between the second consignment pair and the
