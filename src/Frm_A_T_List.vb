@@ -61,7 +61,7 @@ Public Class Frm_A_T_List
 
         ' Price_Kol and Price_Aghlam are written into the query text, so the caller must set them
         ' before the form loads. Otherwise dbo.VH_Jame gets 0 for both.
-        SQL = "Select ROW_NUMBER() OVER(ORDER BY ID_FHZ) as 'radif',ID_FHZ,Name_AHZ,Name_FHZ, Convert(real,Darsad), dbo.VH_Jame(ravesh,Darsad," & Price_Kol & "," & Price_Aghlam & ") as Price  From " & TableName & " Inner Join A_T_Hazine ON " & TableName & ".Code_AHZ = A_T_Hazine.Code_AHZ Order By ID_FHZ"
+        SQL = "Select ROW_NUMBER() OVER(ORDER BY ID_FHZ) as 'radif',ID_FHZ,Name_AHZ,Name_FHZ, Convert(real,Darsad), dbo.VH_Jame(ravesh,Darsad," & Price_Kol.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Price_Aghlam.ToString(System.Globalization.CultureInfo.InvariantCulture) & ") as Price  From " & TableName & " Inner Join A_T_Hazine ON " & TableName & ".Code_AHZ = A_T_Hazine.Code_AHZ Order By ID_FHZ"
         If (E_Data.SMA(Me, DGW, SQL, -1, -1) = False) Then Exit Sub
 
         With DGW
@@ -87,7 +87,7 @@ Public Class Frm_A_T_List
 
         Me.Text = "واسطه هاي فروش"
 
-        SQL = "Select ROW_NUMBER() OVER(ORDER BY ID_FAV) as 'radif',ID_FAV,A_T_Vizitor.Code_AV,Name_AV, Convert(real,Darsad),dbo.VH_Jame(ravesh,Darsad," & Price_Kol & "," & Price_Aghlam & ") as Price From " & TableName & " Inner Join A_T_Vizitor ON " & TableName & ".Code_AV = A_T_Vizitor.Code_AV Order By ID_FAV"
+        SQL = "Select ROW_NUMBER() OVER(ORDER BY ID_FAV) as 'radif',ID_FAV,A_T_Vizitor.Code_AV,Name_AV, Convert(real,Darsad),dbo.VH_Jame(ravesh,Darsad," & Price_Kol.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & Price_Aghlam.ToString(System.Globalization.CultureInfo.InvariantCulture) & ") as Price From " & TableName & " Inner Join A_T_Vizitor ON " & TableName & ".Code_AV = A_T_Vizitor.Code_AV Order By ID_FAV"
         If (E_Data.SMA(Me, DGW, SQL, -1, -1) = False) Then Exit Sub
 
         Me.Width = 600
