@@ -141,7 +141,7 @@ Public Class Frm_A_Tabdil
         If Not ESH_User.Mdl_User_Delete() Then Exit Sub
         ' The key comes from the last cell, which is the hidden ID_FTB column.
         If E_Data.MsgBox_Delete(Me, Name_TMP_Data, "ID_FTB", DGW.CurrentRow.Cells(DGW.CurrentRow.Cells.Count - 1).Value _
-            , "", " آيا مايل به حذف " & Chr(13) & Chr(10) & "'" & DGW.CurrentRow.Cells(3).Value & "'" & Chr(13) & Chr(10) & " هستيد؟", True, False) Then SMA()
+            , "", " آيا مايل به حذف " & Chr(13) & Chr(10) & "'" & DGW.CurrentRow.Cells(2).Value & "'" & Chr(13) & Chr(10) & " هستيد؟", True, False) Then SMA()
     End Sub
 
     Private Sub Z_S_Anbar_Z_Change(ByVal sender As Object) Handles Z_S_Anbar1.Z_Change
@@ -345,9 +345,9 @@ L0:
         ' Every row passes the stock check before any SQL is built. One failing row ends the
         ' function with False and writes nothing.
         For I As Integer = 0 To DGW.RowCount - 1
-            Mojodi = E_Data.Find_Data(Me, "Select Num_K from A_Tolid Where Code_T =" & TableCode & _
-                                           " AND Code_K = " & Val(DGW.Rows(I).Cells(2).Value))
-            If Not Mdl_A_Mojodi(Me, Val(DGW.Rows(I).Cells(4).Value), Mojodi, DGW.Rows(I).Cells(1).Value, _
+            Mojodi = E_Data.Find_Data(Me, "Select isnull(Sum(Num_F),0) from " & Name_TMP_Data & " Where Code_K = " & Val(DGW.Rows(I).Cells(1).Value) & _
+                                           " AND ID_FTB <> " & Val(DGW.Rows(I).Cells(5).Value))
+            If Not Mdl_A_Mojodi(Me, Val(DGW.Rows(I).Cells(3).Value), Mojodi, DGW.Rows(I).Cells(1).Value, _
                                 Z_S_Anbar1.z_ID, Val(txtCode.Text), Z_Date1.Text, False) Then Exit Function
         Next
         If TableCode = Nothing Then
