@@ -38,7 +38,7 @@ Public Class Frm_A_Tabdil
 
         ESH_User.Mdl_Lelvel_Local(cmbUser, False)
 
-        CmdSave.Visible = A_Is_Editble
+        CmdSave.Visible = A_Is_Editble And ESH_User.z_User.Sanad_Edit
         CmdNew.Visible = A_Is_Editble
         CmdSNew.Visible = A_Is_Editble
         CmdSEdit.Visible = A_Is_Editble

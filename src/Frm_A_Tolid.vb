@@ -33,7 +33,7 @@ Public Class Frm_A_Tolid
         Back_SMA = Windows.Forms.DialogResult.No
         ESH_User.Mdl_Lelvel_Local(cmbUser, False)
 
-        CmdSave.Visible = A_Is_Editble
+        CmdSave.Visible = A_Is_Editble And ESH_User.z_User.Sanad_Edit
         CmdNew.Visible = A_Is_Editble
         CmdSNew.Visible = A_Is_Editble
         CmdSEdit.Visible = A_Is_Editble
@@ -202,7 +202,7 @@ Public Class Frm_A_Tolid
         End If
     End Sub
     Sub MDL_Ob_ENTM()    '31mordad93
-        CmdSave.Enabled = IIf(CmdSave.Enabled, False, True)
+        CmdSave.Enabled = IIf(CmdSave.Enabled, False, True) And ESH_User.z_User.Sanad_Edit
         CmdSNew.Enabled = IIf(CmdSNew.Enabled, False, True)
         CmdSEdit.Enabled = IIf(CmdSEdit.Enabled, False, True)
         CmdSDelete.Enabled = IIf(CmdSDelete.Enabled, False, True)
@@ -317,8 +317,8 @@ L0:
         Dim NumTolid As Double
         For fx = 0 To DGW.RowCount - 1 ' mojudi Mavajod Dar TMP Dar STR datagrid VA  mojudi Dar Factorhe Moojood Kasr Mishavad ta mojudi Anbar kafi bashad 
             Code_Kala = CLng(DGW.Rows(fx).Cells(2).Value)
-            Mojudi_TMP = E_Data.Find_Data(Me, "Select Num_F+Num_F2 from " & Name_TMP_Data & " Where Code_K = " & Code_Kala & " AND ID_FT <> " & Val(DGW.Rows(fx).Cells(9).Value))
-            Mojudi_DTL = E_Data.Find_Data(Me, "Select Num_F+Num_F2 from A_Tolid_DTL Where Code_K = " & Val(DGW.Rows(fx).Cells(2).Value) & " AND Code_T = " & TableCode)
+            Mojudi_TMP = E_Data.Find_Data(Me, "Select ISNULL(SUM(Num_F+Num_F2),0) from " & Name_TMP_Data & " Where Code_K = " & Code_Kala & " AND ID_FT <> " & Val(DGW.Rows(fx).Cells(9).Value))
+            Mojudi_DTL = E_Data.Find_Data(Me, "Select ISNULL(SUM(Num_F+Num_F2),0) from A_Tolid_DTL Where Code_K = " & Val(DGW.Rows(fx).Cells(2).Value) & " AND Code_T = " & TableCode)
             CodeTolid = TableCode
             CodeAnbarTolid = DGW.Rows(fx).Cells(1).Value
             NumTolid = Val(DGW.Rows(fx).Cells(4).Value)

@@ -40,7 +40,7 @@ Public Class frm_A_Tolid_Formula
     Private Sub Frm_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Back_SMA = DialogResult.No
         ESH_User.Mdl_Lelvel_Local(cmbUser, False)
-        CmdSave.Visible = A_Is_Editble
+        CmdSave.Visible = A_Is_Editble And ESH_User.z_User.Sanad_Edit
         CmdNew.Visible = A_Is_Editble
         CmdSNew.Visible = A_Is_Editble
         CmdSEdit.Visible = A_Is_Editble
