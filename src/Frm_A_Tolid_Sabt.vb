@@ -226,8 +226,8 @@ L0:
         ' Num_H comes from rows of this table for the same item, leaving out the row being edited
         ' (ID_FT <> TableCode). Num_HD comes from A_Tolid_DTL for this document. Only their
         ' difference goes to the stock check; for example 50 and 30 pass 20.
-        Dim Num_H As Double = E_Data.Find_Data(Me, "Select Num_F+Num_F2 from " & TableName & " Where Code_K = " & Val(Z_S_Kala.z_ID) & " AND ID_FT <> " & Val(TableCode))
-        Dim Num_HD As Double = E_Data.Find_Data(Me, "Select Num_F+Num_F2 from A_Tolid_DTL Where Code_K = " & Val(Z_S_Kala.z_ID) & " AND Code_T = " & cCode_F)
+        Dim Num_H As Double = E_Data.Find_Data(Me, "Select Isnull(Sum(Num_F+Num_F2),0) from " & TableName & " Where Code_K = " & Val(Z_S_Kala.z_ID) & " AND ID_FT <> " & Val(TableCode))
+        Dim Num_HD As Double = E_Data.Find_Data(Me, "Select Isnull(Sum(Num_F+Num_F2),0) from A_Tolid_DTL Where Code_K = " & Val(Z_S_Kala.z_ID) & " AND Code_T = " & cCode_F)
 
         ' When the stock check fails, nothing is saved and focus returns to the quantity box.
         If Not Mdl_A_Mojodi(Me, Val(txtNUM.Text), Num_H - Num_HD, Val(Z_S_Kala.z_ID), Z_S_Anbar.z_ID, 0, cDate_F, True) Then
