@@ -95,34 +95,34 @@ Public Class Frm_Find_Sanad
         MSH.Row_Style(xS, Janus.Windows.GridEX.ConditionOperator.Equal, Zen_Noe_Sanad_BGN.zn_Hs_Ghatie, 0, , _C_Ghatie)
         MSH.Row_Style(xS, Janus.Windows.GridEX.ConditionOperator.Equal, Zen_Noe_Sanad_BGN.zn_Hs_Daem, 0, , _C_Daem)
 
-        ' The column indexes are offsets from xS. With xS = 14 this line styles column 15 and
+        ' The column indexes are offsets from xS. With xS = 16 this line styles column 17 and
         ' passes 12 as the extra argument.
         MSH.Row_Style(xS + 1, Janus.Windows.GridEX.ConditionOperator.Equal, _
-                      Zen_Noe_Sanad.zMaly, 0, xS - 2, _C_Maly)
+                      Zen_Noe_Sanad.zMaly, 0, xS - 4, _C_Maly)
         MSH.Row_Style(xS + 1, Janus.Windows.GridEX.ConditionOperator.Equal, _
-                      Zen_Noe_Sanad.zKhazaneh, 0, xS - 2, _C_Khazaneh)
+                      Zen_Noe_Sanad.zKhazaneh, 0, xS - 4, _C_Khazaneh)
         MSH.Row_Style(xS + 1, Janus.Windows.GridEX.ConditionOperator.Equal, _
-                      Zen_Noe_Sanad.zAnbar, 0, xS - 2, _C_Anbar)
+                      Zen_Noe_Sanad.zAnbar, 0, xS - 4, _C_Anbar)
         MSH.Row_Style(xS + 1, Janus.Windows.GridEX.ConditionOperator.Equal, _
-                      Zen_Noe_Sanad.zKhadamat, 0, xS - 2, _C_Khadamat)
+                      Zen_Noe_Sanad.zKhadamat, 0, xS - 4, _C_Khadamat)
         MSH.Row_Style(xS + 1, Janus.Windows.GridEX.ConditionOperator.Equal, _
-                      Zen_Noe_Sanad.zARialy, 0, xS - 2, _C_Anbar)
+                      Zen_Noe_Sanad.zARialy, 0, xS - 4, _C_Anbar)
 
         MSH.Row_Style(xS + 2, _
                       Janus.Windows.GridEX.ConditionOperator.Equal, _
-                      RALVELIN.Public.User.ZS_User_Levle.zAdmin, 0, xS - 1, _C_User_Admin)
+                      RALVELIN.Public.User.ZS_User_Levle.zAdmin, 0, xS - 3, _C_User_Admin)
 
         MSH.Row_Style(xS + 2, _
                       Janus.Windows.GridEX.ConditionOperator.Equal, _
-                      RALVELIN.Public.User.ZS_User_Levle.User_Hesabdar, 0, xS - 1, _C_User_Hesabdar)
+                      RALVELIN.Public.User.ZS_User_Levle.User_Hesabdar, 0, xS - 3, _C_User_Hesabdar)
 
         MSH.Row_Style(xS + 2, _
                       Janus.Windows.GridEX.ConditionOperator.Equal, _
-                      RALVELIN.Public.User.ZS_User_Levle.User_Karbar, 0, xS - 1, _C_User_Karbar)
+                      RALVELIN.Public.User.ZS_User_Levle.User_Karbar, 0, xS - 3, _C_User_Karbar)
 
         MSH.Row_Style(xS + 2, _
                       Janus.Windows.GridEX.ConditionOperator.Equal, _
-                      RALVELIN.Public.User.ZS_User_Levle.User_Modir_Mali, 0, xS - 1, _C_User_ModirMaly)
+                      RALVELIN.Public.User.ZS_User_Levle.User_Modir_Mali, 0, xS - 3, _C_User_ModirMaly)
 
     End Sub
 
@@ -268,9 +268,9 @@ Public Class Frm_Find_Sanad
         MSH.Grid.FilterRow.Cells("منبع").Column.FilterEditType = Janus.Windows.GridEX.FilterEditType.DropDown
         MSH.Grid.FilterRow.Cells("سطح كاربري").Column.FilterEditType = Janus.Windows.GridEX.FilterEditType.DropDown
 
-        ' With 14 the styles use columns 14, 15 and 16, and the extra argument gets 12 and 13.
+        ' With 16 the styles use columns 16, 17 and 18, and the extra argument gets 12 and 13.
         ' Moving columns in the query shifts all of these.
-        Call Mdl_x_Color(14)
+        Call Mdl_x_Color(16)
         RALVELIN_Public.Mdl_Wait_Remove(Me)
     End Sub
 
