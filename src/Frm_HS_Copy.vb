@@ -41,7 +41,7 @@ Public Class Frm_HS_Copy
     Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCode.KeyPress, Z_Date1.Z_KeyLost, txtSharh.KeyPress, ComboBox1.KeyPress, ComboBox2.KeyPress
         ' Typing "+" in an empty description recalls the last saved description, and the "+"
         ' itself is not entered.
-        If txtSharh.Text = "" And e.KeyChar = "+" Then
+        If sender Is txtSharh AndAlso txtSharh.Text = "" And e.KeyChar = "+" Then
             e.Handled = True
             If HS_Sharh_Sanad.Count > 0 Then
                 txtSharh.Text = HS_Sharh_Sanad(HS_Sharh_Sanad.Count - 1)

@@ -59,7 +59,7 @@ Public Class Frm_HS_Edgham
 
     Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSharh.KeyPress, txtCode.KeyPress, Z_Date1.Z_KeyLost, ComboBox1.KeyPress, ComboBox2.KeyPress
         ' Typing "+" in an empty description fills in the description of the last voucher added.
-        If Me.txtSharh.Text = "" And e.KeyChar = "+" Then
+        If sender Is txtSharh AndAlso Me.txtSharh.Text = "" And e.KeyChar = "+" Then
             e.Handled = True
             If HS_Sharh_Sanad.Count > 0 Then
                 Me.txtSharh.Text = HS_Sharh_Sanad(HS_Sharh_Sanad.Count - 1)

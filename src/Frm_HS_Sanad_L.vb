@@ -150,7 +150,7 @@ Public Class Frm_HS_Sanad_L
                 MouseKeybord.MDL_Num_Adad(e)
         End Select
         ' "+" typed while the description is empty inserts the most recently added description.
-        If txtSharh.Text = "" And e.KeyChar = "+" Then
+        If sender Is txtSharh AndAlso txtSharh.Text = "" And e.KeyChar = "+" Then
             e.Handled = True
             If Mdls_Sanad.HS_Sharh_Sanad.Count > 0 Then
                 txtSharh.Text = Mdls_Sanad.HS_Sharh_Sanad.Item(Mdls_Sanad.HS_Sharh_Sanad.Count - 1)
