@@ -82,6 +82,7 @@ Public Class Frm_HS_Dore
         Select_PR = ""
         Group_PR = ""
         Select_Hz = ""
+        If Name_View <> "" Then E_Data.Sql_Command(Me, " Del_Filde " & Name_View)
         Name_View = Mdls_Sarresid.Mdl_TMP_Name("V_Sod_")
         If CMB_Dore.Items.Count > 0 Then
             Select_PR = "," & Name_Dore_2 & ".dbo.H_Name_Hesab(SS.Code_H,'/') as Name_H_Dore"
@@ -121,9 +122,15 @@ Public Class Frm_HS_Dore
         ' Accounts whose debits and credits net to zero produce no line.
         SQL &= " HAVING SUM(SS.Bed) <> SUM(SS.Bes)"
 
-        If Not E_Data.Sql_Command(Me, SQL) Then Return
+        If Not E_Data.Sql_Command(Me, SQL) Then
+            ESH_Public.Mdl_Wait_Remove(Me)
+            Return
+        End If
         SQL = "Select ROW_NUMBER() OVER(ORDER BY Code_H) As [radif] , Code_H, Name_H, Code_SF, Name_SF, Bed, Bes,Code_Pr,Code_Hz " & IIf(CMB_Dore.Items.Count > 0, ",Name_H_Dore As [نام حساب در دوره جدید],Name_SF_Dore As [نام سرفصل در دوره جدید]", "") & " From " & Name_View
-        If Not E_Data.SMA(Me, DGW, SQL) Then Return
+        If Not E_Data.SMA(Me, DGW, SQL) Then
+            ESH_Public.Mdl_Wait_Remove(Me)
+            Return
+        End If
         With DGW
             .Columns(0).HeaderText = "رديف"
             .Columns(1).HeaderText = "كد حساب"
@@ -376,6 +383,8 @@ Public Class Frm_HS_Dore
         End If
 
         E_Data.Commit_Transaction("HMS")
+        E_Data.Sql_Command(Me, " Del_Filde " & Name_View_Tmp)
+        If Checkbox2.Checked Then E_Data.Sql_Command(Me, " Del_Filde " & Name_View_Tmp & "x")
         ESH_Public.User_Log(ESH.Public.User.ZS_User_Log.ZN_Sanad_Promotion, txtCode1.Text, Me.Text & " " & CMB_Dore.Text)
         Return True
     End Function
@@ -451,6 +460,8 @@ Public Class Frm_HS_Dore
         ' again.
         If Not Checkbox2.Checked Then
             CmdSave.Visible = True
+        ElseIf Not IS_First Then
+            SMA(CHB_Diff.Checked)
         End If
     End Sub
 
