@@ -100,7 +100,7 @@ Partial Public Class Frm_HS_G_Taraz
             ' H_Sath(0).Len_Sath, with the account codes returned for the group condition.
             _WHERE_Sanad_3 = " AND Left(HS_SSanad.Code_H," & H_Sath(0).Len_Sath _
               & ") in (Select Code_H From H_Hesab Where Code_Groh Between " _
-              & Val(Z_Groh1.z_ID) & " AND " & Val(Z_Groh1.z_ID) & ") "
+              & Val(Z_Groh1.z_ID) & " AND " & Val(Z_Groh2.z_ID) & ") "
         End If
 
         Dim WHERE_H As String = Nothing
