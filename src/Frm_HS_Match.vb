@@ -147,6 +147,8 @@ Public Class Frm_HS_Match
         Next
 
         ' Only a balanced selection is saved. The summed debit must equal the summed credit.
+        If Cnt_Mach = 0 Then Exit Sub
+
         If ZBed <> ZBes Then
             E_Error.MDL_MsgBox("اقلام انتخابي شما تراز نمي باشد", ESH.Error.ESH_Error.Noe_Msgbox.MsgBox_Critical)
             Exit Sub
@@ -268,6 +270,7 @@ Exti:
         ret = MSH.CurrentRowIndex
         MSH.Grid.Row = 0
         MSH.Grid.Row = ret
+        MSH.Grid.UpdateData()
         Call Counter()
     End Sub
 
