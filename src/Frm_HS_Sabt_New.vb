@@ -245,11 +245,11 @@ L0:
                 If Val(H) = 0 Then Exit Sub
                 MDL_HS_G_Daftar(Me, " AND HS_SSanad.Code_H = '" & Replace(H, "'", "''") & "'", Zen_Noe_HSG.zn_HSG_Daftar_H, "دفتر حساب " & MDL_H_Name_Hesab(H), H, SF, 0, 0, Nothing, 0, 0, Nothing, Nothing, "", False, False, True, False, False)
             Case cmd_S.Name
-                If SF = 0 Then Exit Sub
+                If Val(SF) = 0 Then Exit Sub
                 MDL_HS_G_Daftar(Me, "AND Code_SF =" & SF, Zen_Noe_HSG.zn_HSG_Daftar_SF, "دفتر سرفصل " & MDL_H_Name_Sarfasl(SF), "", SF, 0, 0, Nothing, 0, 0, Nothing, Nothing, "", False, False, True, False, False)
             Case cmd_HS.Name
                 If Val(H) = 0 Then Exit Sub
-                If SF = 0 Then Exit Sub
+                If Val(SF) = 0 Then Exit Sub
                 MDL_HS_G_Daftar(Me, " AND HS_SSanad.Code_H = '" & Replace(H, "'", "''") & "' AND Code_SF =" & SF, Zen_Noe_HSG.zn_HSG_Daftar_HS, "دفتر حساب و سرفصل " & MDL_H_Name_Hesab(H, SF), H, SF, 0, 0, Nothing, 0, 0, Nothing, Nothing, "", False, False, True, False, False)
         End Select
     End Sub
