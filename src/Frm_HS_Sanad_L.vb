@@ -54,6 +54,7 @@ Public Class Frm_HS_Sanad_L
     Private Sub FrmClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If MSH.RowCount > 0 And isSave And CmdSave.Visible = True Then
             If E_Error.MDL_MsgBox("اين سند ذخيره نشده است آيا مايل به خروج هستيد؟", ESH_Error.Noe_Msgbox.Question_, "", ESH_Error.Noe_Button.OK_) <> MsgBoxResult.Yes Then
+                xCode_S_PN = 0
                 e.Cancel = True
                 Exit Sub
             End If
@@ -203,6 +204,7 @@ Public Class Frm_HS_Sanad_L
         TxtBed.Clear()
         TxtBes.Clear()
         txtMande.Clear()
+        If Name_TMP_Data <> Nothing Then E_Data.Sql_Command(Me, "Drop Table " & Name_TMP_Data)
         Name_TMP_Data = ""
         SMA()
     End Sub
@@ -435,11 +437,11 @@ LL:
                 ' Balance of this account and sub-account over vouchers dated strictly before this
                 ' one. Other vouchers on the same date are excluded.
                 Dim Mnd As Double = Val(E_Data.Find_Data(Me, "Select Sum(Bed - Bes) From HS_SSanad SS Inner Join HS_Sanad S On S.Code_S = SS.Code_S Where Code_H='" & Sql_Text(XX_Code_H) & "' AND Code_SF = " & XX_Code_SF & " AND  Date_S < '" & Sql_Text(Z_Date1.Text) & "'"))
-                ' Sum of Bed - Bes over lines staged before the current one (lower ID_SS). For
-                ' example, Mnd 5000 with earlier lines netting 1200 shows 3800 as the second
-                ' figure.
-                Dim MndS As Double = Val(E_Data.Find_Data(Me, "Select Sum(Bed - Bes) From " & Name_TMP_Data & " Where ID_SS < " & Val(ESH_Public.Null_Load(MSH.CurrentValue(XX_ID_SS)))))
-                E_Error.MDL_MsgBox("مانده تا این سند: " & Mnd & vbCrLf & "مانده تا این ثبت: " & Mnd - MndS, ESH_Error.Noe_Msgbox.information_, "", ESH_Error.Noe_Button.OK_)
+                ' Sum of Bed - Bes over lines of the same account and sub-account staged before the
+                ' current one (lower ID_SS). For example, Mnd 5000 with earlier lines netting 1200
+                ' shows 6200 as the second figure.
+                Dim MndS As Double = Val(E_Data.Find_Data(Me, "Select Sum(Bed - Bes) From " & Name_TMP_Data & " Where ID_SS < " & Val(ESH_Public.Null_Load(MSH.CurrentValue(XX_ID_SS))) & " AND Code_H='" & Sql_Text(XX_Code_H) & "' AND IsNull(Code_SF,0) = " & XX_Code_SF))
+                E_Error.MDL_MsgBox("مانده تا این سند: " & Mnd & vbCrLf & "مانده تا این ثبت: " & (Mnd + MndS), ESH_Error.Noe_Msgbox.information_, "", ESH_Error.Noe_Button.OK_)
 
         End Select
     End Sub
@@ -706,6 +708,16 @@ LL:
             e.Cancel = True
             Exit Sub
         End If
+        If Mdls_Sanad.Mdl_Sabt_Edit(QQ_Source(), True) OrElse Mdls_Sanad.Mdl_IS_Sabt_Mach(Val(ESH_Public.Null_Load(MSH.Grid.CurrentRow.Cells(XX_ID_Mach).Value)), True) Then
+            e.Cancel = True
+            Exit Sub
+        End If
+        If E_Data.Sql_Command(Me, "Delete From " & Name_TMP_Data & " Where ID_SS = " & Val(ESH_Public.Null_Load(MSH.Grid.CurrentRow.Cells(XX_ID_SS).Value))) = False Then
+            e.Cancel = True
+            Exit Sub
+        End If
+        BED_BES()
+        isSave = True
 
     End Sub
 
@@ -732,6 +744,8 @@ LL:
 
         ' Totals are recomputed only after a successful write.
         If E_Data.ExecuteNonquery(Me, Sqlp_Com, CommandType.Text, Parametr.Params) Then
+            If IS_New Then MSH.Grid.CurrentRow.Cells(XX_ID_SS).Value = Val(E_Data.Find_Data(Me, "Select Max(ID_SS) From " & Name_TMP_Data))
+            isSave = True
             BED_BES()
             Return True
         Else

@@ -134,7 +134,10 @@ Public Class AccountingJobsTests
         Dim U As Frm_HS_Sanad_L = Voucher(7203, {New Object() {"7201", 300, 0}, New Object() {"7202", 0, 100}})
         Assert.Equal("سند شما تراز نمي باشد", E_Error.Last_Message)
         Assert.Null(F("Select Code_S From HS_Sanad Where Code_S = 7203"))
+        E_Error.Answer = MsgBoxResult.Yes ' its unsaved lines ask before the voucher closes
         U.Close()
+        E_Error.Answer = MsgBoxResult.Ok
+        Assert.Equal("اين سند ذخيره نشده است آيا مايل به خروج هستيد؟", E_Error.Last_Message)
     End Sub
     <Fact>
     Public Sub Copy_Print_And_Make_Permanent()
