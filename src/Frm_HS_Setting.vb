@@ -18,7 +18,7 @@ Public Class Frm_HS_Setting
     Public Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
         ' Calls made outside a click also do nothing while the button is hidden or disabled.
         If CmdSave.Visible = False Or CmdSave.Enabled = False Then Exit Sub
-        S_Data()
+        If S_Data() = False Then Exit Sub
         Me.DialogResult = Windows.Forms.DialogResult.Yes
 
     End Sub
