@@ -66,7 +66,7 @@ Public Class Frm_H_Hesab_New
       Exit Sub
     End If
 
-    If Z_SH1.Enabled = True And Z_SH1.z_ID = Nothing Then
+    If Z_SH1.Enabled = True And Z_SH1.Visible = True And Z_SH1.z_ID = Nothing Then
       MdlsPoblic.E_Error.EmptyError(Z_SH1, Z_SH1.z_Caption, "")
       Exit Sub
     End If
