@@ -94,11 +94,13 @@ Public Class Frm_H_Sarfasl_H
         ' with them. The first match in Code_H order wins.
         If Find_Num.Length = DGW.Rows(i).Cells(1).Value.ToString.Length Then
           If DGW.Rows(i).Cells(1).Value = Find_Num Then
+            DGW.CurrentCell = DGW.Rows(i).Cells(1)
             DGW.Rows(i).Selected = True
             Exit For
           End If
         Else
           If Find_Num = Mid(DGW.Rows(i).Cells(1).Value.ToString, 1, Find_Num.Length) Then
+            DGW.CurrentCell = DGW.Rows(i).Cells(1)
             DGW.Rows(i).Selected = True
             Exit For
           End If
