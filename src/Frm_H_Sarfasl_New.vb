@@ -124,7 +124,7 @@ On Error GoTo L0
         txtSabt.Text = Mydatarow.Rows(0).Item("Sabt_SF").ToString
         txtMeli.Text = Mydatarow.Rows(0).Item("Meli_SF").ToString
         txt_Email.Text = ESH_Public.Null_Load(Mydatarow.Rows(0).Item("Email").ToString)
-        Textbox10_Bank.Text = Mydatarow.Rows(0).Item("Bank_SF")
+        Textbox10_Bank.Text = Mydatarow.Rows(0).Item("Bank_SF").ToString
         Price_Etebar.z_Price = Mydatarow.Rows(0).Item("Price_Etebar")
         Z_SH_Shobe.z_ID = ESH_Public.Null_Load(Mydatarow.Rows(0).Item("Code_Shobe"))
         Exit Sub
