@@ -117,7 +117,7 @@ ErrHandler:
         End If
     End Sub
     Private Sub VcmdColor5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles VcmdColor5.Click
-        Color_DLG.ShowDialog(Me)
+        If Color_DLG.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
         sender.BackColor = Color_DLG.Color
     End Sub
 End Class
