@@ -111,7 +111,7 @@ L0:     E_Error.Error_Box(Err, Me, "S_Data_" & Me.Text)
         If Val(txtNUM.Text) = 0 Then Exit Sub
         ' This works the total back into a unit price. For example, a total of 1000 over a
         ' quantity of 3 gives 333. A quantity of 0 is skipped to avoid dividing by zero.
-        Price_Vahed.z_Price = Math.Round(Price_Jame.z_Price / Val(txtNUM.Text))
+        Price_Vahed.z_Price = Math.Round(Price_Jame.z_Price / Val(txtNUM.Text)) + Price_Takhfif.z_Price
     End Sub
 
     Private Sub Price_Vahed_Z_Change(ByVal Sender As Object, ByVal e As System.EventArgs) Handles Price_Vahed.Z_Change, Price_Takhfif.Z_Change
