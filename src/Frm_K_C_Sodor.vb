@@ -362,7 +362,7 @@ L0:
         Sharh_KS = Replace(Sharh_KS, "@CODE" _
          & "@", SN_Check)
         Sharh_KS = Replace(Sharh_KS, "@BABAT@", txt_Babat.Text)
-        Sharh_KS = Replace(Sharh_KS, "@NOE@", ComboBox1.SelectedText)
+        Sharh_KS = Replace(Sharh_KS, "@NOE@", ComboBox1.Text)
         Sharh_KS = Replace(Sharh_KS, "@DATE_S@", Z_Date1.Text)
         Sharh_KS = Replace(Sharh_KS, "@DATE_V@", Z_Date2.Text)
         Sharh_KS = Sharh_KS & " "
@@ -414,8 +414,8 @@ L0:
         bstr_KS = bstr_KS & " ,Date_S = '" & Z_Date1.Text & "' "
         bstr_KS &= " ,Code_Pr =  " & ESH_Public.Null_Save(Val(Z_Project.z_ID))
         bstr_KS &= " ,Code_Hz =  " & ESH_Public.Null_Save(Val(z_Hazineh.z_ID))
-        ' A due date is stored only for indexes 0 and 1. Indexes 2 and 3 store an empty Date_V.
-        If ComboBox1.SelectedIndex < 2 Then
+        ' A due date is stored for every index except 2, which stores an empty Date_V.
+        If ComboBox1.SelectedIndex <> 2 Then
             bstr_KS = bstr_KS & " ,Date_V = '" & Z_Date2.Text & "' "
         Else
             bstr_KS &= " ,Date_V = '' "
