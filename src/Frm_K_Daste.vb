@@ -49,9 +49,9 @@ Public Class Frm_K_Daste
             Exit Sub
         End If
 
-        ' Compares the difference of the numbers, while the leaf count is the difference plus one
+        ' Compares the leaf count, which is the difference of the numbers plus one
         ' (see lblC).
-        If (Val(TextBox3.Text) - Val(TextBox2.Text)) > 100 Then
+        If (Val(TextBox3.Text) - Val(TextBox2.Text) + 1) > 100 Then
             E_Error.MDL_MsgBox("دسته چك بزرگتر از صد برگي موجود نمي باشد - لطفا شماره چكها را كنترل نماييد", ESH.Error.ESH_Error.Noe_Msgbox.msg_Information, Me.Text)
             Exit Sub
         End If
