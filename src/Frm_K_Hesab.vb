@@ -115,8 +115,8 @@ Public Class Frm_K_Hesab
         Z_Hesab7.z_ID = RALVELIN_Public.Null_Load(dt.Rows(0)("Code_H_DG"))
         Z_Sarfasl7.z_ID = RALVELIN_Public.Null_Load(dt.Rows(0)("Code_SF_DG"))
         Z_SH_Shobe.z_ID = RALVELIN_Public.Null_Load(dt.Rows(0)("Code_Shobe"))
-        txtCart.Text = dt.Rows(0)("SN_Cart")
-        txtShaba.Text = dt.Rows(0)("SN_Shaba")
+        txtCart.Text = dt.Rows(0)("SN_Cart").ToString
+        txtShaba.Text = dt.Rows(0)("SN_Shaba").ToString
         ' The stored BGN value is assigned as text and relies on VB's string-to-Boolean
         ' conversion.
         CHB_BGN.Checked = dt.Rows(0)("BGN").ToString
