@@ -62,7 +62,7 @@ Public Class Frm_K_Posht
     End Sub
     Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) _
     Handles txtCode.KeyPress, Z_Date2.Z_KeyLost, z_Price1.Z_KeyLost, _
-     txt_Babat.KeyPress, Z_SH1.Z_KeyLost
+     txt_Babat.KeyPress, Z_SH1.Z_KeyLost, Z_SH2.Z_KeyLost
 
         If sender.Name = Me.txtCode.Name Then
             MDL_Num_Adad(e, "")
