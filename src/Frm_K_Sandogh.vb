@@ -141,11 +141,11 @@ error_:
             Sql = Sql & ",Code_H_SEN = '" & Replace(Z_Hesab3.z_ID, "'", "''") & "'"
             Sql = Sql & ",Code_SF_SEN = " & RALVELIN_Public.Null_Save(Z_Sarfasl3.z_ID)
             If Z_Hesab4.Text = Nothing Then
-                Sql = Sql & ",Code_H_DG = Null"
+                Sql = Sql & ",Code_H_DG = Null, Code_SF_DG = Null"
             Else
                 Sql = Sql & ",Code_H_DG = '" & Replace(Z_Hesab4.z_ID, "'", "''") & "'"
+                Sql = Sql & ",Code_SF_DG = " & RALVELIN_Public.Null_Save(Z_Sarfasl4.z_ID)
             End If
-            Sql = Sql & ",Code_SF_DG = " & RALVELIN_Public.Null_Save(Z_Sarfasl4.z_ID)
 
 
             Sql = Sql & ",BGN = " & CHB_BGN.Check_Val
