@@ -251,7 +251,7 @@ Partial Class Frm_K_Setting
         Me.Label54.Name = "Label54"
         Me.Label54.Size = New System.Drawing.Size(71, 35)
         Me.Label54.TabIndex = 22
-        Me.Label54.Tag = "@PRICE@"
+        Me.Label54.Tag = "@NOE@"
         Me.Label54.Text = "نوع چك"
         Me.Label54.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
