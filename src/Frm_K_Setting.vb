@@ -46,7 +46,7 @@ Public Class Frm_K_Setting
         ' This is a public method that can run without a click, so a hidden or disabled button
         ' must not save.
         If CmdSave.Visible = False Or CmdSave.Enabled = False Then Exit Sub
-        S_Data()
+        If S_Data() = False Then Exit Sub
         Me.DialogResult = Windows.Forms.DialogResult.Yes
     End Sub
 
