@@ -35,6 +35,7 @@ Public Class Frm_K_V_Bank
         If ESH_User.z_User.Sanad_Edit = False Then
             E_Error.MDL_MsgBox("شما اجازه اصلاح اسناد را ندارید")
             CmdSave.Enabled = False
+            cmdVosol.Enabled = False
             CmdSave.Visible = False
         End If
     End Sub
@@ -64,10 +65,10 @@ Public Class Frm_K_V_Bank
                 Me.Height = 675
 
         End Select
-        Call L_Data()
-
         Z_Date_K.Text = MeDate
         Z_Date_B.Text = MeDate
+        Call L_Data()
+
     End Sub
     Public Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdVosol.Click, CmdSave.Click
         If (sender.Visible = False Or sender.Enabled = False) Then Exit Sub
@@ -263,11 +264,11 @@ Public Class Frm_K_V_Bank
             Select Case cNoe_Kharj
 
                 Case Zen_Noe_Check.V_Hesab
-                    Z_Date_B.Text = .Rows(0)("Date_KS").ToString
+                    If IS_Edit Then Z_Date_B.Text = .Rows(0)("Date_KS").ToString
                     Z_SH1.z_ID = ESH_Public.Null_Load(.Rows(0)("Code_HB"))
 
                 Case Zen_Noe_Check.V_Kharj
-                    Z_Date_B.Text = .Rows(0)("Date_KS").ToString
+                    If IS_Edit Then Z_Date_K.Text = .Rows(0)("Date_KS").ToString
                     Z_Project2.z_ID = ESH_Public.Null_Load(.Rows(0)("Code_Pr"))
                     z_Hazineh2.z_ID = ESH_Public.Null_Load(.Rows(0)("Code_Hz"))
 
@@ -333,7 +334,7 @@ L0:     Call E_Error.Error_Box(Err, Me, "L_Data_" & Me.Text)
                 Sharh = Replace(Sharh, "@DATE_S@", .Z_Date_SR.Text)
                 Sharh = Replace(Sharh, "@BABAT@", .txt_Babat.Text)
                 Sharh = Replace(Sharh, "@SANDOGH@", .Z_Sandogh.Text)
-                Sharh = Replace(Sharh, "@NOE@", .ComB_Noe.SelectedText)
+                Sharh = Replace(Sharh, "@NOE@", .ComB_Noe.Text)
                 Sharh = Replace(Sharh, "@BABAT_K@", .txt_K_Babat.Text)
                 Sharh = Replace(Sharh, "@DATE_K@", .Z_Date_K.Text)
                 Sharh = Replace(Sharh, "@DATE_B@", .Z_Date_B.Text)
@@ -442,6 +443,7 @@ L0:     Call E_Error.Error_Box(Err, Me, "L_Data_" & Me.Text)
             If IS_Vosol = True Then
                 Dim Form_Vosol As New Frm_K_Vosol(Zen_Noe_Check.V_Hesab_Vosol, TableCode, Z_Date_B.Text)
                 Form_Vosol.ShowDialog(Me)
+                Form_Vosol.Dispose()
                 Return True
             End If
         Catch ex As Exception
