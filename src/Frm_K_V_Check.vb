@@ -350,7 +350,7 @@ L0:
         Sharh = Replace(Sharh, "@DATE_S@", Z_Date_SR.Text)
         Sharh = Replace(Sharh, "@BABAT@", txt_Babat.Text)
         Sharh = Replace(Sharh, "@SANDOGH@", Z_Sandogh.Text)
-        Sharh = Replace(Sharh, "@NOE@", ComB_Noe.SelectedText)
+        Sharh = Replace(Sharh, "@NOE@", ComB_Noe.Text)
         Sharh = Sharh & " "
 
         Dim Noe As Zen_Noe_Check
@@ -534,6 +534,7 @@ L0:
         If Code_KS > 0 Then
 
             E_Data.Sql_Command(Me, _
+                               "DELETE FROM " & Z_Multi1.z_Filde_Name & " " & _
                                "INSERT INTO " & Z_Multi1.z_Filde_Name & _
                                " (Code_KS, Code_H, Code_SF, Sharh, Bed, Bes, Code_Pr, Code_Hz, BGN, ID_Sys,ID_SSp,RowNumber)" & _
                                 " Select 0, Code_H, Code_SF, Sharh, Bed, Bes, Code_Pr, Code_Hz, BGN, " & ID_SYS & ",ID_KSS," & _
