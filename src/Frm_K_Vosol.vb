@@ -10,6 +10,7 @@ Public Class Frm_K_Vosol
 
     Dim Code_KS As Long
     Dim Code_Shobe_Check As Long
+    Dim Date_Vosol_Given As String
 
     Private Sub FrmClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         DGW.ClearSelection()
@@ -23,6 +24,7 @@ Public Class Frm_K_Vosol
 
         If Date_Vosol <> Nothing Then
             Z_Date1.Text = Date_Vosol
+            Date_Vosol_Given = Date_Vosol
         End If
 
         Select Case Me.cNoe_Vosol
@@ -35,7 +37,7 @@ Public Class Frm_K_Vosol
         End Select
     End Sub
     Private Sub Frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Z_Date1.Text = MeDate
+        If Date_Vosol_Given = Nothing Then Z_Date1.Text = MeDate
         txt_Matn.Clear()
         DGW.ClearSelection()
 
