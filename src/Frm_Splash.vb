@@ -80,6 +80,7 @@ Public NotInheritable Class Frm_Splash
                                 Mdl_Setting_Dore_Load(ID(1), ID(2))
                                 MdiMainForm.Show()
                                 Me.Close()
+                                Return True
                             End If
                         End If
                     End If
@@ -121,6 +122,10 @@ Public NotInheritable Class Frm_Splash
             ' Is_Not_First skips the combo lookup and reuses the company and period already stored
             ' in Company_Code and Dore_Code.
             If Not Is_Not_First Then
+                If CMB_Dore.SelectedItem Is Nothing Then
+                    CMB_Dore.Focus()
+                    Exit Sub
+                End If
                 Dim F As String = "SELECT D.Code_Dore,D.Code_Comp FROM dbo.E_Company AS C INNER JOIN dbo.E_Dore AS D ON C.Code_Comp = D.Code_Comp  Where D.Name_Dore = '" & Replace(CMB_Dore.SelectedItem.ToString, "'", "''") & "' AND C.Name_Comp ='" & Replace(CMB_Co.SelectedItem.ToString, "'", "''") & "'"
                 DORE_Code = ESH_SData.Find_Dual_Data(Me, F, COM_Code)
                 Company_Code = COM_Code
