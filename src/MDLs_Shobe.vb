@@ -56,7 +56,7 @@ Module MDLs_Shobe
             If IS_Name Then
                 SQL_Str &= ",(Select Name_Shobe From S_Shobe SH Where SH.Code_Shobe = " & Name_Table & ".Code_Shobe)" & _
                 " as [نام شعبه]"
-                Result += 2
+                Result += 1
             End If
         End If
         SMA_Shobe_ADD = SQL_Str
