@@ -47,8 +47,7 @@ Partial Public Class MdiMainForm
                     ' Creating the view fails if the name already exists, so Del_Filde is passed
                     ' the same name after the report.
                     If Not E_Data.Sql_Command(Me, " Create View " & S_Name & " " & S_Create(0), True, "", Nothing) Then Exit Sub
-                    If Not E_Data.Open_Data(Me, DS, Str_P(0), Nothing, "روزنامه") Then Exit Sub
-                    Mdl_Reprot_Load(Me, DS, "HS_D_Roz", "دفتر روزنامه", True, True, True, True, "", 0, "-1")
+                    If E_Data.Open_Data(Me, DS, Str_P(0), Nothing, "روزنامه") Then Mdl_Reprot_Load(Me, DS, "HS_D_Roz", "دفتر روزنامه", True, True, True, True, "", 0, "-1")
                     E_Data.Sql_Command(Me, " Del_Filde " & S_Name, True, "", Nothing)
                 End If
             Case Zen_Noe_HSG.zn_HSG_Rozname_Mah
