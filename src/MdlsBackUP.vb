@@ -26,5 +26,6 @@ Module MdlsBackUP
             ESH_Public.IS_Wait = .Rows(MdlRec).Item("IS_Wait")
 
         End With
+        Return True
     End Function
 End Module
