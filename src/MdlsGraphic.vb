@@ -37,7 +37,9 @@ Module MdlsGraphic
             ' The outer Bitmap copies the pixels so the returned image no longer depends on the
             ' stream closed just below; GDI+ needs a stream to stay open for the whole life of a
             ' Bitmap built directly on it.
-            img = New Bitmap(New Bitmap(MMs))
+            Using TmpBmp As New Bitmap(MMs)
+                img = New Bitmap(TmpBmp)
+            End Using
             MMs.Close()
             Return img
         Else
@@ -218,6 +220,8 @@ Module MdlsGraphic
         ' form.
         myPen = New Pen(mColor, 5)
         myGraphics.DrawRectangle(myPen, G_Mo)
+        myPen.Dispose()
+        myGraphics.Dispose()
     End Sub
     Public Sub Zmind_ClickS(ByVal sender As Object, ByVal Key As Zmind.Key)
         Dim MDL_Cmd As DialogResult
@@ -246,12 +250,16 @@ Module MdlsGraphic
         G_Mo.Width = Meform.Width - 1
         myPen = New Pen(Rangh, Kolofty)
         myGraphics.DrawRectangle(myPen, G_Mo)
+        myPen.Dispose()
+        myGraphics.Dispose()
     End Sub
 
     Public Sub Mdl_Graphic_Line(ByRef Meform As Object, ByVal cColor As Color, ByVal LenPen As Integer, ByVal X1 As Single, ByVal Y1 As Single, ByVal X2 As Single, ByVal Y2 As Single)
         Dim myGraphics As Graphics = Meform.CreateGraphics()
         Dim myPen As Pen = New Pen(cColor, LenPen)
         myGraphics.DrawLine(myPen, X1, Y1, X2, Y2)
+        myPen.Dispose()
+        myGraphics.Dispose()
     End Sub
 
     Public Sub Mdl_Graphic_OBJtoOBJ(ByVal sender As Object, ByVal Obj1 As Object, ByVal Obj2 As Object, ByVal Gz_Color As Color, ByVal Gz_Pen As Integer, Optional ByVal Xjame As Double = 0, Optional ByVal Yjame As Double = 0)
