@@ -56,7 +56,7 @@ Module MdlsPoblic
         For I As Long = 0 To xArray.Length - 1
             If xArray(I) IsNot Nothing Then Mdl_Aray_To_String += cAval_Akhar & xArray(I).ToString & cAval_Akhar & cMid
         Next I
-        If Mdl_Aray_To_String IsNot Nothing Then Mdl_Aray_To_String = Mid(Mdl_Aray_To_String, 1, Mdl_Aray_To_String.Length - cMid.Length)
+        If is_Right_Delete AndAlso Mdl_Aray_To_String IsNot Nothing Then Mdl_Aray_To_String = Mid(Mdl_Aray_To_String, 1, Mdl_Aray_To_String.Length - cMid.Length)
     End Function
 
     Public Structure ObjectSet
