@@ -103,7 +103,7 @@ Module Mdls_Anbar
             Dim Strsql As String = String.Format("Select Code_F From A_Faktor F Where Noe_F ={0} Order BY Code_F", Val(Zen_Noe_Faktor.F_Forosh))
             Dim D_Data As New DataTable
             E_Data.Open_Data(Meform, D_Data, Strsql, True)
-            If E_Error.MDL_MsgBox(String.Format("مایل به محاسبه مجدد قیمت تعداد {0} فاکتور هستید؟", D_Data.Rows.Count - 1), 5, "", 0) = MsgBoxResult.Yes Then
+            If E_Error.MDL_MsgBox(String.Format("مایل به محاسبه مجدد قیمت تعداد {0} فاکتور هستید؟", D_Data.Rows.Count), 5, "", 0) = MsgBoxResult.Yes Then
                 For i As Integer = 0 To D_Data.Rows.Count - 1
                     Call Mdl_A_Sanad(Meform, D_Data.Rows(i)(0), True)
                 Next
@@ -163,7 +163,7 @@ Module Mdls_Anbar
         Onvan_A_Faktor = Onvan_A_Faktor & " "
         Onvan_A_Faktor = Replace(Onvan_A_Faktor, "'", "''")
         If Noe_Sanad_Faktor = 1 Then
-            Str_Sub_Sharh = "'" & Str_Sub_Sharh & "'"
+            Str_Sub_Sharh = "'" & Replace(Str_Sub_Sharh, "'", "''") & "'"
             Str_Sub_Sharh = Replace(Str_Sub_Sharh, "@CODE@", "'+ Substring(ltrim(F.Code_F), 3,50) + '")
             Str_Sub_Sharh = Replace(Str_Sub_Sharh, "@DATE@", "'+ Date_F +'")
             Str_Sub_Sharh = Replace(Str_Sub_Sharh, "@NAME@", "'+ Name_F +'")
@@ -429,8 +429,8 @@ Module Mdls_Anbar
                     ST_Abs2 = "0," & Price_V
             End Select
             If Price_V > 0 Then
-                ST_Union_Bes = ST_Union_Bes & "Union Select '" & D_Tafsil.Tables("DB").Rows(i)("Code_H_S") & "' , " & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_SF_S")) & "," & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_PR")) & "," & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_HZ")) & "," & ST_Abs & ",'" & Sharh_Sanad & D_Tafsil.Tables("DB").Rows(i)("Name_AV") & "'," & Code_F & ",1, " & ID_SYS & ", " & 400 + i & " as ROWNUMBER,5"
-                ST_Union_Bes = ST_Union_Bes & "Union Select '" & Code_H_Vasete_KT & "' , " & ESH_Public.Null_Save(Code_SF_Vasete_KT) & "," & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_PR")) & "," & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_HZ")) & "," & ST_Abs2 & ",'" & Sharh_Sanad & D_Tafsil.Tables("DB").Rows(i)("Name_AV") & "'," & Code_F & ",1, " & ID_SYS & ", " & 400 + i & " as ROWNUMBER,5"
+                ST_Union_Bes = ST_Union_Bes & "Union Select '" & D_Tafsil.Tables("DB").Rows(i)("Code_H_S") & "' , " & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_SF_S")) & "," & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_PR")) & "," & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_HZ")) & "," & ST_Abs & ",'" & Sharh_Sanad & Replace(D_Tafsil.Tables("DB").Rows(i)("Name_AV").ToString, "'", "''") & "'," & Code_F & ",1, " & ID_SYS & ", " & 400 + i & " as ROWNUMBER,5"
+                ST_Union_Bes = ST_Union_Bes & "Union Select '" & Code_H_Vasete_KT & "' , " & ESH_Public.Null_Save(Code_SF_Vasete_KT) & "," & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_PR")) & "," & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_HZ")) & "," & ST_Abs2 & ",'" & Sharh_Sanad & Replace(D_Tafsil.Tables("DB").Rows(i)("Name_AV").ToString, "'", "''") & "'," & Code_F & ",1, " & ID_SYS & ", " & 400 + i & " as ROWNUMBER,5"
             End If
             If D_Tafsil.Tables("DB").Rows(i)("Vaset") = True Then
                 ST_Union_Bes = ST_Union_Bes & "Union Select '" & D_Tafsil.Tables("DB").Rows(i)("Code_H_S") & "' , " & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_SF_S")) & "," & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_PR")) & "," & ESH_Public.Null_Save(D_Tafsil.Tables("DB").Rows(i)("Code_HZ")) & ",0," & D_Tafsil.Tables("DB").Rows(i)("Price_Kol") & ",'" & Sharh_Sanad & " حساب واسط " & "'," & Code_F & ",1, " & ID_SYS & ", " & 400 + i & " as ROWNUMBER,6"
@@ -461,7 +461,7 @@ Module Mdls_Anbar
 
         zStrSql = " Select Top 100 Percent radif ,ID_FF,Date_F,Code_AN,Code_F,Code_K,Num_F,Noe_FF,Noe_F,Noe,Kind,Sharh_F,Num_V,Num_S,Code_FF,XBGN,BGM,Price_V,Price_S,Price_VR,Price_SR" & vbCrLf
         zStrSql = zStrSql & ",(Select Sum(cast(Num_F as money)*Noe_FF) From " & nTMP1 & " Where Radif <= T1.Radif And Code_K = T1.Code_K) As Num_M" & vbCrLf
-        zStrSql = zStrSql & ",(Select Sum(cast(Num_F as money)*Noe_FF*(CAST(Price_SR+Price_VR AS BIGINT))) From " & nTMP1 & " Where Radif <= T1.Radif And Code_K = T1.Code_K) As Price_M " & vbCrLf
+        zStrSql = zStrSql & ",(Select Sum(cast(Num_F as money)*Noe_FF*(CAST(Price_S+Price_V AS BIGINT))) From " & nTMP1 & " Where Radif <= T1.Radif And Code_K = T1.Code_K) As Price_M " & vbCrLf
         zStrSql = zStrSql & ",(Select Sum(cast(Num_F as money)*Noe_FF*(CAST(Price_SR+Price_VR AS BIGINT))) From " & nTMP1 & " Where Radif <= T1.Radif And Code_K = T1.Code_K) As Price_MR " & vbCrLf
         zStrSql = zStrSql & " Into " & nTMP2 & " From " & nTMP1 & " T1 Order By Radif"
 
@@ -476,6 +476,8 @@ Module Mdls_Anbar
 
         End If
 Laxeh:
+        E_Data.Sql_Command(Meform, "IF OBJECT_ID('tempdb.." & nTMP1 & "') IS NOT NULL DROP TABLE " & nTMP1)
+        E_Data.Sql_Command(Meform, "IF OBJECT_ID('tempdb.." & nTMP2 & "') IS NOT NULL DROP TABLE " & nTMP2)
         MdlsPoblic.ESH_Public.Mdl_Wait_Remove(Meform)
     End Function
 #End Region
@@ -580,7 +582,7 @@ Laxeh:
         Dim Where As String = "Where Code_F In(Select Code_FF From " & SQL_Group & ")"
         If Code_F > 0 Then Where = "Where Code_F =" & Code_F
 
-        If E_Data.Open_Data(Meform, D_Faktor, "Select Right(Code_F,Len(Code_F)-2) as [شماره فاكتور],Right(Code_F,Len(Code_HF)-2) as [شماره حواله-رسید], Date_F as [تاريخ فاكتور],SN_F as [سريال],Code_H as [كد حساب],Code_SF as [كد سرفصل],Code_Pr as [كد پروژه], Code_Hz as [مركز هزينه],Sharh_F as [شرح],Code_AP as [کد اشخاص],Name_F as [نام],Tavasot as [توسط],Tel as [تلفن],Takhfif_F as [تخفيف],Price_Kol as [مبلغ قابل پرداخت],dbo.Get_AH_Harf(Price_Kol,'ریال') as [مبلغ به حروف],dbo.A_Noe_F(Noe_F) as [نوع فاکتور],case IS_MaL When 1 then Price_Mal end as [مبلغ مالیات],case IS_MaL When 1 then Price_Avarez end as [مبلغ عوارض],Code_F " & vbCrLf & _
+        If E_Data.Open_Data(Meform, D_Faktor, "Select Right(Code_F,Len(Code_F)-2) as [شماره فاكتور],Right(Code_HF,Len(Code_HF)-2) as [شماره حواله-رسید], Date_F as [تاريخ فاكتور],SN_F as [سريال],Code_H as [كد حساب],Code_SF as [كد سرفصل],Code_Pr as [كد پروژه], Code_Hz as [مركز هزينه],Sharh_F as [شرح],Code_AP as [کد اشخاص],Name_F as [نام],Tavasot as [توسط],Tel as [تلفن],Takhfif_F as [تخفيف],Price_Kol as [مبلغ قابل پرداخت],dbo.Get_AH_Harf(Price_Kol,'ریال') as [مبلغ به حروف],dbo.A_Noe_F(Noe_F) as [نوع فاکتور],case IS_MaL When 1 then Price_Mal end as [مبلغ مالیات],case IS_MaL When 1 then Price_Avarez end as [مبلغ عوارض],Code_F " & vbCrLf & _
                     "                    ,Date_Update as [تاریخ آخرین تغییرات]" & vbCrLf & _
                     "                    From A_Faktor " & Where, , "فاكتور") = False Then Exit Function
         Name_Report = "HS_A_FF"
