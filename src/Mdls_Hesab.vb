@@ -81,6 +81,7 @@ Err_:   E_Error.Error_Box(Err, Meform, "MDL_Hesab_Sotoh_Load")
             Case Else
                 MDL_Hesab_Load = Nothing
         End Select
+        n_Hes.Dispose()
 
     End Function
 
@@ -120,6 +121,7 @@ Err_:   E_Error.Error_Box(Err, Meform, "MDL_Hesab_Sotoh_Load")
                 ' cancelled.
                 MDL_Sarfasl_Select = Nothing
         End Select
+        n_SF.Dispose()
 
     End Function
 
