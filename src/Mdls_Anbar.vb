@@ -258,7 +258,9 @@ Module Mdls_Anbar
                     ST_Sql = ST_Sql & " Union ALL SELECT Code_H,Code_SF,Code_Pr ,Code_Hz , Takhfif_F AS Bed,0 as Bes ,'" & "تخفيف " & Onvan_A_Faktor & "' , Code_F ,1, " & ID_SYS & ", 100 as ROWNUMBER,1 FROM dbo.A_Faktor Where Code_F = " & Code_F
             End Select
         End If
-        ST_Sql = ST_Sql & Mdl_A_Sanad_Vizitor(Meform, Code_F, Price_Kala, Onvan_A_Faktor)
+        Dim Str_Vizitor As String = Mdl_A_Sanad_Vizitor(Meform, Code_F, Price_Kala, Onvan_A_Faktor)
+        If Str_Vizitor Is Nothing Then Exit Function
+        ST_Sql = ST_Sql & Str_Vizitor
         If E_Data.Sql_Command(Meform, ST_Sql) = False Then Exit Function
         Select Case CLng(E_Data.Find_Data(Meform, "Select Sum(Bed)-Sum(Bes) From " & nTMP))
             Case -1
@@ -370,7 +372,9 @@ Module Mdls_Anbar
             ST_Sql = ST_Sql & " Union SELECT '" & Code_H_Avarez & "', " & ESH_Public.Null_Save(Code_SF_Avarez) & ",Code_Pr ,Code_Hz , Price_Avarez AS Bed, 0 AS Bes,'" & Onvan_A_Faktor & "' , Code_F ,1, " & ID_SYS & ", 100 as ROWNUMBER,1 FROM dbo.A_Faktor Where Code_F = " & Code_F
         End If
         If Takhfif_F > 0 And Code_H_Avarez_KT <> Nothing Then ST_Sql = ST_Sql & " Union SELECT '" & Code_H_Avarez_KT & "'," & Code_SF_Avarez_KT & ",Code_Pr ,Code_Hz , 0 as Bed , Takhfif_F AS Bes,'" & "تخفيف " & Onvan_A_Faktor & "' , Code_F ,1, " & ID_SYS & ", 100 as ROWNUMBER,1 FROM dbo.A_Faktor Where Code_F = " & Code_F
-        ST_Sql = ST_Sql & Mdl_A_Sanad_Vizitor(Meform, Code_F, Price_Kala, Onvan_A_Faktor)
+        Dim Str_Vizitor As String = Mdl_A_Sanad_Vizitor(Meform, Code_F, Price_Kala, Onvan_A_Faktor)
+        If Str_Vizitor Is Nothing Then Exit Function
+        ST_Sql = ST_Sql & Str_Vizitor
         If E_Data.Sql_Command(Meform, ST_Sql) = False Then Exit Function
         Select Case CLng(E_Data.Find_Data(Meform, "Select Sum(Bed)-Sum(Bes) From " & nTMP))
             Case -1

@@ -81,9 +81,11 @@ Module Mdls_Khadamat
             CMD_Insert += " Union SELECT '" & Replace(Code_H_FHB, "'", "''") & "'," & Code_SF_FHB & ",Code_Pr ,Code_Hz , 0 as Bed , Takhfif_KH AS Bes,'تخفيف " & Sharh_Sanad & "' + Sharh_KH, Code_KH ,1, " & ID_SYS & ", 100 as ROWNUMBER,1 FROM KH_Khadamat Where Code_KH = " & Code_KH
         End If
 
-        ' If the commission query fails, the function returns Nothing. Concatenating Nothing adds
-        ' nothing, so the voucher is still posted without commission rows.
-        CMD_Insert += Mdl_KH_Sanad_Vizitor(Meform, Code_KH, Price_Sum, Sharh_Sanad)
+        ' If the commission query fails, the function returns Nothing, and the voucher is not
+        ' posted.
+        Dim Str_Vizitor As String = Mdl_KH_Sanad_Vizitor(Meform, Code_KH, Price_Sum, Sharh_Sanad)
+        If Str_Vizitor Is Nothing Then Return False
+        CMD_Insert += Str_Vizitor
         If E_Data.Sql_Command(Meform, CMD_Insert, True) = False Then Return False
 
         Return MDL_HS_Auto_Sanad(Meform, Zen_Noe_Sanad.zKhadamat, Name_TMP_Table, "Code_KH", Code_KH, Date_KH, "سند خدمات", False, Code_Shobe)
