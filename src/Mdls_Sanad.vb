@@ -137,8 +137,8 @@ Public Module Mdls_Sanad
     nMsg = "ابطال"
   End Select
 
-  If cNoe = Zen_Noe_Sanad_BGN.zn_Hs_Daem And isMSG = True Then
-   E_Error.MDL_MsgBox("اين سند " & nMsg & " شده است و قابل تغيير نمي باشد", ESH.Error.ESH_Error.Noe_Msgbox.MsgBox_Info, "سند حسابداري")
+  If cNoe = Zen_Noe_Sanad_BGN.zn_Hs_Daem Then
+   If isMSG = True Then E_Error.MDL_MsgBox("اين سند " & nMsg & " شده است و قابل تغيير نمي باشد", ESH.Error.ESH_Error.Noe_Msgbox.MsgBox_Info, "سند حسابداري")
    Return True
   End If
  End Function
@@ -174,6 +174,7 @@ Public Module Mdls_Sanad
   xID_Mach = ESH_Public.Null_Load(xID_Mach)
   If Not E_Data.Sql_Command(Meform, "Update HS_SSanad Set ID_Mach=Null Where ID_Mach= " & xID_Mach) Then Exit Function
   If Not E_Data.Sql_Command(Meform, "Delete from HS_Mach Where ID_Mach=" & xID_Mach) Then Exit Function
+  Return True
  End Function
  Public Function Mdl_Edit_Sabt(ByVal Meform As Form, ByVal zID_SS As Long, ByVal cCode_S As Long) As Boolean
 
@@ -395,6 +396,7 @@ Optional IS_PR As Boolean = False, Optional IS_HZ As Boolean = False, Optional B
    SQL_Sanad_Mater = "Delete From HS_SSanad Where " & TableFilde & " = " & Code_Auto
    SQL_Sanad_Ghalb = "INSERT INTO HS_SSanad (Code_S, Code_H, Code_SF, Sharh, Bed, Bes, Code_Pr, Code_Hz, Source, ID_SH, Code_FA, Code_KS,Code_KH,ID_A_RI, BGN) " & "Select " & Code_Sanad & ", Code_H, Code_SF, left(Sharh,200), Bed, Bes, Code_Pr, Code_Hz, " & cNoe_Sanad & ", ID_SH, Code_FA, Code_KS,Code_KH,ID_A_RI, BGN " & "From " & TableName & " Order By IsBed,Code_H"
    If Not E_Data.Sql_Command(Meform, SQL_Sanad_Mater & vbCrLf & SQL_Sanad_Ghalb) Then
+    E_Data.RollBack_Transaction(Meform, "SNA" & ID_SYS_TMP)
     Return False
     Exit Function
    End If

@@ -124,15 +124,15 @@ Public Class DatabankTests
         Assert.Equal("گزارش 8119", Rows.Rows(0)("Matn_SU"))
     End Sub
 
-    ' 10: an automatic voucher whose lines fail leaves its transaction open, and the next command still runs.
+    ' 10: an automatic voucher whose lines fail is rolled back, header too, and the next command still runs.
     <Fact>
-    Public Sub Command_After_Failed_Voucher_Lines_Runs_In_The_Open_Transaction()
+    Public Sub Failed_Voucher_Lines_Roll_Back_Their_Header()
         Behind_Lock.Open()
         Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
         E_Data.Sql_Command(Nothing, "Delete From HS_Sanad Where Code_S = 9910")
         Assert.False(MDL_HS_SAVE_SANAD_AUTO(Load_Form, Zen_Noe_Sanad_BGN.zn_Hs_Movaghat, 9910, 0, "1400/01/01", "خودكار", 1, 9910, 1, "Code_FA", "TMP_No_Lines", 0))
         Try
-            Assert.Equal(1, CInt(E_Data.Find_Data(Nothing, "Select Count(*) From HS_Sanad Where Code_S = 9910")))
+            Assert.Equal(0, CInt(E_Data.Find_Data(Nothing, "Select Count(*) From HS_Sanad Where Code_S = 9910")))
         Finally
             E_Data.RollBack_Transaction(Nothing, "SNA")
         End Try
