@@ -1385,14 +1385,20 @@ L0:
     End Sub
     Public Function UnZip(ByVal Getbytes() As Byte) As String
         Try
-            Dim x11 As New IO.MemoryStream(Getbytes)
-            Dim zip1 As ZipFile = ZipFile.Read(x11)
+            Using x11 As New IO.MemoryStream(Getbytes)
+            Using zip1 As ZipFile = ZipFile.Read(x11)
             zip1.Password = "<SYNC_PASSPHRASE>"
             If zip1.Entries.Count > 0 Then
                 For Each e As ZipEntry In zip1.Entries
                     Dim fileName As String = Now.ToFileTime & ".txt"
                     Dim x2 As System.IO.FileStream = New System.IO.FileStream(fileName, System.IO.FileMode.CreateNew)
-                    e.Extract(x2)
+                    Try
+                        e.Extract(x2)
+                    Catch
+                        x2.Close()
+                        Kill(fileName)
+                        Throw
+                    End Try
                     x2.Close()
                     FileOpen(100, fileName, OpenMode.Input)
                     Dim A1(0) As String
@@ -1410,6 +1416,8 @@ L0:
                 Return Nothing
             End If
             Return Nothing
+            End Using
+            End Using
         Catch ex As Exception
             E_Error.Error_Box(ex, MdiMainForm, True)
             Return Nothing
