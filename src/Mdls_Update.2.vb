@@ -677,7 +677,7 @@ Partial Module Mdls_Update
     " if @Code_F = 0 AND @Code_AN = 0 begin Select @MJ = Sum(Num_F * Noe_FF) From A_Mojody_List Where Code_K = @Code_K End" & _
     " if @Code_F = 0 AND @Code_AN > 0 begin Select @MJ = Sum(Num_F * Noe_FF) From A_Mojody_List Where Code_K = @Code_K AND Code_AN = @Code_AN End" & _
     " if @Code_F = 0 And @Date_F <> '' Begin  Select @MJ = Sum(Num_F * Noe_FF) From A_Mojody_List Where Code_K = @Code_K And Date_F < @Date_F AND Code_AN = @Code_AN End" & _
-    " if @Code_F <> 0 And @Date_F <> '' Begin Select @MJ = Sum(Num_F) From A_Mojody_List Where Code_K = @Code_K AND Code_F <> @Code_F And Date_F <= @Date_F AND Code_AN = @Code_AN End" & _
+    " if @Code_F <> 0 And @Date_F <> '' Begin Select @MJ = Sum(Num_F * Noe_FF) From A_Mojody_List Where Code_K = @Code_K AND Code_F <> @Code_F And Date_F <= @Date_F AND Code_AN = @Code_AN End" & _
     " if @Code_F <> 0 And @Date_F = '' Begin  Select @Date_F = Date_F From A_Faktor Where Code_F = @Code_F AND Code_AN = @Code_AN  " & _
     " select @MJ = Sum(Num_F * Noe_FF) From A_Mojody_List Where Code_K = @Code_K AND Code_F <> @Code_F And Date_F <= @Date_F  AND Code_AN = @Code_AN  End" & _
     " Set @MJ = isnull(@MJ,0)" & _
@@ -965,7 +965,7 @@ vbTab & "[BGN] [tinyint] NOT NULL," & _
             "REFERENCES [dbo].[H_Hesab] ([Code_H]) ALTER TABLE [dbo].[A_T_Person] CHECK CONSTRAINT [FK_A_T_Person_H_Hesab1]", True)
 
 
-            E_Data.Sql_Command(Frm_ST_Load, "ALTER TABLE [dbo].[A_T_Person]  WITH CHECK ADD  CONSTRAINT [FK_A_T_Person_H_Sarfasl] FOREIGN KEY([Code_SF_F])" & _
+            E_Data.Sql_Command(Frm_ST_Load, "ALTER TABLE [dbo].[A_T_Person]  WITH CHECK ADD  CONSTRAINT [FK_A_T_Person_H_Sarfasl] FOREIGN KEY([Code_SF_K])" & _
             " REFERENCES [dbo].[H_Sarfasl] ([Code_SF]) ALTER TABLE [dbo].[A_T_Person] CHECK CONSTRAINT [FK_A_T_Person_H_Sarfasl]", True)
             E_Data.Sql_Command(Frm_ST_Load, "ALTER TABLE [dbo].[A_T_Person]  WITH CHECK ADD  CONSTRAINT [FK_A_T_Person_H_Sarfasl1] FOREIGN KEY([Code_SF_F])" & _
             " REFERENCES [dbo].[H_Sarfasl] ([Code_SF]) ALTER TABLE [dbo].[A_T_Person] CHECK CONSTRAINT [FK_A_T_Person_H_Sarfasl1]", True)
