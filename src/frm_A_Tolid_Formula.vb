@@ -221,7 +221,7 @@ Public Class frm_A_Tolid_Formula
             .Columns(6).HeaderText = "ID_FTF"
         End With
         DGW.Focus()
-        If DGW.RowCount > CRR And CRR > 0 Then DGW.Rows(CRR).Selected = True
+        If DGW.RowCount > CRR And CRR > 0 Then DGW.CurrentCell = DGW.Rows(CRR).Cells(0) : DGW.Rows(CRR).Selected = True
     End Sub
     Sub L_Data()
         On Error GoTo L0
@@ -271,7 +271,7 @@ L0:
             A1 = A1 & ", Name_TF   ='" & Replace(txtSharh.Text, "'", "''") & "' "
             A1 = A1 & ", Code_User= " & ESH_User.z_User.Code_User & " "
             A1 = A1 & ", BGN= " & 1 & " "
-            A1 = A1 & ", Level_U= " & ESH_User.z_User.Level_User + cmbUser.SelectedIndex & " "
+            A1 = A1 & ", Level_U= " & IIf(cmbUser.SelectedIndex < 0, "Level_U", ESH_User.z_User.Level_User + cmbUser.SelectedIndex) & " "
             A1 = A1 & ", ID_SYS= " & ID_SYS & " "
             A1 = A1 & ", Code_Shobe = " & Z_SH_Shobe.Null_String
             A1 = A1 & " Where Code_TF = " & TableCode
