@@ -176,6 +176,7 @@ Module mdls_Khazaneh
         Frm = New Frm_K_MSH(cNoe_Form, Find_SQL)
         If Frm.ShowDialog(MeForm) = DialogResult.OK Then
         End If
+        Frm.Dispose()
     End Sub
 
     Public Function MDL_K_Vosol(ByVal Meform As Form, _
