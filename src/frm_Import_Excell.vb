@@ -2,7 +2,7 @@ Imports Microsoft.VisualBasic.FileIO
 Imports ESH.Error
 
 ''' <summary>
-''' Runs the imports defined in S_Import_Excell (Mdls_Update.6) on a sheet saved by Excel as CSV:
+''' Runs the imports defined in S_Import_Excell (Mdls_Update.Dore_98.vb) on a sheet saved by Excel as CSV:
 ''' the sheet, its first line naming the columns, is loaded into the table #Import_Excell; the
 ''' import's Matn_Check lists the rows it refuses (none, or the import stops); Matn_Q is asked;
 ''' Matn_Import then reads #Import_Excell, with the user and date given as @Code_User and @Date_F.

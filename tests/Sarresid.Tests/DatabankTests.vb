@@ -44,7 +44,7 @@ Public Class DatabankTests
     <Fact>
     Public Sub Function_From_The_Updates_Computes_As_Its_Comment_Says()
         Dim D As Databank = New_Db("EHS_Test_Func")
-        ' Mdls_Update.2.vb, 1390/04/03: @Noe 1, @Price_Kol 250000 and @Darsad 3 give 7500.
+        ' Mdls_Update.Dore_91.vb, 1390/04/03: @Noe 1, @Price_Kol 250000 and @Darsad 3 give 7500.
         Assert.True(D.Sql_Command(Nothing, "Create FUNCTION [dbo].[VH_Jame] (@Noe as tinyint,@Darsad as int,@Price_Kol money,@Price_Jame money)  RETURNS int AS " &
             "BEGIN  declare @Jame money if @Noe = 0 begin Set @Jame = @Darsad end if @Noe = 1 begin Set @Jame = @Price_Kol / 100 * @Darsad  end" &
             " if @Noe = 2 begin Set @Jame = @Price_Jame / 100 * @Darsad  end return @Jame end", True))
@@ -72,7 +72,7 @@ Public Class DatabankTests
         Dim D As Databank = New_Db("EHS_Test_Alter")
         Assert.True(D.Sql_Command(Nothing, "Create Table K_Poshtiban (Code_PS int Not Null PRIMARY KEY, Price int Null)", True))
         Assert.True(D.Sql_Command(Nothing, "Create View V_PS as Select * From K_Poshtiban", True))
-        ' Mdls_Update.3.vb 1392/04/02: add nullable, fill, then make Not Null; SQL Server lets a view stand over it.
+        ' Mdls_Update.Dore_92.vb 1392/04/02: add nullable, fill, then make Not Null; SQL Server lets a view stand over it.
         Assert.True(D.Sql_Command(Nothing, "Alter Table K_Poshtiban Add Price_K int Null", True, "", Nothing))
         Assert.True(D.Sql_Command(Nothing, "Alter Table K_Poshtiban Alter Column Price Money Not Null", True, "", Nothing))
         Dim P As New Databank.ESH_ParametrCollection
