@@ -1,6 +1,6 @@
 Imports Sarresid
 
-' The rules of the accounting forms (issue 8), through the forms' own shared functions.
+' The rules of the accounting forms, through the forms' own shared functions.
 Public Class AccountingFormsTests
 
     Private Shared Function Table(ByVal Cols As String, ParamArray Rows As Object()()) As DataTable

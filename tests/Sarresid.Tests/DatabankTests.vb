@@ -89,7 +89,7 @@ Public Class DatabankTests
         Assert.Equal(1, CInt(D.Find_Data(Nothing, "Select count(*) From V_PS")))
     End Sub
 
-    ' Issue 19, 8: a grid is headed by the names its SQL wrote (PostgreSQL would give date_v, noe_k), a
+    ' A grid is headed by the names its SQL wrote (PostgreSQL would give date_v, noe_k), a
     ' Select * by the names of its table's DDL.
     <Fact>
     Public Sub Bank_Calendar_Heads_Its_Columns_As_Its_SQL_Writes_Them()
@@ -105,7 +105,7 @@ Public Class DatabankTests
         Assert.Equal("Code_Shobe", DS.Tables(0).Columns(0).ColumnName)
     End Sub
 
-    ' 9: the user report's filter by record code casts the empty Code_SU of a login row to 0.
+    ' The user report's filter by record code casts the empty Code_SU of a login row to 0.
     <Fact>
     Public Sub User_Report_Filters_By_Record_Code_Past_Login_Rows()
         Behind_Lock.Open()
@@ -124,7 +124,7 @@ Public Class DatabankTests
         Assert.Equal("گزارش 8119", Rows.Rows(0)("Matn_SU"))
     End Sub
 
-    ' 10: an automatic voucher whose lines fail is rolled back, header too, and the next command still runs.
+    ' An automatic voucher whose lines fail is rolled back, header too, and the next command still runs.
     <Fact>
     Public Sub Failed_Voucher_Lines_Roll_Back_Their_Header()
         Behind_Lock.Open()
@@ -138,7 +138,7 @@ Public Class DatabankTests
         End Try
     End Sub
 
-    ' 11: the start reads the graphic setting before the splash's server step; both work on the database Server.ini names.
+    ' The start reads the graphic setting before the splash's server step; both work on the database Server.ini names.
     <Fact>
     Public Sub Start_Works_On_The_Database_That_Server_Ini_Names()
         Behind_Lock.Open()
@@ -153,7 +153,7 @@ Public Class DatabankTests
         End Try
     End Sub
 
-    ' 13: the invoice's cost list reckons through dbo.VH_Jame (a money Darsad for its int parameter);
+    ' The invoice's cost list reckons through dbo.VH_Jame (a money Darsad for its int parameter);
     ' the warehouse documents' next number compares left(Code_HF,2) with the kind.
     <Fact>
     Public Sub Cost_List_And_Warehouse_Number_Convert_Types_As_SQL_Server_Does()

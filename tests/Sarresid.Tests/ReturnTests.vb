@@ -1,6 +1,6 @@
 Imports Sarresid
 
-' Purchase return from the menu (issue 19, item 15).
+' Purchase return from the menu.
 Public Class ReturnTests
     ' Saved and printed: the print of an invoice shows its lines in the report window. Under Mono an
     ' error that a form lets through closes every window without a message (SystemInformation.

@@ -1,6 +1,6 @@
 Imports Sarresid
 
-' The jobs of the system menu (issue 11) through the forms and modules the menu opens, on codes 81xx.
+' The jobs of the system menu through the forms and modules the menu opens, on codes 81xx.
 Public Class SystemJobsTests
 
     Private Shared Function Count(ByVal DB As ESH.Data.Databank, ByVal Sql As String) As Integer
