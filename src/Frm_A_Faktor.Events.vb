@@ -140,10 +140,7 @@ Partial Public Class Frm_A_Faktor
 
     End Sub
 
-    ''' <summary>
-    ''' Handles Z_Person.LostFocus despite the handler's name.
-    ''' </summary>
-    Private Sub Z_S_Sarfasl_Z_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Z_Person.LostFocus
+    Private Sub Z_Person_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Z_Person.LostFocus
 
         Find_Sarfasl(sender, False)
 

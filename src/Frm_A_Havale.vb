@@ -90,7 +90,7 @@ Public Class Frm_A_Havale
 
 #Region "Z_S"
 
-    Private Sub Z_S_Sarfasl_Z_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Z_Person.LostFocus, Z_Person.Z_KeyLost
+    Private Sub Z_Person_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Z_Person.LostFocus, Z_Person.Z_KeyLost
         Find_Sarfasl(sender)
     End Sub
 
