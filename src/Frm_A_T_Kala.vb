@@ -57,7 +57,7 @@ Public Class Frm_A_T_Kala
         If Len_Kala > 0 AndAlso Not txtCode.Text.Trim.Length = Len_Kala Then E_Error.MDL_MsgBox("كد كالا بايد " & Len_Kala & " كاراكتري باشد") : Exit Sub
         ' A duplicate name only warns, and the user may still save. The item's own code is
         ' excluded so that re-saving it does not match itself.
-        If E_Data.Find_Data(Me, "select Code_K From A_T_Kala Where Name_K ='" & Replace(txtName.Text.Trim, "'", "''") & "' And Code_K <>" & Val(IIf(EditMode, TableCode, 0))) <> Nothing Then If Not E_Error.MDL_MsgBox("نام اين كالا قبلا تعريف شده است، آيا مايل به ذخيره مجدد هستيد؟", RALVELIN.Error.RALVELIN_Error.Noe_Msgbox.msgbox_yesno) = MsgBoxResult.Yes Then Exit Sub
+        If E_Data.Find_Data(Me, "select Code_K From A_T_Kala Where Name_K ='" & Replace(txtName.Text.Trim, "'", "''") & "' And Code_K <>" & IIf(EditMode, TableCode, 0)) <> Nothing Then If Not E_Error.MDL_MsgBox("نام اين كالا قبلا تعريف شده است، آيا مايل به ذخيره مجدد هستيد؟", RALVELIN.Error.RALVELIN_Error.Noe_Msgbox.msgbox_yesno) = MsgBoxResult.Yes Then Exit Sub
         If txtName.Text = "" Then E_Error.EmptyError(txtName, Label2.Text, "") : Exit Sub
         If Z_S_Vahed.Text = Nothing Then E_Error.EmptyError(Z_S_Vahed, Z_S_Vahed.z_Caption, "") : Exit Sub
         If Z_S_Groh.Text = Nothing Then E_Error.EmptyError(Z_S_Groh, Z_S_Groh.Caption, "") : Exit Sub
