@@ -591,9 +591,11 @@ L0:
                     ' Stock is checked in base units, quantity times factor. For example, 3 boxes
                     ' with a factor of 12 checks 36.
                     num = CDbl(DGW.Rows(i).Cells(5).Value) * CDbl(DGW.Rows(i).Cells(7).Value)
+                    ' The other lines of the same goods and warehouse, in base units.
+                    Dim Num_Other As Double = E_Data.Find_Data(Me, "Select isnull(Sum(Num_F*Zarib),0) from " & Me.Name_TMP_Data & " Where Code_K = " & Val(DGW.Rows(i).Cells(2).Value) & " AND Code_AN = " & Val(DGW.Rows(i).Cells(1).Value) & " AND ID_FF <> " & Val(DGW.Rows(i).Cells(8).Value))
                     ' A failed stock check returns False before any SQL is built, so nothing is
                     ' written.
-                    If Not Mdl_A_Mojodi(Me, Val(DGW.Rows(i).Cells(5).Value), num, DGW.Rows(i).Cells(2).Value, DGW.Rows(i).Cells(1).Value, 0, Z_Date1.Text, False) Then Exit Function
+                    If Not Mdl_A_Mojodi(Me, num, Num_Other, DGW.Rows(i).Cells(2).Value, DGW.Rows(i).Cells(1).Value, 0, Z_Date1.Text, False) Then Exit Function
 
                 Next
         End Select
