@@ -148,6 +148,44 @@ Public Class StockJobsTests
         Assert.Equal(0, Rows)
     End Sub
 
+    ' A transfer of 8 of the 7 in warehouse 5801, where the settings refuse negative stock, is refused;
+    ' cut to 7 it is kept, and opened again (as the list opens it) and saved unchanged it is kept still.
+    <Fact>
+    Public Sub Transfer_Of_More_Than_The_Stock_Is_Refused()
+        Seed()
+        Dim Msg As String = Nothing
+        Exec("Update A_Setting Set Is_Mojody = 0") : Mdls_Anbar.MDL_A_FSetting()
+        Try
+            Menu(Of Frm_A_MSH)(Mdi.Mt_A_F_Anbar, Sub(L)
+                                                     On_Modal(Of Frm_A_Tabdil)(Sub(T)
+                                                                                   T.txtCode.Text = "5801" : T.Z_S_Anbar1.z_ID = 5801 : T.Z_S_Anbar2.z_ID = 5802
+                                                                                   On_Modal(Of Frm_A_Tabdil_Sabt)(Sub(S)
+                                                                                                                     S.Z_S_Kala.z_ID = 5801 : S.txtNUM.Text = "8"
+                                                                                                                     S.CmdSave.PerformClick()
+                                                                                                                 End Sub)
+                                                                                   T.CmdSNew.PerformClick()
+                                                                                   E_Error.Last_Message = ""
+                                                                                   T.CmdSave.PerformClick()
+                                                                                   Msg = E_Error.Last_Message
+                                                                                   On_Modal(Of Frm_A_Tabdil_Sabt)(Sub(S)
+                                                                                                                     S.txtNUM.Text = "7"
+                                                                                                                     S.CmdSave.PerformClick()
+                                                                                                                 End Sub)
+                                                                                   T.CmdSEdit.PerformClick()
+                                                                                   T.CmdSave.PerformClick()
+                                                                               End Sub)
+                                                     L.CmdNew.PerformClick()
+                                                 End Sub)
+            Assert.Contains("موجودي كالاي 5801", Msg)
+            Assert.True(Stock(5801, 5801) = 0 AndAlso Stock(5801, 5802) = 7, E_Error.Last_Message)
+            On_Modal(Of Frm_A_Tabdil)(Sub(T) T.CmdSave.PerformClick())
+            Assert.True(Mdls_Anbar.MDL_A_Edit_Faktor(Mdi, 5801, Zen_Noe_Faktor.F_T_Tabdil) = DialogResult.Yes, E_Error.Last_Message)
+        Finally
+            Exec("Update A_Setting Set Is_Mojody = 1") : Mdls_Anbar.MDL_A_FSetting()
+            Exec("Delete From A_Tabdil_DTL Where Code_TB = 5801") : Exec("Delete From A_Tabdil Where Code_TB = 5801")
+        End Try
+    End Sub
+
     ' Warehouse issue (51) from its list: 2 of goods 5801 to person 5801 leave 5.
     <Fact>
     Public Sub Warehouse_Issue_Takes_Its_Goods_Out()
