@@ -82,11 +82,21 @@ Public Class ServicesJobsTests
         KE.DGW.CurrentCell = KE.DGW.Rows(1).Cells(1)
         Line(KE, KE.CmdSEdit, 0, 4, 500, 0)
         Assert.Equal(3800, KE.Price_Mandeh.z_Price)
+        ' The first line's total typed (then Enter) for 3 hours at its discount of 100: a unit price of 1800 / 3 + 100 = 700.
+        KE.DGW.CurrentCell = KE.DGW.Rows(0).Cells(1)
+        On_Modal(Of Frm_KH_Khadamat_Dtl)(Sub(D)
+                                             D.txtNUM.Text = 3 : D.Price_Jame.z_Price = 1800
+                                             GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(D.Price_Jame, {New KeyPressEventArgs(ChrW(13))})
+                                             D.CmdSave.PerformClick()
+                                         End Sub)
+        KE.CmdSEdit.PerformClick()
+        Assert.Equal(3800, KE.Price_Mandeh.z_Price)
         Save_With_Voucher(KE)
         KE.Close()
         Assert.Equal("2", E_Data.Find_Data(Nothing, "Select Count(*) From KH_Khadamat_DTL Where Code_KH = 5601") & "")
         Assert.Equal("3800", Val(E_Data.Find_Data(Nothing, "Select Price_Kol From KH_Khadamat Where Code_KH = 5601")).ToString)
         Assert.Equal("3800", Voucher("Bed", "5601"))
         Assert.Equal("2000", Voucher("Bes", "5603"))
+        Assert.Equal("700", Val(E_Data.Find_Data(Nothing, "Select Price From KH_Khadamat_DTL Where Code_KH = 5601 And Code_KHS = 5601")).ToString)
     End Sub
 End Class

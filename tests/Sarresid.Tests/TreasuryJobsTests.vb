@@ -190,6 +190,25 @@ Public Class TreasuryJobsTests
             Assert.Equal(CInt(Noe), CInt(F("Select Code_K_Noe From K_Naghd Where Code_KN = " & Code)))
             Assert.Equal(New Long() {200000, 200000}, Posted(KS))
         Next
+        ' A receipt of three lines whose first line is edited keeps its lines in the order shown.
+        Dim R As New Frm_K_Naghd
+        R.TableName = CStr(CInt(Z_SH.Ze_Noe_Main.zn_K_D_Naghd))
+        Show(R)
+        R.txtCode.Text = 6303 : R.Z_SH1.z_ID = 6301 : R.txt_Babat.Text = "آزمون"
+        For Each H As String In {"6304", "6305", "6306"}
+            R.z_Price1.z_Price += 100000                            ' each line proposed at 100000
+            Line(R.Z_Multi1, H)
+        Next
+        R.Z_Multi1.DGW.CurrentCell = R.Z_Multi1.DGW.Rows(0).Cells(1)
+        With_Dialog(Of Frm_K_Sabt_New)(Sub(X)
+                                           X.txtSharh.Text = "آزمون اصلاح"
+                                           X.CmdSave.PerformClick()
+                                       End Sub, Sub() R.Z_Multi1.CmdSEdit_Click(R.Z_Multi1.CmdSEdit, Nothing))
+        Save(R.CmdSave)
+        R.Close()
+        Dim Lines As New DataSet
+        E_Data.Open_Data(Nothing, Lines, "Select Code_H From K_SSanad Where Is_Master = 0 And Code_KS = " & Val(F("Select Code_KS From K_Naghd Where Code_KN = 6303") & "") & " Order By ID_KSS", Nothing, "DB")
+        Assert.Equal({"6304", "6305", "6306"}, Lines.Tables("DB").Rows.Cast(Of DataRow).Select(Function(X) X(0) & ""))
     End Sub
 #End Region
 
@@ -422,6 +441,14 @@ Public Class TreasuryJobsTests
         Dim KS As Long = F("Select Code_KS From K_V_Check Where Code_VC = 6401")
         Assert.Equal(New Long() {300000, 300000}, Posted(KS))
         Assert.Equal(300000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6303' And Code_KS = " & KS)))
+        ' Reopened as the list edits it, the transfer shows and keeps its stored date, not today's.
+        B = New Frm_K_V_Bank(True)
+        B.TableName = CStr(CInt(mdls_Khazaneh.Zen_Noe_Check.V_Hesab))
+        Show(B, 6401)
+        Assert.Equal(Dore_S_Date, B.Z_Date_B.Text)
+        Save(B.CmdSave)
+        B.Close()
+        Assert.Equal(Dore_S_Date, F("Select Date_KS From K_Sanad Where Code_KS = " & KS) & "")
     End Sub
 
     ' The received cheques' operations from the menu item "عمليات چكهاي دريافتي", on the cheque chosen
@@ -497,6 +524,13 @@ Public Class TreasuryJobsTests
         Assert.Equal(KS, CLng(F("Select Code_KS From K_Check_S Where Code_Check = " & Code)))
         Assert.Equal(1L, CLng(F("Select Count(*) From K_Sanad Where Code_Check = " & Code)))
         Assert.Equal(New Long() {500000, 500000}, Posted(KS))
+        ' Of the fourth kind (its due date open) the cheque keeps its due date, as its voucher does.
+        Frm = Show(New Frm_K_C_Sodor, Code)
+        Frm.ComboBox1.SelectedIndex = 3 : Frm.Z_Date2.Text = "1405/12/01"
+        Save(Frm.CmdSave)
+        Frm.Close()
+        Assert.Equal("1405/12/01", F("Select Date_KV From K_Sanad Where Code_KS = " & KS) & "")
+        Assert.Equal("1405/12/01", F("Select Date_V From K_Check_S Where Code_Check = " & Code) & "")
     End Sub
 #End Region
 
