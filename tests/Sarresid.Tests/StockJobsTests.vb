@@ -210,6 +210,35 @@ Public Class StockJobsTests
         End Try
     End Sub
 
+    ' An issue slip of two lines, 4 and 3 of the 7 in the warehouse, where the settings refuse negative
+    ' stock: the slip's stock check counts each line with the other one, and the slip is kept.
+    <Fact>
+    Public Sub Issue_Slip_Of_All_The_Stock_In_Two_Lines_Is_Kept()
+        Seed()
+        Drop_Faktor(515802)
+        Exec("Update A_Setting Set Is_Mojody = 0") : Mdls_Anbar.MDL_A_FSetting()
+        Try
+            Menu(Of Frm_A_MSH)(Mdi.Mt_A_H_Forosh, Sub(L)
+                                                      On_Modal(Of Frm_A_Havale)(Sub(H)
+                                                                                    H.txtCode.Text = "5802" : H.Z_Person.z_ID = 5801
+                                                                                    For Each Num As String In {"4", "3"}
+                                                                                        On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                                                                                                     S.Z_S_Anbar.z_ID = 5801 : S.Z_S_Kala.z_ID = 5801 : S.txtNUM.Text = Num
+                                                                                                                     S.CmdSave.PerformClick()
+                                                                                                                 End Sub)
+                                                                                        H.CmdSNew.PerformClick()
+                                                                                    Next
+                                                                                    H.CmdSave.PerformClick()
+                                                                                End Sub)
+                                                      L.CmdNew.PerformClick()
+                                                  End Sub)
+            Assert.True(Stock(5801, 5801) = 0, E_Error.Last_Message)
+        Finally
+            Exec("Update A_Setting Set Is_Mojody = 1") : Mdls_Anbar.MDL_A_FSetting()
+            Drop_Faktor(515802)
+        End Try
+    End Sub
+
     ' Sales return from its list: the sale is picked first, then 1 of its line comes back: 8 are there.
     <Fact>
     Public Sub Sales_Return_Brings_Back_Part_Of_The_Sale()
