@@ -138,6 +138,24 @@ Public Class AccountingJobsTests
         U.Close()
         E_Error.Answer = MsgBoxResult.Ok
         Assert.Equal("اين سند ذخيره نشده است آيا مايل به خروج هستيد؟", E_Error.Last_Message)
+        ' A line typed in and then edited keeps the edit, and a line deleted in the grid (Delete, Yes)
+        ' stays deleted, when the voucher is saved.
+        U = Voucher(7203, {New Object() {"7201", 300, 0}, New Object() {"7202", 0, 100}, New Object() {"7203", 0, 50}})
+        Dim G As Janus.Windows.GridEX.GridEX = U.MSH.Grid
+        G.CurrentCell = G.Rows(1).Cells("بستانکار")
+        Assert.True(G.BeginEdit(True))
+        G.EditTextBox.Text = "300"
+        Assert.True(G.UpdateData(), E_Error.Last_Message)
+        Assert.Equal(350.0, U.TxtBes.z_Price)
+        G.CurrentCell = G.Rows(2).Cells("کد حساب")
+        E_Error.Answer = MsgBoxResult.Yes
+        GetType(Janus.Windows.GridEX.GridEX).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(G, {New KeyEventArgs(Keys.Delete)})
+        E_Error.Answer = MsgBoxResult.Ok
+        Assert.Equal(300.0, U.TxtBes.z_Price)
+        U.CmdSave.PerformClick()
+        U.Close()
+        Assert.Equal(300.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7203")))
+        Assert.Null(F("Select Code_H From HS_SSanad Where Code_S = 7203 And Code_H = '7203'"))
     End Sub
     <Fact>
     Public Sub Copy_Print_And_Make_Permanent()
@@ -230,6 +248,15 @@ Public Class AccountingJobsTests
         Assert.Equal(200.0, Val(R("Bes")))
         Assert.Equal(500.0, Val(Row(T, "Code_H", "7202")("Bes")))
         Assert.Equal(700.0, Val(T.Rows(T.Rows.Count - 1)("Bed")))
+        Assert.Equal(700.0, Val(T.Rows(T.Rows.Count - 1)("Bes")))
+        ' Ticking the group filter with groups 7201 to 7202 takes the accounts of both groups only.
+        Fm = New Frm_HS_G_Taraz
+        Fm.Show()
+        Fm.CheckBox1.Checked = True : Fm.Z_Sanad_1.z_ID = 7201 : Fm.Z_Sanad_2.z_ID = 7202
+        Fm.CHB_Groh.Checked = True : Fm.Z_Groh1.z_ID = 7201 : Fm.Z_Groh2.z_ID = 7202
+        T = Report(Sub() Fm.CmdReport.PerformClick())
+        Fm.Close()
+        Assert.Equal(500.0, Val(T.Rows(T.Rows.Count - 1)("Bed")))
         Assert.Equal(700.0, Val(T.Rows(T.Rows.Count - 1)("Bes")))
     End Sub
 #End Region
