@@ -76,6 +76,8 @@ Public Class InventoryJobsTests
         H.CmdSave.PerformClick()
         H.Close()
         Assert.Equal("5401", E_Data.Find_Data(Nothing, "Select Code_H_MJ From A_T_Hesab Where Code_AT = 5499"))
+        ' The two consignment accounts left empty are kept as no account, not as the text Null.
+        Assert.Equal("--", E_Data.Find_Data(Nothing, "Select isnull(Code_H_EMa,'-') + isnull(Code_H_ED,'-') From A_T_Hesab Where Code_AT = 5499") & "")
     End Sub
 
     <Fact>
@@ -83,6 +85,26 @@ Public Class InventoryJobsTests
         Seed()
         Save_Kala(5401)
         Assert.Equal("54", E_Data.Find_Data(Nothing, "Select Code_A_Groh From A_T_Kala Where Code_K = 5401") & "")
+        ' The goods list under group 54 (0-54) leaves out goods of group 541 (0-541); the tree's menu
+        ' then deletes group 541, emptied of its goods.
+        Save_Kala(5404)
+        Exec("Delete From A_T_Groh Where Code_A_Groh = 541")
+        Exec("Insert Into A_T_Groh(Code_A_Groh,Name_A_Groh,Code_A_GH,NG) Values(541,@p0,0,'0-541')", "گروه 541")
+        Exec("Update A_T_Kala Set Code_A_Groh = 541 Where Code_K = 5404")
+        Dim L As New Frm_A_Kala(0, 0, 0, "", 0)
+        L.Show()
+        Dim Group = Function(NG As String) L.TRV.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(N) N.Tag.ToString.Trim = NG)
+        L.TRV.SelectedNode = Group("0-54")
+        Dim Listed = L.MSH.Rows.Select(Function(R) CInt(R.Cells(0).Value)).ToList
+        Exec("Delete From A_T_Kala Where Code_K = 5404")
+        L.TRV.SelectedNode = Group("0-541")
+        E_Error.Answer = MsgBoxResult.Yes
+        L.TMI_Delete.PerformClick()
+        E_Error.Answer = MsgBoxResult.Ok
+        L.Close()
+        Assert.Contains(5401, Listed)
+        Assert.DoesNotContain(5404, Listed)
+        Assert.Null(E_Data.Find_Data(Nothing, "Select NG From A_T_Groh Where Code_A_Groh = 541"))
     End Sub
 
     ' Purchase invoice: a line of quantity zero is refused; an invoice without lines is not saved;
@@ -162,9 +184,17 @@ Public Class InventoryJobsTests
         FE.CmdSDelete.PerformClick()
         E_Error.Answer = MsgBoxResult.Ok
         Assert.Equal(1, FE.DGW.RowCount)
+        ' Editing the line left and changing its description keeps the new description.
+        FE.DGW.CurrentCell = FE.DGW.Rows(0).Cells(1)
+        On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                     S.txtSharh.Text = "شرح ويرايش"
+                                     S.CmdSave.PerformClick()
+                                 End Sub)
+        FE.CmdSEdit.PerformClick()
         Save_With_Voucher(FE)
         FE.Close()
         Assert.Equal("10000", Val(E_Data.Find_Data(Nothing, "Select Sum(Bed) From HS_SSanad Where Code_FA = " & Code_F)).ToString)
+        Assert.Equal("شرح ويرايش", E_Data.Find_Data(Nothing, "Select Sharh_K From A_Faktor_DTL Where Code_F = " & Code_F) & "")
     End Sub
 
     ' Persons, sales agents, invoice costs and services: code, name and accounts, kept through their own

@@ -9,7 +9,7 @@ Public Class InvoiceTests
     Public Sub Purchase_Line_Is_Kept_In_The_Goods_Own_Unit()
         InventoryJobsTests.Seed()
         InventoryJobsTests.Negative_Stock()
-        StockJobsTests.Drop_Faktor(125411) : StockJobsTests.Drop_Faktor(115411)
+        StockJobsTests.Drop_Faktor(125411) : StockJobsTests.Drop_Faktor(115411) : StockJobsTests.Drop_Faktor(115412)
         If E_Data.Find_Data(Nothing, "Select Count(*) From A_Vahed Where Code_VH = 55") = 0 Then Exec("Insert Into A_Vahed(Code_VH,Name_VH) Values(55,@p0)", "جعبه")
         Exec("Delete From A_Vahed_K Where Code_K = 5411")
         Exec("Insert Into A_Vahed_K(Code_K,Num_KVH,Code_VH,Zarib,Tolerans,BGN) Values(5411,12,55,12,0,1)")
@@ -26,11 +26,25 @@ Public Class InvoiceTests
             FK.CmdSNew.PerformClick()
             InventoryJobsTests.Save_With_Voucher(FK)
             FK.Close()
+            ' A total of 24,000 typed (then Enter) for 2 boxes of 12 is 1,000 a piece: the line keeps 12,000 a box.
+            Dim FB As New Frm_A_Faktor() With {.TableName = CInt(Zen_Noe_Faktor.F_Kharid)}
+            FB.Show()
+            FB.Z_S_Hesab.z_ID = "5402" : FB.txtCode.Text = "5412"
+            On_Modal(Of Frm_A_F_Sabt)(Sub(S)
+                                         S.Z_S_Anbar.z_ID = 5411 : S.Z_S_Kala.z_ID = 5411 : S.cmbVahed.SelectedIndex = 1 : S.txtNUM.Text = 2
+                                         S.Price_Jame.Text = "24000"
+                                         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S.Price_Jame, {New KeyPressEventArgs(ChrW(13))})
+                                         S.CmdSave.PerformClick()
+                                     End Sub)
+            FB.CmdSNew.PerformClick()
+            InventoryJobsTests.Save_With_Voucher(FB)
+            FB.Close()
         Finally
             Exec("Delete From A_Vahed_K Where Code_K = 5411")
         End Try
         Assert.Equal("عدد", First)
         Assert.Equal("54|1", E_Data.Find_Data(Nothing, "Select cast(Code_VH as varchar(5)) + '|' + cast(cast(Zarib as int) as varchar(5)) From A_Faktor_DTL Where Code_F = 115411") & "")
+        Assert.Equal("55|12|12000", E_Data.Find_Data(Nothing, "Select cast(Code_VH as varchar(5)) + '|' + cast(cast(Zarib as int) as varchar(5)) + '|' + cast(cast(Price as int) as varchar(9)) From A_Faktor_DTL Where Code_F = 115412") & "")
     End Sub
 
     ' With a tax of 9 percent set, a purchase saved without tax gets a return without tax: 2 x 1,000
