@@ -5,10 +5,10 @@ Imports Sarresid
 ' vouchers 7201 to 7203. The first level is four digits long (as the other jobs' accounts are).
 Public Class AccountingJobsTests
 
-    Private Shared Sub Q(ByVal Sql As String)
+    Private Shared Sub Must_Run(ByVal Sql As String)
         Assert.True(E_Data.Sql_Command(Load_Form, Sql), Sql)
     End Sub
-    Private Shared Function F(ByVal Sql As String) As Object
+    Private Shared Function Scalar(ByVal Sql As String) As Object
         Return E_Data.Find_Data(Load_Form, Sql)
     End Function
 
@@ -18,17 +18,17 @@ Public Class AccountingJobsTests
     Private Shared Sub Open(Optional ByVal With_Vouchers As Boolean = True)
         Behind_Lock.Open()
         Assert.True(Mdl_UserCheck(Load_Form, 1, 1, 1, "123", False))
-        Q("Delete From HS_SSanad Where Code_S Between 7201 And 7399") ' 73xx: the other jobs' vouchers on these accounts
-        Q("Delete From HS_Sanad Where Code_S Between 7201 And 7399")
-        Q("Delete From H_Sarfasl_H Where Code_H Like '72%'")
-        Q("Delete From H_Hesab Where Code_H Like '72%'")
-        Q("Delete From H_Groh Where Code_Groh Between 7201 And 7299")
-        Q("Delete From H_Sotoh Where Code_Sath = 72")
-        If F("Select Code_Sath From H_Sotoh Where Code_Sath = 1") Is Nothing Then Q("Insert Into H_Sotoh Values(1,'كل',4,0)")
+        Must_Run("Delete From HS_SSanad Where Code_S Between 7201 And 7399") ' 73xx: the other jobs' vouchers on these accounts
+        Must_Run("Delete From HS_Sanad Where Code_S Between 7201 And 7399")
+        Must_Run("Delete From H_Sarfasl_H Where Code_H Like '72%'")
+        Must_Run("Delete From H_Hesab Where Code_H Like '72%'")
+        Must_Run("Delete From H_Groh Where Code_Groh Between 7201 And 7299")
+        Must_Run("Delete From H_Sotoh Where Code_Sath = 72")
+        If Scalar("Select Code_Sath From H_Sotoh Where Code_Sath = 1") Is Nothing Then Must_Run("Insert Into H_Sotoh Values(1,'كل',4,0)")
         MDL_Hesab_Sotoh_Load(Load_Form)
         For i As Integer = 1 To 3
-            Q("Insert Into H_Groh Values(720" & i & ",'گروه 720" & i & "',1," & {1, 3, 4}(i - 1) & ")")
-            Q("Insert Into H_Hesab(Code_H,Name_H,Code_GH,Code_HT,Code_Sath,Code_Groh) Values('720" & i & "','حساب 720" & i & "','720" & i & "','720" & i & "',1,720" & i & ")")
+            Must_Run("Insert Into H_Groh Values(720" & i & ",'گروه 720" & i & "',1," & {1, 3, 4}(i - 1) & ")")
+            Must_Run("Insert Into H_Hesab(Code_H,Name_H,Code_GH,Code_HT,Code_Sath,Code_Groh) Values('720" & i & "','حساب 720" & i & "','720" & i & "','720" & i & "',1,720" & i & ")")
         Next
         If Not With_Vouchers Then Exit Sub
         Voucher(7201, {New Object() {"7201", 500, 0}, New Object() {"7202", 0, 500}}).Close()
@@ -101,24 +101,24 @@ Public Class AccountingJobsTests
         L.TextBox1.Text = "72" : L.TextBox2.Text = "سطح 72" : L.TextBox3.Text = "2"
         L.CmdSave.PerformClick()
         L.Close()
-        Assert.Equal(2, CInt(F("Select Len_Sath From H_Sotoh Where Code_Sath = 72")))
-        Q("Delete From H_Sotoh Where Code_Sath = 72")
+        Assert.Equal(2, CInt(Scalar("Select Len_Sath From H_Sotoh Where Code_Sath = 72")))
+        Must_Run("Delete From H_Sotoh Where Code_Sath = 72")
         Dim G As New Frm_H_Groh
         G.Show()
         G.TextBox1.Text = "7204" : G.TextBox2.Text = "گروه 7204"
         G.ComboBox1.SelectedIndex = 0 : G.ComboBox2.SelectedIndex = 2 ' income
         G.CmdSave.PerformClick()
         G.Close()
-        Assert.Equal(3, CInt(F("Select Noe_Taraz From H_Groh Where Code_Groh = 7204")))
+        Assert.Equal(3, CInt(Scalar("Select Noe_Taraz From H_Groh Where Code_Groh = 7204")))
         Dim H As New Frm_H_Hesab_New With {.Code_Sath = 1, .MaxLen = 4}
         H.Show()
         H.TextBox3.Text = "7204" : H.TextBox4.Text = "فروش 7204" : H.Z_SH1.z_ID = 7204
         H.CmdSave.PerformClick()
-        Assert.Equal(7204, CInt(F("Select Code_Groh From H_Hesab Where Code_H = '7204'")))
-        Assert.Equal("3", Trim(F("Select dbo.H_Noe_G_Taraz('7204')")))
+        Assert.Equal(7204, CInt(Scalar("Select Code_Groh From H_Hesab Where Code_H = '7204'")))
+        Assert.Equal("3", Trim(Scalar("Select dbo.H_Noe_G_Taraz('7204')")))
         H.Close()
-        Q("Delete From H_Hesab Where Code_H = '7204'")
-        Q("Delete From H_Groh Where Code_Groh = 7204")
+        Must_Run("Delete From H_Hesab Where Code_H = '7204'")
+        Must_Run("Delete From H_Groh Where Code_Groh = 7204")
     End Sub
 #End Region
 
@@ -126,14 +126,14 @@ Public Class AccountingJobsTests
     <Fact>
     Public Sub Voucher_Saves_Balanced_And_Refuses_Unbalanced()
         Open()
-        Assert.Equal(700.0, Val(F("Select Sum(Bed) From HS_SSanad Where Code_S In (7201,7202)")))
-        Assert.Equal(700.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S In (7201,7202)")))
-        Assert.Equal(10, CInt(F("Select BGM From HS_Sanad Where Code_S = 7201")))
-        Assert.Equal(90, CInt(F("Select Min(Source) From HS_SSanad Where Code_S = 7201")))
+        Assert.Equal(700.0, Val(Scalar("Select Sum(Bed) From HS_SSanad Where Code_S In (7201,7202)")))
+        Assert.Equal(700.0, Val(Scalar("Select Sum(Bes) From HS_SSanad Where Code_S In (7201,7202)")))
+        Assert.Equal(10, CInt(Scalar("Select BGM From HS_Sanad Where Code_S = 7201")))
+        Assert.Equal(90, CInt(Scalar("Select Min(Source) From HS_SSanad Where Code_S = 7201")))
         E_Error.Last_Message = Nothing
         Dim U As Frm_HS_Sanad_L = Voucher(7203, {New Object() {"7201", 300, 0}, New Object() {"7202", 0, 100}})
         Assert.Equal("سند شما تراز نمي باشد", E_Error.Last_Message)
-        Assert.Null(F("Select Code_S From HS_Sanad Where Code_S = 7203"))
+        Assert.Null(Scalar("Select Code_S From HS_Sanad Where Code_S = 7203"))
         E_Error.Answer = MsgBoxResult.Yes ' its unsaved lines ask before the voucher closes
         U.Close()
         E_Error.Answer = MsgBoxResult.Ok
@@ -154,8 +154,8 @@ Public Class AccountingJobsTests
         Assert.Equal(300.0, U.TxtBes.z_Price)
         U.CmdSave.PerformClick()
         U.Close()
-        Assert.Equal(300.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7203")))
-        Assert.Null(F("Select Code_H From HS_SSanad Where Code_S = 7203 And Code_H = '7203'"))
+        Assert.Equal(300.0, Val(Scalar("Select Sum(Bes) From HS_SSanad Where Code_S = 7203")))
+        Assert.Null(Scalar("Select Code_H From HS_SSanad Where Code_S = 7203 And Code_H = '7203'"))
     End Sub
     <Fact>
     Public Sub Copy_Print_And_Make_Permanent()
@@ -166,7 +166,7 @@ Public Class AccountingJobsTests
         C.ComboBox1.SelectedIndex = 0 ' personal
         C.CmdSave.PerformClick()
         C.Close()
-        Assert.Equal(500.0, Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7203")))
+        Assert.Equal(500.0, Val(Scalar("Select Sum(Bed) From HS_SSanad Where Code_S = 7203")))
         Dim P As New Frm_HS_Daem(Frm_HS_Daem.Noe_PDS.Print)
         P.Show()
         P.txtSanad1.Text = "7201" : P.txtSanad2.Text = "7203"
@@ -184,7 +184,7 @@ Public Class AccountingJobsTests
         D.CmdSave.PerformClick()
         E_Error.Answer = MsgBoxResult.Ok
         D.Close()
-        Assert.Equal(20, CInt(F("Select Min(BGM) From HS_Sanad Where Code_S In (7201,7202)")))
+        Assert.Equal(20, CInt(Scalar("Select Min(BGM) From HS_Sanad Where Code_S In (7201,7202)")))
         ' A permanent voucher opens read-only.
         Dim S As New Frm_HS_Sanad(7201, 0)
         S.Show()
@@ -264,10 +264,10 @@ Public Class AccountingJobsTests
     ' The 72xx chart without vouchers, and none of the 73xx records.
     Private Shared Sub Open73(Optional ByVal With_Vouchers As Boolean = False)
         Open(With_Vouchers)
-        Q("Delete From H_Sarfasl_H Where Code_SF Between 7301 And 7399")
-        Q("Delete From H_Sarfasl Where Code_SF Between 7301 And 7399")
-        Q("Delete From H_Project Where Code_Pr Between 7301 And 7399")
-        Q("Delete From H_Hazineh Where Code_Hz Between 7301 And 7399")
+        Must_Run("Delete From H_Sarfasl_H Where Code_SF Between 7301 And 7399")
+        Must_Run("Delete From H_Sarfasl Where Code_SF Between 7301 And 7399")
+        Must_Run("Delete From H_Project Where Code_Pr Between 7301 And 7399")
+        Must_Run("Delete From H_Hazineh Where Code_Hz Between 7301 And 7399")
     End Sub
 
     <Fact>
@@ -281,20 +281,20 @@ Public Class AccountingJobsTests
         N.TextBox2.Text = "سرفصل 7301"
         N.CmdSave.PerformClick()
         N.Close()
-        Assert.Equal("سرفصل 7301", F("Select Name_SF From H_Sarfasl Where Code_SF = 7301"))
+        Assert.Equal("سرفصل 7301", Scalar("Select Name_SF From H_Sarfasl Where Code_SF = 7301"))
         Dim E As New Frm_H_Sarfasl_New With {.TableCode = 7301}
         E.Show()
         Assert.Equal("سرفصل 7301", E.TextBox2.Text)
         E.TextBox2.Text = "سرفصل 7301 ب"
         E.CmdSave.PerformClick()
         E.Close()
-        Assert.Equal("سرفصل 7301 ب", F("Select Name_SF From H_Sarfasl Where Code_SF = 7301"))
+        Assert.Equal("سرفصل 7301 ب", Scalar("Select Name_SF From H_Sarfasl Where Code_SF = 7301"))
         Dim L As New Frm_H_Sarfasl_H_New With {.TableCode = 7301}
         L.Show()
         L.Z_Hesab1.z_ID = "7201"
         L.CmdSave.PerformClick()
         L.Close()
-        Assert.Equal("7201_7301", Trim(F("Select HL From H_Sarfasl_H Where Code_SF = 7301")))
+        Assert.Equal("7201_7301", Trim(Scalar("Select HL From H_Sarfasl_H Where Code_SF = 7301")))
         Dim H As New Frm_H_Sarfasl_H With {.TableCode = 7301, .TableName = "سرفصل 7301 ب"}
         H.Show(Load_Form)
         Assert.Equal(1, H.DGW.Rows.Count)
@@ -332,7 +332,7 @@ Public Class AccountingJobsTests
             E.TextBox2.Text = "مورد 7301 ب"
             E.CmdSave.PerformClick()
             E.Close()
-            Assert.Equal("مورد 7301 ب", F("Select " & T(2) & " From " & T(0) & " Where " & T(1) & " = 7301"))
+            Assert.Equal("مورد 7301 ب", Scalar("Select " & T(2) & " From " & T(0) & " Where " & T(1) & " = 7301"))
             Dim S As New Frm_Select With {.Name_Fild = T(0), .Name_ID = T(1), .Name_Name = T(2), .SQL_Select = T(1) & " as [كد]," & T(2) & " as [نام]"}
             S.Show()
             S.TextBox1.Text = "7301 ب"
@@ -343,7 +343,7 @@ Public Class AccountingJobsTests
             E_Error.Answer = MsgBoxResult.Ok
             Assert.Equal(0, S.DGW.Rows.Count)
             S.Close()
-            Assert.Null(F("Select " & T(1) & " From " & T(0) & " Where " & T(1) & " = 7301"))
+            Assert.Null(Scalar("Select " & T(1) & " From " & T(0) & " Where " & T(1) & " = 7301"))
         Next
     End Sub
     <Fact>
@@ -359,7 +359,7 @@ Public Class AccountingJobsTests
         R.Show()
         Assert.Equal(Not Old(0), R.Checkbox2.Checked)
         Assert.Equal("7301", Trim(R.txt_Eft.Value))
-        Assert.Equal(ColorTranslator.ToWin32(Color.FromArgb(1, 2, 3)), CInt(F("Select NotTaraz From HS_Setting")))
+        Assert.Equal(ColorTranslator.ToWin32(Color.FromArgb(1, 2, 3)), CInt(Scalar("Select NotTaraz From HS_Setting")))
         R.Checkbox2.Checked = Old(0) : R.txt_Eft.Value = Old(1) : R.NotTaraz.BackColor = Old(2)
         R.CmdSave.PerformClick()
         R.Close()
@@ -379,8 +379,8 @@ Public Class AccountingJobsTests
         D.Close()
         Assert.Equal("عمليات با موفقيت انجام شد", E_Error.Last_Message)
         Dim L As Integer = ESH_User.z_User.Level_User + 1
-        Assert.Equal(L, CInt(F("Select Min(Level_U) From HS_Sanad Where Code_S In (7201,7202)")))
-        Assert.Equal(L, CInt(F("Select Max(Level_U) From HS_Sanad Where Code_S In (7201,7202)")))
+        Assert.Equal(L, CInt(Scalar("Select Min(Level_U) From HS_Sanad Where Code_S In (7201,7202)")))
+        Assert.Equal(L, CInt(Scalar("Select Max(Level_U) From HS_Sanad Where Code_S In (7201,7202)")))
     End Sub
 
     <Fact>
@@ -426,9 +426,9 @@ Public Class AccountingJobsTests
         M.CmdSave.PerformClick()
         M.Close()
         Assert.Equal("ادغام اسناد با موفقيت انجام شد", E_Error.Last_Message)
-        Assert.Null(F("Select Code_S From HS_Sanad Where Code_S In (7201,7202)"))
-        Assert.Equal(4, CInt(F("Select Count(*) From HS_SSanad Where Code_S = 7302")))
-        Assert.Equal(700.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7302")))
+        Assert.Null(Scalar("Select Code_S From HS_Sanad Where Code_S In (7201,7202)"))
+        Assert.Equal(4, CInt(Scalar("Select Count(*) From HS_SSanad Where Code_S = 7302")))
+        Assert.Equal(700.0, Val(Scalar("Select Sum(Bes) From HS_SSanad Where Code_S = 7302")))
     End Sub
     <Fact>
     Public Sub Closing_An_Account_Writes_A_Temporary_Voucher_Of_Its_Balance()
@@ -443,11 +443,11 @@ Public Class AccountingJobsTests
         C.CmdSave.PerformClick()
         C.Close()
         Assert.Equal("سند با موفقيت صادر شد", E_Error.Last_Message)
-        Assert.Equal(2, CInt(F("Select BGM From HS_Sanad Where Code_S = 7301"))) ' temporary
-        Assert.Equal(200.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301 And Code_H = '7203'")))
-        Assert.Equal(200.0, Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301 And Code_H = '7202'")))
-        Assert.Equal(2, CInt(F("Select Count(*) From HS_SSanad Where Code_S = 7301")))
-        Q("Delete From HS_Sanad Where Code_S = 7301")
+        Assert.Equal(2, CInt(Scalar("Select BGM From HS_Sanad Where Code_S = 7301"))) ' temporary
+        Assert.Equal(200.0, Val(Scalar("Select Sum(Bes) From HS_SSanad Where Code_S = 7301 And Code_H = '7203'")))
+        Assert.Equal(200.0, Val(Scalar("Select Sum(Bed) From HS_SSanad Where Code_S = 7301 And Code_H = '7202'")))
+        Assert.Equal(2, CInt(Scalar("Select Count(*) From HS_SSanad Where Code_S = 7301")))
+        Must_Run("Delete From HS_Sanad Where Code_S = 7301")
     End Sub
 
     <Fact>
@@ -462,17 +462,17 @@ Public Class AccountingJobsTests
         S.CmdSave.PerformClick()
         S.Close()
         Assert.Equal("سند سود و زيان با موفقيت صادر شد", E_Error.Last_Message)
-        Assert.Equal(500.0, Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301 And Code_H = '7202'")))
-        Assert.Equal(200.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301 And Code_H = '7203'")))
-        Assert.Null(F("Select Code_H From HS_SSanad Where Code_S = 7301 And Code_H = '7201' And Sharh <> 'سند سود و زيان'"))
-        Assert.Equal(Val(F("Select Sum(Bed) From HS_SSanad Where Code_S = 7301")), Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301")))
-        Q("Delete From HS_Sanad Where Code_S = 7301")
+        Assert.Equal(500.0, Val(Scalar("Select Sum(Bed) From HS_SSanad Where Code_S = 7301 And Code_H = '7202'")))
+        Assert.Equal(200.0, Val(Scalar("Select Sum(Bes) From HS_SSanad Where Code_S = 7301 And Code_H = '7203'")))
+        Assert.Null(Scalar("Select Code_H From HS_SSanad Where Code_S = 7301 And Code_H = '7201' And Sharh <> 'سند سود و زيان'"))
+        Assert.Equal(Val(Scalar("Select Sum(Bed) From HS_SSanad Where Code_S = 7301")), Val(Scalar("Select Sum(Bes) From HS_SSanad Where Code_S = 7301")))
+        Must_Run("Delete From HS_Sanad Where Code_S = 7301")
     End Sub
     ' Period 7301 (dates of 1482) with the chart's levels and groups, as a person defines them there.
     Private Shared Sub Period_7301(ByVal Make As Boolean, Optional ByVal [In] As Action = Nothing)
         New_Period(7301, "1482", Make, Sub()
-                                           Q("Insert Into H_Sotoh Select * From EHS_Maly_1_1.dbo.H_Sotoh Where Code_Sath Not In (Select Code_Sath From H_Sotoh)")
-                                           Q("Insert Into H_Groh Select * From EHS_Maly_1_1.dbo.H_Groh Where Code_Groh Not In (Select Code_Groh From H_Groh)")
+                                           Must_Run("Insert Into H_Sotoh Select * From EHS_Maly_1_1.dbo.H_Sotoh Where Code_Sath Not In (Select Code_Sath From H_Sotoh)")
+                                           Must_Run("Insert Into H_Groh Select * From EHS_Maly_1_1.dbo.H_Groh Where Code_Groh Not In (Select Code_Groh From H_Groh)")
                                            If [In] IsNot Nothing Then [In]()
                                        End Sub)
     End Sub
@@ -499,10 +499,10 @@ Public Class AccountingJobsTests
             D.CmdSave.PerformClick()
             D.Close()
             Assert.True("سند اختتاميه با موفقيت صادر شد" = E_Error.Last_Message, E_Error.Last_Message)
-            Assert.Equal(300.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7301 And Code_H = '7201'")))
-            Assert.Equal(300.0, Val(F("Select Sum(Bed) From EHS_Maly_1_7301.dbo.HS_SSanad Where Code_S = 7301 And Code_H = '7201'")))
+            Assert.Equal(300.0, Val(Scalar("Select Sum(Bes) From HS_SSanad Where Code_S = 7301 And Code_H = '7201'")))
+            Assert.Equal(300.0, Val(Scalar("Select Sum(Bed) From EHS_Maly_1_7301.dbo.HS_SSanad Where Code_S = 7301 And Code_H = '7201'")))
         Finally
-            Q("Delete From HS_Sanad Where Code_S = 7301")
+            Must_Run("Delete From HS_Sanad Where Code_S = 7301")
             Period_7301(False)
         End Try
     End Sub
@@ -530,7 +530,7 @@ Public Class AccountingJobsTests
     <Fact>
     Public Sub Petty_Cash_Sheet_Saves_Its_Lines()
         Open(False)
-        Q("Delete From HS_Tankhah Where Code_TN = 7201")
+        Must_Run("Delete From HS_Tankhah Where Code_TN = 7201")
         Dim T As New Frm_HS_Tankhah
         T.Show()
         T.txtCode.Text = "7201" : T.txtName.Text = "تنخواه 7201"
@@ -548,13 +548,13 @@ Public Class AccountingJobsTests
         T.CmdSave.PerformClick()
         Assert.True(T.DialogResult = DialogResult.Yes, E_Error.Last_Message)
         T.Close()
-        Assert.Equal(500.0, Val(F("Select Sum(Price_TND) From HS_Tankhah_Dtl Where Code_TN = 7201")))
-        Assert.Equal(200.0, Val(F("Select Price_TND From HS_Tankhah_Dtl Where Code_TN = 7201 And Code_H = '7203'")))
+        Assert.Equal(500.0, Val(Scalar("Select Sum(Price_TND) From HS_Tankhah_Dtl Where Code_TN = 7201")))
+        Assert.Equal(200.0, Val(Scalar("Select Price_TND From HS_Tankhah_Dtl Where Code_TN = 7201 And Code_H = '7203'")))
         T = New Frm_HS_Tankhah With {.TableCode = 7201}
         T.Show()
         Assert.Equal(3, T.MSH.Grid.Rows.Count)
         T.CmdExit.PerformClick()
-        Q("Delete From HS_Tankhah Where Code_TN = 7201")
+        Must_Run("Delete From HS_Tankhah Where Code_TN = 7201")
     End Sub
     ' Matching in the ledger of 7203 (vouchers 7202 and 7203: Dr 200, Cr 200). The ledger's window
     ' opens modal: while it is open a timer opens the matching form on its view as the window's
@@ -598,9 +598,9 @@ Public Class AccountingJobsTests
         Fm.Close()
         Assert.Equal({"اقلام انتخابي شما تراز نمي باشد", "تطبيق با موفقيت انجام شد"}, Msg.ToArray)
         Assert.Equal(2, Found)
-        Dim Id As Long = Val(F("Select Max(ID_Mach) From HS_SSanad Where Code_H = '7203'") & "")
+        Dim Id As Long = Val(Scalar("Select Max(ID_Mach) From HS_SSanad Where Code_H = '7203'") & "")
         Assert.True(Id > 0)
-        Assert.Equal(Id, Val(F("Select Min(ID_Mach) From HS_SSanad Where Code_H = '7203'") & ""))
+        Assert.Equal(Id, Val(Scalar("Select Min(ID_Mach) From HS_SSanad Where Code_H = '7203'") & ""))
     End Sub
     ' Sorting renumbers all the vouchers of a period, so it runs in period 7301: voucher 1 (with a
     ' line) is dated after voucher 2 and they change numbers.
@@ -609,16 +609,16 @@ Public Class AccountingJobsTests
         Open(False)
         Try
             Period_7301(True, Sub()
-                                  Q("Insert Into H_Hesab Select * From EHS_Maly_1_1.dbo.H_Hesab Where Code_H = '7201'")
-                                  Q("Insert Into HS_Sanad(Code_S,Date_S,Sharh_S,Code_User,BGN,BGM,Source,Level_U,ID_SYS) Values(1,'1482/02/01','دوم',1,1,10,90,1,1)")
-                                  Q("Insert Into HS_Sanad(Code_S,Date_S,Sharh_S,Code_User,BGN,BGM,Source,Level_U,ID_SYS) Values(2,'1482/01/15','اول',1,1,10,90,1,1)")
-                                  Q("Insert Into HS_SSanad(Code_S,Code_H,Sharh,Bed,Bes,Source,BGN) Values(1,'7201','دوم',100,0,90,1)")
+                                  Must_Run("Insert Into H_Hesab Select * From EHS_Maly_1_1.dbo.H_Hesab Where Code_H = '7201'")
+                                  Must_Run("Insert Into HS_Sanad(Code_S,Date_S,Sharh_S,Code_User,BGN,BGM,Source,Level_U,ID_SYS) Values(1,'1482/02/01','دوم',1,1,10,90,1,1)")
+                                  Must_Run("Insert Into HS_Sanad(Code_S,Date_S,Sharh_S,Code_User,BGN,BGM,Source,Level_U,ID_SYS) Values(2,'1482/01/15','اول',1,1,10,90,1,1)")
+                                  Must_Run("Insert Into HS_SSanad(Code_S,Code_H,Sharh,Bed,Bes,Source,BGN) Values(1,'7201','دوم',100,0,90,1)")
                                   E_Error.Answer = MsgBoxResult.Yes
                                   Assert.True(MDL_HS_Sort(Load_Form), E_Error.Last_Message)
                                   E_Error.Answer = MsgBoxResult.Ok
-                                  Assert.Equal("اول", F("Select Sharh_S From HS_Sanad Where Code_S = 1"))
-                                  Assert.Equal("دوم", F("Select Sharh_S From HS_Sanad Where Code_S = 2"))
-                                  Assert.Equal(2, CInt(F("Select Code_S From HS_SSanad Where Sharh = 'دوم'")))
+                                  Assert.Equal("اول", Scalar("Select Sharh_S From HS_Sanad Where Code_S = 1"))
+                                  Assert.Equal("دوم", Scalar("Select Sharh_S From HS_Sanad Where Code_S = 2"))
+                                  Assert.Equal(2, CInt(Scalar("Select Code_S From HS_SSanad Where Sharh = 'دوم'")))
                               End Sub)
         Finally
             E_Error.Answer = MsgBoxResult.Ok
@@ -632,11 +632,11 @@ Public Class AccountingJobsTests
     <Fact>
     Public Sub Automatic_Voucher_Is_Saved_And_Saved_Again_Over_Its_Lines()
         Open()
-        Q("Delete From HS_Sanad Where Code_S = 7204")
+        Must_Run("Delete From HS_Sanad Where Code_S = 7204")
         Dim Tmp As String = Mdl_TMP_Name("HS_Auto_Test", True)
-        Q("Create Table " & Tmp & " (Code_H varchar(20) Not Null,Code_SF int,Sharh varchar(200),Bed bigint,Bes bigint,Code_Pr int,Code_Hz int,ID_SH int,Code_FA int,Code_KS int,Code_KH int,ID_A_RI int,BGN tinyint,IsBed tinyint)")
-        Q("Insert Into " & Tmp & " (Code_H,Sharh,Bed,Bes,ID_SH,BGN) Values('7203','خودكار',150,0,7201,1)")
-        Q("Insert Into " & Tmp & " (Code_H,Sharh,Bed,Bes,ID_SH,BGN) Values('7201','خودكار',0,150,7201,1)")
+        Must_Run("Create Table " & Tmp & " (Code_H varchar(20) Not Null,Code_SF int,Sharh varchar(200),Bed bigint,Bes bigint,Code_Pr int,Code_Hz int,ID_SH int,Code_FA int,Code_KS int,Code_KH int,ID_A_RI int,BGN tinyint,IsBed tinyint)")
+        Must_Run("Insert Into " & Tmp & " (Code_H,Sharh,Bed,Bes,ID_SH,BGN) Values('7203','خودكار',150,0,7201,1)")
+        Must_Run("Insert Into " & Tmp & " (Code_H,Sharh,Bed,Bes,ID_SH,BGN) Values('7201','خودكار',0,150,7201,1)")
         Dim Refused As New List(Of String), Shown As New List(Of String)
         Dim Tm As New Timer With {.Interval = 50}
         AddHandler Tm.Tick, Sub()
@@ -663,9 +663,9 @@ Public Class AccountingJobsTests
         End Try
         Assert.True(Refused.Count = 0, String.Join(" | ", Refused))
         Assert.Equal("7204", Shown(1)) ' the second time it opens on the voucher of ID_SH 7201
-        Assert.Equal(2, CInt(F("Select Count(*) From HS_SSanad Where Code_S = 7204 And ID_SH = 7201 And Source = 50")))
-        Assert.Equal(150.0, Val(F("Select Sum(Bes) From HS_SSanad Where Code_S = 7204")))
-        Q("Delete From HS_Sanad Where Code_S = 7204")
+        Assert.Equal(2, CInt(Scalar("Select Count(*) From HS_SSanad Where Code_S = 7204 And ID_SH = 7201 And Source = 50")))
+        Assert.Equal(150.0, Val(Scalar("Select Sum(Bes) From HS_SSanad Where Code_S = 7204")))
+        Must_Run("Delete From HS_Sanad Where Code_S = 7204")
     End Sub
 #End Region
 End Class

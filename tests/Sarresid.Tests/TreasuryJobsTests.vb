@@ -5,10 +5,10 @@ Imports Sarresid
 ' codes 63xx: accounts 6301.., bank 63, bank accounts 6301/6302, cash box 6301, cheque book 6301.
 Public Class TreasuryJobsTests
 
-    Private Shared Sub Q(ByVal Sql As String)
+    Private Shared Sub Must_Run(ByVal Sql As String)
         Assert.True(E_Data.Sql_Command(Nothing, Sql, False), Sql & " : " & E_Error.Last_Message)
     End Sub
-    Private Shared Function F(ByVal Sql As String) As Object
+    Private Shared Function Scalar(ByVal Sql As String) As Object
         Return E_Data.Find_Data(Nothing, Sql, False)
     End Function
 
@@ -19,28 +19,28 @@ Public Class TreasuryJobsTests
         If ESH_User.z_User.Code_User <> 1 Then Assert.True(MdlUser.Mdl_UserCheck(Nothing, 1, 1, 1, "123", False))
         E_Error.Last_Message = Nothing
         Clean64()
-        Q("Delete From HS_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
-        Q("Delete From K_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
-        Q("Delete From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399")
-        Q("Delete From K_Check_S Where Code_KD In (6301,6302)")
-        Q("Delete From K_Daste Where Code_KD In (6301,6302)")
-        Q("Delete From K_HBank Where Code_HB In (6301,6302)")
-        Q("Delete From K_Naghd Where Code_KN Between 6300 And 6399")
-        Q("Delete From K_V_Check Where Code_VC Between 6300 And 6399")
-        Q("Delete From K_Sandogh Where Code_HS In (6301,6302)")
-        Q("Delete From K_V_Check Where Code_VC Between 6300 And 6399")
-        Q("Delete From K_Bank Where Code_K_Bank = 63")
-        Q("Delete From H_Hesab Where Code_H Like '63%'")
-        Q("Insert Into K_Bank (Code_K_Bank,Name_K_Bank) Values (63,'بانك آزمون')")
+        Must_Run("Delete From HS_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
+        Must_Run("Delete From K_SSanad Where Code_KS In (Select Code_KS From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399)")
+        Must_Run("Delete From K_Sanad Where Code_HB In (6301,6302) Or Code_Check In (Select Code_Check From K_Check_S Where Code_KD = 6301) Or Code_KN Between 6300 And 6399 Or Code_VR Between 6300 And 6399 Or Code_VC Between 6300 And 6399")
+        Must_Run("Delete From K_Check_S Where Code_KD In (6301,6302)")
+        Must_Run("Delete From K_Daste Where Code_KD In (6301,6302)")
+        Must_Run("Delete From K_HBank Where Code_HB In (6301,6302)")
+        Must_Run("Delete From K_Naghd Where Code_KN Between 6300 And 6399")
+        Must_Run("Delete From K_V_Check Where Code_VC Between 6300 And 6399")
+        Must_Run("Delete From K_Sandogh Where Code_HS In (6301,6302)")
+        Must_Run("Delete From K_V_Check Where Code_VC Between 6300 And 6399")
+        Must_Run("Delete From K_Bank Where Code_K_Bank = 63")
+        Must_Run("Delete From H_Hesab Where Code_H Like '63%'")
+        Must_Run("Insert Into K_Bank (Code_K_Bank,Name_K_Bank) Values (63,'بانك آزمون')")
         For Each H As String In {"6301", "6302", "6303", "6304", "6305", "6306", "6307"}
-            Q("Insert Into H_Hesab (Code_H,Name_H,Code_GH,Code_HT,Code_Sath) Values ('" & H & "','حساب " & H & "','','',1)")
+            Must_Run("Insert Into H_Hesab (Code_H,Name_H,Code_GH,Code_HT,Code_Sath) Values ('" & H & "','حساب " & H & "','','',1)")
         Next
         Dim A As String = "'6301',Null,'6302',Null,'6303',Null,'6304',Null,1,'6305',Null,'6306',Null,'6307',Null,Null,'',''"
-        Q("Insert into K_HBank(Code_HB,Num_HB,Code_K_Bank,Shobe_HB,Add_HB,SMS_HB,Parametr_HB,Code_H_MJ,Code_SF_MJ,Code_H_AP,Code_SF_AP,Code_H_AD,Code_SF_AD,Code_H_EN,Code_SF_EN,BGN,Code_H_K,Code_SF_K,Code_H_PG,Code_SF_PG,Code_H_DG,Code_SF_DG,Code_Shobe,SN_Cart,SN_Shaba) values (6301,'1001',63,'مركزي','','',''," & A & ")")
-        Q("Insert Into K_Daste values (6301,6301,630100,630104,1,1,Null)")
+        Must_Run("Insert into K_HBank(Code_HB,Num_HB,Code_K_Bank,Shobe_HB,Add_HB,SMS_HB,Parametr_HB,Code_H_MJ,Code_SF_MJ,Code_H_AP,Code_SF_AP,Code_H_AD,Code_SF_AD,Code_H_EN,Code_SF_EN,BGN,Code_H_K,Code_SF_K,Code_H_PG,Code_SF_PG,Code_H_DG,Code_SF_DG,Code_Shobe,SN_Cart,SN_Shaba) values (6301,'1001',63,'مركزي','','',''," & A & ")")
+        Must_Run("Insert Into K_Daste values (6301,6301,630100,630104,1,1,Null)")
         Dim CS As Long = E_Data.Max_Data(Nothing, "K_Check_S", "Code_Check", 1)
         For i As Integer = 0 To 4
-            Q("Insert Into K_Check_S (Code_K_Noe,Price,BGN,Code_Check,Code_KD,SN_Check) Values (1,0,1," & CS + i & ",6301," & 630100 + i & ")")
+            Must_Run("Insert Into K_Check_S (Code_K_Noe,Price,BGN,Code_Check,Code_KD,SN_Check) Values (1,0,1," & CS + i & ",6301," & 630100 + i & ")")
         Next
     End Sub
 
@@ -104,8 +104,8 @@ Public Class TreasuryJobsTests
     End Sub
     ' The accounting voucher posted for a treasury voucher: its debit and credit totals.
     Private Shared Function Posted(ByVal Code_KS As Long) As Long()
-        Dim B As Object = F("Select Sum(Bed) From HS_SSanad Where Code_KS = " & Code_KS)
-        Dim C As Object = F("Select Sum(Bes) From HS_SSanad Where Code_KS = " & Code_KS)
+        Dim B As Object = Scalar("Select Sum(Bed) From HS_SSanad Where Code_KS = " & Code_KS)
+        Dim C As Object = Scalar("Select Sum(Bes) From HS_SSanad Where Code_KS = " & Code_KS)
         Return New Long() {Val(B & ""), Val(C & "")}
     End Function
 
@@ -123,13 +123,13 @@ Public Class TreasuryJobsTests
         Next
         Frm.CmdSave.PerformClick()
         Frm.Close()
-        Assert.Equal("2002", F("Select Num_HB From K_HBank Where Code_HB = 6302"))
+        Assert.Equal("2002", Scalar("Select Num_HB From K_HBank Where Code_HB = 6302"))
         Frm = Show(New Frm_K_Hesab, 6302)
         Assert.Equal("بازار", Frm.TextBox3.Text)
         Frm.TextBox2.Text = "2003"
         Frm.CmdSave.PerformClick()
         Frm.Close()
-        Assert.Equal("2003", F("Select Num_HB From K_HBank Where Code_HB = 6302"))
+        Assert.Equal("2003", Scalar("Select Num_HB From K_HBank Where Code_HB = 6302"))
         Dim L As New Frm_MSH(Z_SH.Ze_Noe_Main.zn_K_HBank, False, Nothing, " AND Code_HB = 6302")
         L.Show() : Application.DoEvents()
         Assert.Equal(6302L, L.Current_Code())
@@ -137,7 +137,7 @@ Public Class TreasuryJobsTests
         L.cmdDelete_Click(L.cmdDelete, Nothing)
         E_Error.Answer = MsgBoxResult.Ok
         L.Close()
-        Assert.True(F("Select Num_HB From K_HBank Where Code_HB = 6302") Is Nothing, E_Error.Last_Message)
+        Assert.True(Scalar("Select Num_HB From K_HBank Where Code_HB = 6302") Is Nothing, E_Error.Last_Message)
     End Sub
 
     <Fact>
@@ -154,8 +154,8 @@ Public Class TreasuryJobsTests
         Frm.TextBox3.Text = "1009"
         Frm.CmdSave.PerformClick()
         Frm.Close()
-        Assert.True(10L = CLng(F("Select Count(*) From K_Check_S Where Code_KD = 6302")), E_Error.Last_Message)
-        Q("Delete From K_Check_S Where Code_KD = 6302")
+        Assert.True(10L = CLng(Scalar("Select Count(*) From K_Check_S Where Code_KD = 6302")), E_Error.Last_Message)
+        Must_Run("Delete From K_Check_S Where Code_KD = 6302")
     End Sub
 #End Region
 
@@ -172,7 +172,7 @@ Public Class TreasuryJobsTests
         S.Z_Hesab1.z_ID = "6301" : S.Z_Hesab2.z_ID = "6302" : S.Z_Hesab3.z_ID = "6303"
         S.CmdSave.PerformClick()
         S.Close()
-        Assert.Equal("صندوق آزمون", F("Select Onvan_HS From K_Sandogh Where Code_HS = 6301") & "")
+        Assert.Equal("صندوق آزمون", Scalar("Select Onvan_HS From K_Sandogh Where Code_HS = 6301") & "")
         For Each Noe As Z_SH.Ze_Noe_Main In {Z_SH.Ze_Noe_Main.zn_K_D_Naghd, Z_SH.Ze_Noe_Main.zn_K_P_Naghd}
             Dim Code As Long = If(Noe = Z_SH.Ze_Noe_Main.zn_K_D_Naghd, 6301, 6302)
             Dim N As New Frm_K_Naghd
@@ -185,9 +185,9 @@ Public Class TreasuryJobsTests
             Line(N.Z_Multi1, "6304")
             Save(N.CmdSave)
             N.Close()
-            Dim KS As Long = Val(F("Select Code_KS From K_Naghd Where Code_KN = " & Code) & "")
+            Dim KS As Long = Val(Scalar("Select Code_KS From K_Naghd Where Code_KN = " & Code) & "")
             Assert.True(KS > 0, E_Error.Last_Message)
-            Assert.Equal(CInt(Noe), CInt(F("Select Code_K_Noe From K_Naghd Where Code_KN = " & Code)))
+            Assert.Equal(CInt(Noe), CInt(Scalar("Select Code_K_Noe From K_Naghd Where Code_KN = " & Code)))
             Assert.Equal(New Long() {200000, 200000}, Posted(KS))
         Next
         ' A receipt of three lines whose first line is edited keeps its lines in the order shown.
@@ -207,7 +207,7 @@ Public Class TreasuryJobsTests
         Save(R.CmdSave)
         R.Close()
         Dim Lines As New DataSet
-        E_Data.Open_Data(Nothing, Lines, "Select Code_H From K_SSanad Where Is_Master = 0 And Code_KS = " & Val(F("Select Code_KS From K_Naghd Where Code_KN = 6303") & "") & " Order By ID_KSS", Nothing, "DB")
+        E_Data.Open_Data(Nothing, Lines, "Select Code_H From K_SSanad Where Is_Master = 0 And Code_KS = " & Val(Scalar("Select Code_KS From K_Naghd Where Code_KN = 6303") & "") & " Order By ID_KSS", Nothing, "DB")
         Assert.Equal({"6304", "6305", "6306"}, Lines.Tables("DB").Rows.Cast(Of DataRow).Select(Function(X) X(0) & ""))
     End Sub
 #End Region
@@ -216,7 +216,7 @@ Public Class TreasuryJobsTests
     <Fact>
     Public Sub Issued_Cheque_Posts_Balanced_Treasury_Voucher()
         Fixture()
-        Dim Code As Long = F("Select Min(Code_Check) From K_Check_S Where Code_KD = 6301")
+        Dim Code As Long = Scalar("Select Min(Code_Check) From K_Check_S Where Code_KD = 6301")
         Dim Frm = Show(New Frm_K_C_Sodor, Code)
         Frm.CmdSave.PerformClick()
         Assert.Contains(Frm.Label6.Text, E_Error.Last_Message)   ' no amount
@@ -227,10 +227,10 @@ Public Class TreasuryJobsTests
         Line(Frm.Z_Multi1, "6305")
         Save(Frm.CmdSave)
         Frm.Close()
-        Assert.True(500000L = CLng(F("Select Price From K_Check_S Where Code_Check = " & Code)), E_Error.Last_Message)
-        Dim KS As Long = F("Select Code_KS From K_Check_S Where Code_Check = " & Code)
-        Assert.Equal(500000L, CLng(F("Select Sum(Bed) From K_SSanad Where Code_KS = " & KS)))
-        Assert.Equal(500000L, CLng(F("Select Sum(Bes) From K_SSanad Where Code_KS = " & KS)))
+        Assert.True(500000L = CLng(Scalar("Select Price From K_Check_S Where Code_Check = " & Code)), E_Error.Last_Message)
+        Dim KS As Long = Scalar("Select Code_KS From K_Check_S Where Code_Check = " & Code)
+        Assert.Equal(500000L, CLng(Scalar("Select Sum(Bed) From K_SSanad Where Code_KS = " & KS)))
+        Assert.Equal(500000L, CLng(Scalar("Select Sum(Bes) From K_SSanad Where Code_KS = " & KS)))
         Assert.Equal(New Long() {500000, 500000}, Posted(KS))
     End Sub
 
@@ -239,7 +239,7 @@ Public Class TreasuryJobsTests
     <Fact>
     Public Sub Received_Cheque_Refuses_A_Repeated_Serial_And_Posts_Its_Voucher()
         Fixture()
-        Q("Insert into K_Sandogh (Code_HS,Onvan_HS,Name_HS,Min_Price,Max_Price,Code_H_SMJ,Code_SF_SMJ,Code_H_SAD,Code_SF_SAD,Code_H_SEN,Code_SF_SEN,BGN,Code_H_DG,Code_SF_DG,Code_Shobe) values (6302,'صندوق چك','',0,0,'6301',Null,'6302',Null,'6303',Null,1,Null,Null,Null)")
+        Must_Run("Insert into K_Sandogh (Code_HS,Onvan_HS,Name_HS,Min_Price,Max_Price,Code_H_SMJ,Code_SF_SMJ,Code_H_SAD,Code_SF_SAD,Code_H_SEN,Code_SF_SEN,BGN,Code_H_DG,Code_SF_DG,Code_Shobe) values (6302,'صندوق چك','',0,0,'6301',Null,'6302',Null,'6303',Null,1,Null,Null,Null)")
         For Each Code As Long In {6301, 6302}
             Dim V = Show(New Frm_K_V_Check)
             V.txtCode.Text = Code : V.txt_Hesab.Text = "778899" : V.Z_Bank.z_ID = 63 : V.txt_Serial.Text = "6301001"
@@ -249,9 +249,9 @@ Public Class TreasuryJobsTests
             Save(V.CmdSave)
             V.Close()
         Next
-        Assert.Null(F("Select Code_VC From K_V_Check Where Code_VC = 6302"))
+        Assert.Null(Scalar("Select Code_VC From K_V_Check Where Code_VC = 6302"))
         Assert.True(E_Error.Last_Message <> "", "the repeated serial is refused")
-        Dim KS As Long = Val(F("Select Code_KS From K_V_Check Where Code_VC = 6301") & "")
+        Dim KS As Long = Val(Scalar("Select Code_KS From K_V_Check Where Code_VC = 6301") & "")
         Assert.True(KS > 0, E_Error.Last_Message)
         Assert.Equal(New Long() {300000, 300000}, Posted(KS))
     End Sub
@@ -264,16 +264,16 @@ Public Class TreasuryJobsTests
         Dim W As String = "Code_KS In (Select Code_KS From K_Sanad Where Code_VR" & R64 & " Or Code_KI" & R64 & " Or Code_PS" & R64 & " Or Code_VC" & R64 &
             " Union Select Code_KS From K_Variz Where Code_VR" & R64 & " Union Select Code_KS From K_Internet Where Code_KI" & R64 &
             " Union Select Code_KS From K_Poshtiban Where Code_PS" & R64 & " Union Select Code_KS From K_V_Check Where Code_VC" & R64 & ")"
-        Q("Delete From HS_SSanad Where " & W)
-        Q("Delete From K_SSanad Where " & W)
+        Must_Run("Delete From HS_SSanad Where " & W)
+        Must_Run("Delete From K_SSanad Where " & W)
         Dim KS As New DataSet
         E_Data.Open_Data(Nothing, KS, "Select Code_KS From K_Sanad Where " & W, Nothing, "DB")
-        Q("Update K_Sanad Set Code_KI = Null, Code_PS = Null Where " & W)
+        Must_Run("Update K_Sanad Set Code_KI = Null, Code_PS = Null Where " & W)
         For Each T As String In {"K_Variz Where Code_VR", "K_Internet Where Code_KI", "K_Poshtiban Where Code_PS", "K_V_Check Where Code_VC"}
-            Q("Delete From " & T & R64)
+            Must_Run("Delete From " & T & R64)
         Next
         For Each R As DataRow In KS.Tables("DB").Rows
-            Q("Delete From K_Sanad Where Code_KS = " & R(0))
+            Must_Run("Delete From K_Sanad Where Code_KS = " & R(0))
         Next
     End Sub
 
@@ -300,10 +300,10 @@ Public Class TreasuryJobsTests
         Assert.Contains(V.Label6.Text.Trim, E_Error.Last_Message)   ' no amount
         V.Close()
         Bank_Voucher(New Frm_K_Variz, 6401, 400000).Close()
-        Dim KS As Long = Val(F("Select Code_KS From K_Variz Where Code_VR = 6401") & "")
+        Dim KS As Long = Val(Scalar("Select Code_KS From K_Variz Where Code_VR = 6401") & "")
         Assert.True(KS > 0, E_Error.Last_Message)
         Assert.Equal(New Long() {400000, 400000}, Posted(KS))
-        Assert.Equal("6301", F("Select Code_H From K_SSanad Where Is_Master = 1 And Bed = 400000 And Code_KS = " & KS) & "")
+        Assert.Equal("6301", Scalar("Select Code_H From K_SSanad Where Is_Master = 1 And Bed = 400000 And Code_KS = " & KS) & "")
         Dim L As New Frm_MSH(Z_SH.Ze_Noe_Main.zn_K_Variz, False, Nothing, " AND Code_VR = 6401")
         L.Show() : Application.DoEvents()
         Assert.Equal(6401L, L.Current_Code())
@@ -313,7 +313,7 @@ Public Class TreasuryJobsTests
         V.txt_Babat.Text = "واريز نقد"
         Save(V.CmdSave)
         V.Close()
-        Assert.Equal("واريز نقد", F("Select Babat From K_Variz Where Code_VR = 6401") & "")
+        Assert.Equal("واريز نقد", Scalar("Select Babat From K_Variz Where Code_VR = 6401") & "")
         Assert.Equal(New Long() {400000, 400000}, Posted(KS))
     End Sub
 
@@ -323,14 +323,14 @@ Public Class TreasuryJobsTests
     Public Sub Internet_Transfer_Posts_Its_Voucher_And_Refuses_A_Repeated_Number()
         Fixture()
         Bank_Voucher(New Frm_K_Internet, 6401, 250000).Close()
-        Dim KS As Long = Val(F("Select Code_KS From K_Internet Where Code_KI = 6401") & "")
+        Dim KS As Long = Val(Scalar("Select Code_KS From K_Internet Where Code_KI = 6401") & "")
         Assert.True(KS > 0, E_Error.Last_Message)
         Assert.Equal(New Long() {250000, 250000}, Posted(KS))
-        Assert.Equal("6301", F("Select Code_H From K_SSanad Where Is_Master = 1 And Bes = 250000 And Code_KS = " & KS) & "")
+        Assert.Equal("6301", Scalar("Select Code_H From K_SSanad Where Is_Master = 1 And Bes = 250000 And Code_KS = " & KS) & "")
         E_Error.Last_Message = Nothing
         Bank_Voucher(New Frm_K_Internet, 6401, 100).Close()
         Assert.Contains("تكراري", E_Error.Last_Message)
-        Assert.Equal(250000L, CLng(F("Select Price From K_Internet Where Code_KI = 6401")))
+        Assert.Equal(250000L, CLng(Scalar("Select Price From K_Internet Where Code_KI = 6401")))
         Dim Frm = Show(New Frm_K_Internet, 6401)
         Assert.Equal("6301", Frm.Z_SH1.z_ID & "")
         Frm.Close()
@@ -341,7 +341,7 @@ Public Class TreasuryJobsTests
     <Fact>
     Public Sub Backing_Transfer_Posts_Fee_And_Is_Edited()
         Fixture()
-        Q("Insert into K_HBank(Code_HB,Num_HB,Code_K_Bank,Code_H_MJ,Code_SF_MJ,BGN) values (6302,'2002',63,'6307',Null,1)")
+        Must_Run("Insert into K_HBank(Code_HB,Num_HB,Code_K_Bank,Code_H_MJ,Code_SF_MJ,BGN) values (6302,'2002',63,'6307',Null,1)")
         Dim P = Show(New Frm_K_Posht)
         P.txtCode.Text = "6401" : P.Z_SH1.z_ID = 6302 : P.Z_SH2.z_ID = 6301 : P.txt_Babat.Text = "انتقال"
         P.z_Price1.z_Price = 300000 : P.Z_Price2.z_Price = 5000
@@ -350,11 +350,11 @@ Public Class TreasuryJobsTests
         P.Z_SH1.z_ID = 6301 : P.Z_SH2.z_ID = 6302
         Save(P.CmdSave)
         P.Close()
-        Dim KS As Long = Val(F("Select Code_KS From K_Poshtiban Where Code_PS = 6401") & "")
+        Dim KS As Long = Val(Scalar("Select Code_KS From K_Poshtiban Where Code_PS = 6401") & "")
         Assert.True(KS > 0, E_Error.Last_Message)
-        Assert.Equal(305000L, CLng(F("Select Bes From K_SSanad Where Code_H = '6301' And Code_KS = " & KS)))
-        Assert.Equal(5000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6305' And Code_KS = " & KS)))
-        Assert.Equal(300000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6307' And Code_KS = " & KS)))
+        Assert.Equal(305000L, CLng(Scalar("Select Bes From K_SSanad Where Code_H = '6301' And Code_KS = " & KS)))
+        Assert.Equal(5000L, CLng(Scalar("Select Bed From K_SSanad Where Code_H = '6305' And Code_KS = " & KS)))
+        Assert.Equal(300000L, CLng(Scalar("Select Bed From K_SSanad Where Code_H = '6307' And Code_KS = " & KS)))
         Assert.Equal(New Long() {305000, 305000}, Posted(KS))
         P = Show(New Frm_K_Posht, 6401)
         Assert.Equal(5000L, CLng(P.Z_Price2.z_Price))
@@ -368,7 +368,7 @@ Public Class TreasuryJobsTests
 #Region " Cheque operations (64xx) "
     ' A cheque of our book issued for Price, with its voucher; its Code_Check.
     Private Shared Function Issue(ByVal Nth As Integer, ByVal Price As Long, Optional ByVal Due As String = Nothing) As Long
-        Dim Code As Long = F("Select Min(Code_Check) From K_Check_S Where Code_KD = 6301") + Nth
+        Dim Code As Long = Scalar("Select Min(Code_Check) From K_Check_S Where Code_KD = 6301") + Nth
         Dim Frm = Show(New Frm_K_C_Sodor, Code)
         Frm.z_Price1.z_Price = Price : Frm.txt_Babat.Text = "اجاره"
         If Due <> Nothing Then Frm.Z_Date2.Text = Due
@@ -386,7 +386,7 @@ Public Class TreasuryJobsTests
         Fixture()
         For Each Noe As mdls_Khazaneh.Zen_Noe_Check In {mdls_Khazaneh.Zen_Noe_Check.c_Pass, mdls_Khazaneh.Zen_Noe_Check.c_Barghasht}
             Dim Code As Long = Issue(If(Noe = mdls_Khazaneh.Zen_Noe_Check.c_Pass, 0, 1), 500000)
-            Dim KS0 As Long = F("Select Code_KS From K_Check_S Where Code_Check = " & Code)
+            Dim KS0 As Long = Scalar("Select Code_KS From K_Check_S Where Code_Check = " & Code)
             Dim V As New Frm_K_Vosol(Noe, 0, Nothing)
             Show(V, Code)
             Assert.Equal(500000L, CLng(V.z_Price1.z_Price))
@@ -396,20 +396,20 @@ Public Class TreasuryJobsTests
             V.Z_Date1.Text = Dore_S_Date : V.txt_Matn.Text = "آزمون"
             Save(V.CmdSave)
             V.Close()
-            Assert.Equal(CInt(Noe), CInt(F("Select Code_K_Noe From K_Check_S Where Code_Check = " & Code)))
-            Dim KS As Long = F("Select Code_KS From K_Check_S Where Code_Check = " & Code)
+            Assert.Equal(CInt(Noe), CInt(Scalar("Select Code_K_Noe From K_Check_S Where Code_Check = " & Code)))
+            Dim KS As Long = Scalar("Select Code_KS From K_Check_S Where Code_Check = " & Code)
             Assert.NotEqual(KS0, KS)
             Assert.Equal(New Long() {500000, 500000}, Posted(KS))
             If Noe = mdls_Khazaneh.Zen_Noe_Check.c_Pass Then
-                Assert.Equal(500000L, CLng(F("Select Bes From K_SSanad Where Code_H = '6301' And Code_KS = " & KS)))
+                Assert.Equal(500000L, CLng(Scalar("Select Bes From K_SSanad Where Code_H = '6301' And Code_KS = " & KS)))
             Else
-                Assert.Equal(500000L, CLng(F("Select Bes From K_SSanad Where Code_H = '6305' And Code_KS = " & KS)))
+                Assert.Equal(500000L, CLng(Scalar("Select Bes From K_SSanad Where Code_H = '6305' And Code_KS = " & KS)))
             End If
         Next
     End Sub
     ' A received cheque 64xx into cash box 6302, saved with its voucher as a person does.
     Private Shared Sub Receive(ByVal Code As Long, ByVal Price As Long)
-        If F("Select Code_HS From K_Sandogh Where Code_HS = 6302") Is Nothing Then Q("Insert into K_Sandogh (Code_HS,Onvan_HS,Name_HS,Min_Price,Max_Price,Code_H_SMJ,Code_SF_SMJ,Code_H_SAD,Code_SF_SAD,Code_H_SEN,Code_SF_SEN,BGN,Code_H_DG,Code_SF_DG,Code_Shobe) values (6302,'صندوق چك','',0,0,'6301',Null,'6302',Null,'6303',Null,1,Null,Null,Null)")
+        If Scalar("Select Code_HS From K_Sandogh Where Code_HS = 6302") Is Nothing Then Must_Run("Insert into K_Sandogh (Code_HS,Onvan_HS,Name_HS,Min_Price,Max_Price,Code_H_SMJ,Code_SF_SMJ,Code_H_SAD,Code_SF_SAD,Code_H_SEN,Code_SF_SEN,BGN,Code_H_DG,Code_SF_DG,Code_Shobe) values (6302,'صندوق چك','',0,0,'6301',Null,'6302',Null,'6303',Null,1,Null,Null,Null)")
         Dim V = Show(New Frm_K_V_Check)
         V.txtCode.Text = Code : V.txt_Hesab.Text = "778899" : V.Z_Bank.z_ID = 63 : V.txt_Serial.Text = CStr(Code * 1000 + 1)
         V.Z_Sandogh.z_ID = 6302 : V.txt_Babat.Text = "فروش"
@@ -417,7 +417,7 @@ Public Class TreasuryJobsTests
         Line(V.Z_Multi1, "6306")
         Save(V.CmdSave)
         V.Close()
-        Assert.True(F("Select Code_VC From K_V_Check Where Code_VC = " & Code) IsNot Nothing, E_Error.Last_Message)
+        Assert.True(Scalar("Select Code_VC From K_V_Check Where Code_VC = " & Code) IsNot Nothing, E_Error.Last_Message)
     End Sub
 
     ' A received cheque handed to the bank (V_Hesab) as its list opens Frm_K_V_Bank: without a bank
@@ -437,10 +437,10 @@ Public Class TreasuryJobsTests
         B.Z_SH1.z_ID = 6301
         Save(B.CmdSave)
         B.Close()
-        Assert.True(CInt(mdls_Khazaneh.Zen_Noe_Check.V_Hesab) = CInt(F("Select Code_K_Noe From K_V_Check Where Code_VC = 6401")), E_Error.Last_Message)
-        Dim KS As Long = F("Select Code_KS From K_V_Check Where Code_VC = 6401")
+        Assert.True(CInt(mdls_Khazaneh.Zen_Noe_Check.V_Hesab) = CInt(Scalar("Select Code_K_Noe From K_V_Check Where Code_VC = 6401")), E_Error.Last_Message)
+        Dim KS As Long = Scalar("Select Code_KS From K_V_Check Where Code_VC = 6401")
         Assert.Equal(New Long() {300000, 300000}, Posted(KS))
-        Assert.Equal(300000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6303' And Code_KS = " & KS)))
+        Assert.Equal(300000L, CLng(Scalar("Select Bed From K_SSanad Where Code_H = '6303' And Code_KS = " & KS)))
         ' Reopened as the list edits it, the transfer shows and keeps its stored date, not today's.
         B = New Frm_K_V_Bank(True)
         B.TableName = CStr(CInt(mdls_Khazaneh.Zen_Noe_Check.V_Hesab))
@@ -448,7 +448,7 @@ Public Class TreasuryJobsTests
         Assert.Equal(Dore_S_Date, B.Z_Date_B.Text)
         Save(B.CmdSave)
         B.Close()
-        Assert.Equal(Dore_S_Date, F("Select Date_KS From K_Sanad Where Code_KS = " & KS) & "")
+        Assert.Equal(Dore_S_Date, Scalar("Select Date_KS From K_Sanad Where Code_KS = " & KS) & "")
     End Sub
 
     ' The received cheques' operations from the menu item "عمليات چكهاي دريافتي", on the cheque chosen
@@ -458,7 +458,7 @@ Public Class TreasuryJobsTests
     Public Sub Received_Cheque_Operations_Run_From_The_Menu()
         Fixture()
         Receive(6403, 400000)
-        Dim State = Function() CInt(F("Select Code_K_Noe From K_V_Check Where Code_VC = 6403"))
+        Dim State = Function() CInt(Scalar("Select Code_K_Noe From K_V_Check Where Code_VC = 6403"))
         Dim To_Bank As Integer
         With_Dialog(Of Frm_K_MSH)(Sub(L)
                                       Dim Pick = Sub() L.DGW.CurrentCell = L.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) Val(R.Cells("Code_VC").Value & "") = 6403).Cells(0)
@@ -477,9 +477,9 @@ Public Class TreasuryJobsTests
                                   End Sub, Sub() Sarresid.My.MyProject.Forms.MdiMainForm.Mt_K_C_Daryaft_Edit.PerformClick())
         Assert.True(CInt(mdls_Khazaneh.Zen_Noe_Check.V_Hesab) = To_Bank, E_Error.Last_Message)
         Assert.Equal(CInt(mdls_Khazaneh.Zen_Noe_Check.V_Hesab_Vosol), State())
-        Dim KS As Long = F("Select Code_KS From K_V_Check Where Code_VC = 6403")
+        Dim KS As Long = Scalar("Select Code_KS From K_V_Check Where Code_VC = 6403")
         Assert.Equal(New Long() {400000, 400000}, Posted(KS))
-        Assert.Equal(400000L, CLng(F("Select Bed From K_SSanad Where Code_H = '6301' And Code_KS = " & KS)))
+        Assert.Equal(400000L, CLng(Scalar("Select Bed From K_SSanad Where Code_H = '6301' And Code_KS = " & KS)))
     End Sub
 
     ' The bank calendar from the menu opens the note of the chosen row's date, which keeps what is
@@ -488,7 +488,7 @@ Public Class TreasuryJobsTests
     Public Sub Bank_Calendar_Opens_The_Note_Of_Its_Date()
         Fixture()
         Issue(0, 100000, "1405/02/11")
-        Q("Delete From K_Yaddasht Where Date_Y = '1405/02/11'")
+        Must_Run("Delete From K_Yaddasht Where Date_Y = '1405/02/11'")
         Dim Note As String = Nothing
         With_Dialog(Of Frm_K_G_Taghvim)(Sub(X)
                                             X.DGW.CurrentCell = X.DGW.Rows.Cast(Of DataGridViewRow).First(Function(R) R.Cells("Date_V").Value = "1405/02/11").Cells(0)
@@ -502,7 +502,7 @@ Public Class TreasuryJobsTests
                                                                            End Sub, Sub() X.CmdYaddasht.PerformClick())
                                             X.Close()
                                         End Sub, Sub() Sarresid.My.MyProject.Forms.MdiMainForm.Mt_K_G_Taghvim.PerformClick())
-        Assert.Equal("سررسيد اجاره", F("Select Matn_Y From K_Yaddasht Where Date_Y = '1405/02/11'") & "")
+        Assert.Equal("سررسيد اجاره", Scalar("Select Matn_Y From K_Yaddasht Where Date_Y = '1405/02/11'") & "")
         Assert.Equal("سررسيد اجاره", Note)
     End Sub
 
@@ -512,25 +512,25 @@ Public Class TreasuryJobsTests
     Public Sub Issued_Cheque_Edited_Keeps_Its_Voucher()
         Fixture()
         Dim Code As Long = Issue(0, 500000)
-        Dim KS As Long = F("Select Code_KS From K_Check_S Where Code_Check = " & Code)
+        Dim KS As Long = Scalar("Select Code_KS From K_Check_S Where Code_Check = " & Code)
         Dim Frm = Show(New Frm_K_C_Sodor, Code)
         Assert.Equal(500000L, CLng(Frm.z_Price1.z_Price))
         Assert.Equal(0L, CLng(Frm.txtMande.z_Price))                  ' its lines are back in the grid
         Frm.txt_Babat.Text = "اجاره دي" : Frm.Z_Date2.Text = "1405/11/01"
         Save(Frm.CmdSave)
         Frm.Close()
-        Assert.Equal("اجاره دي", F("Select Babat From K_Check_S Where Code_Check = " & Code) & "")
-        Assert.Equal("1405/11/01", F("Select Date_V From K_Check_S Where Code_Check = " & Code) & "")
-        Assert.Equal(KS, CLng(F("Select Code_KS From K_Check_S Where Code_Check = " & Code)))
-        Assert.Equal(1L, CLng(F("Select Count(*) From K_Sanad Where Code_Check = " & Code)))
+        Assert.Equal("اجاره دي", Scalar("Select Babat From K_Check_S Where Code_Check = " & Code) & "")
+        Assert.Equal("1405/11/01", Scalar("Select Date_V From K_Check_S Where Code_Check = " & Code) & "")
+        Assert.Equal(KS, CLng(Scalar("Select Code_KS From K_Check_S Where Code_Check = " & Code)))
+        Assert.Equal(1L, CLng(Scalar("Select Count(*) From K_Sanad Where Code_Check = " & Code)))
         Assert.Equal(New Long() {500000, 500000}, Posted(KS))
         ' Of the fourth kind (its due date open) the cheque keeps its due date, as its voucher does.
         Frm = Show(New Frm_K_C_Sodor, Code)
         Frm.ComboBox1.SelectedIndex = 3 : Frm.Z_Date2.Text = "1405/12/01"
         Save(Frm.CmdSave)
         Frm.Close()
-        Assert.Equal("1405/12/01", F("Select Date_KV From K_Sanad Where Code_KS = " & KS) & "")
-        Assert.Equal("1405/12/01", F("Select Date_V From K_Check_S Where Code_Check = " & Code) & "")
+        Assert.Equal("1405/12/01", Scalar("Select Date_KV From K_Sanad Where Code_KS = " & KS) & "")
+        Assert.Equal("1405/12/01", Scalar("Select Date_V From K_Check_S Where Code_Check = " & Code) & "")
     End Sub
 #End Region
 
@@ -549,7 +549,7 @@ Public Class TreasuryJobsTests
             S = Show(New Frm_K_Setting)
             Assert.Equal("واريز @CODE@ آزمون", S.Sharh_VR_Fish.Text)
             Assert.Equal(Color.FromArgb(1, 2, 3).ToArgb, S.C_114.BackColor.ToArgb)
-            Assert.Equal(ColorTranslator.ToWin32(Color.FromArgb(1, 2, 3)), CInt(F("Select Color_K_Noe From K_Noe Where Code_K_Noe = 134")))
+            Assert.Equal(ColorTranslator.ToWin32(Color.FromArgb(1, 2, 3)), CInt(Scalar("Select Color_K_Noe From K_Noe Where Code_K_Noe = 134")))
         Finally
             S.Sharh_VR_Fish.Text = Old : S.C_114.BackColor = Old_C
             S.CmdSave.PerformClick()
@@ -621,7 +621,7 @@ Public Class TreasuryJobsTests
     ' Period 6301 (dates of 1484) with our accounts, which the bank and cash-box rows name, as a
     ' person defines them there.
     Private Shared Sub Period_6301(ByVal Make As Boolean)
-        New_Period(6301, "1484", Make, Sub() Q("Insert Into H_Hesab Select * From EHS_Maly_1_1.dbo.H_Hesab Where Code_H Like '63%'"))
+        New_Period(6301, "1484", Make, Sub() Must_Run("Insert Into H_Hesab Select * From EHS_Maly_1_1.dbo.H_Hesab Where Code_H Like '63%'"))
     End Sub
 
     ' An open issued cheque carried to the next period: listed first, then closed here (BGN 10)
@@ -639,10 +639,10 @@ Public Class TreasuryJobsTests
             D.CmdSave.PerformClick()
             E_Error.Answer = MsgBoxResult.Ok
             D.Close()
-            Assert.True(10 = CInt(F("Select BGN From K_Check_S Where Code_Check = " & Code)), E_Error.Last_Message)
-            Dim KS As Object = F("Select Code_KS From EHS_Maly_1_6301.dbo.K_Check_S Where BGN = 1 And Code_Check = " & Code)
+            Assert.True(10 = CInt(Scalar("Select BGN From K_Check_S Where Code_Check = " & Code)), E_Error.Last_Message)
+            Dim KS As Object = Scalar("Select Code_KS From EHS_Maly_1_6301.dbo.K_Check_S Where BGN = 1 And Code_Check = " & Code)
             Assert.True(KS IsNot Nothing, E_Error.Last_Message)
-            Assert.Equal(500000L, CLng(F("Select Sum(Bes) From EHS_Maly_1_6301.dbo.K_SSanad Where Code_KS = " & KS)))
+            Assert.Equal(500000L, CLng(Scalar("Select Sum(Bes) From EHS_Maly_1_6301.dbo.K_SSanad Where Code_KS = " & KS)))
         Finally
             Period_6301(False)
         End Try

@@ -4,7 +4,7 @@ Imports Sarresid
 ' dialog Frm_HS_Sabt_New. Records: group 7601, accounts 7601 and 7602, vouchers 7601 and 7602.
 Public Class VoucherEditorTests
 
-    Private Shared Function F(ByVal Sql As String) As Object
+    Private Shared Function Scalar(ByVal Sql As String) As Object
         Return E_Data.Find_Data(Load_Form, Sql)
     End Function
     Private Shared Sub Open()
@@ -16,7 +16,7 @@ Public Class VoucherEditorTests
         Assert.True(Exec("Delete From HS_Sanad Where Code_S In (7601,7602)"))
         Assert.True(Exec("Delete From H_Hesab Where Code_H In ('7601','7602')"))
         Assert.True(Exec("Delete From H_Groh Where Code_Groh = 7601"))
-        If F("Select Code_Sath From H_Sotoh Where Code_Sath = 1") Is Nothing Then Assert.True(Exec("Insert Into H_Sotoh Values(1,'كل',4,0)"))
+        If Scalar("Select Code_Sath From H_Sotoh Where Code_Sath = 1") Is Nothing Then Assert.True(Exec("Insert Into H_Sotoh Values(1,'كل',4,0)"))
         MDL_Hesab_Sotoh_Load(Load_Form)
         Assert.True(Exec("Insert Into H_Groh Values(7601,'گروه 7601',1,1)"))
         For Each H As String In {"7601", "7602"}
@@ -116,6 +116,6 @@ Public Class VoucherEditorTests
         E_Error.Answer = MsgBoxResult.Ok
         Assert.Equal({"False", "اين سند توسط کاربر دیگری در حال اصلاح می باشد و توسط شما قابل تغيير نمي باشد"}, Said)
         Assert.Equal("7601:500/0 7601:0/200 7602:0/300", Lines())
-        Assert.Null(F("Select Code_S From HS_Open"))
+        Assert.Null(Scalar("Select Code_S From HS_Open"))
     End Sub
 End Class
