@@ -36,7 +36,7 @@ Partial Public Class Frm_A_G_Report
     Private Shared ReadOnly Noe_Faktor_List() As Integer = {11, 21, 12, 22, 30, 31, 40}
 
     ''' <summary>A condition text's values are numbers (Val) or quoted text, as the report is kept as a view.</summary>
-    Private Shared Function Q(ByVal Text As String) As String
+    Private Shared Function Quoted(ByVal Text As String) As String
         Return "'" & Replace(Text, "'", "''") & "'"
     End Function
 
@@ -56,7 +56,7 @@ Partial Public Class Frm_A_G_Report
         If CHB_Morakab.Checked Then Where_K &= " AND K.Code_K In (Select Code_K From A_Tolid)" : Filter &= CHB_Morakab.Text & vbCrLf
 
         If CHB_Anbar.Checked Then Where_F &= " AND Code_AN Between " & Val(Z_S_Anbar1.z_ID) & " AND " & Val(Z_S_Anbar2.z_ID) : Filter &= CHB_Anbar.Text & " " & Z_S_Anbar1.z_ID & " - " & Z_S_Anbar2.z_ID & vbCrLf
-        If CHB_Date.Checked Then Where_F &= " AND Date_F Between " & Q(Z_Date1.Text) & " AND " & Q(Z_Date2.Text) : Filter &= CHB_Date.Text & " " & Z_Date1.Text & " - " & Z_Date2.Text & vbCrLf
+        If CHB_Date.Checked Then Where_F &= " AND Date_F Between " & Quoted(Z_Date1.Text) & " AND " & Quoted(Z_Date2.Text) : Filter &= CHB_Date.Text & " " & Z_Date1.Text & " - " & Z_Date2.Text & vbCrLf
         ' The number shown on an invoice is its code without the two digits of its kind.
         If CHB_Code.Checked Then Where_F &= " AND CAST(Substring(ltrim(Code_F),3,12) as BIGINT) Between " & Val(TxTCode1.Text) & " AND " & Val(TxTCode2.Text) : Filter &= CHB_Code.Text & " " & TxTCode1.Text & " - " & TxTCode2.Text & vbCrLf
         If CHB_Faktor.Checked And CMB_Faktor.SelectedIndex >= 0 Then Where_F &= " AND Noe_F = " & Noe_Faktor_List(CMB_Faktor.SelectedIndex) : Filter &= CMB_Faktor.Text & vbCrLf
