@@ -1,6 +1,6 @@
 Imports Sarresid
 
-' The accounting menu's jobs (issue 12) on the sample period, behind the lock, through the forms the
+' The accounting menu's jobs on the sample period, behind the lock, through the forms the
 ' menu opens. Records of these tests use codes 72xx: level 72, group 72, accounts 7201 and 7202,
 ' vouchers 7201 to 7203. The first level is four digits long (as the other jobs' accounts are).
 Public Class AccountingJobsTests

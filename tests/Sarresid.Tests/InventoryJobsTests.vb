@@ -1,6 +1,6 @@
 Imports Sarresid
 
-' The inventory and services menu jobs (issue 14), through the forms the menus open. Codes 54xx.
+' The inventory and services menu jobs, through the forms the menus open. Codes 54xx.
 Public Class InventoryJobsTests
     ' The accounts, unit and kind the definitions point at.
     Friend Shared Sub Seed()

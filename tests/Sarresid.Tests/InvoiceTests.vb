@@ -1,6 +1,6 @@
 Imports Sarresid
 
-' Invoices (issue 23): the line's unit, a new return's tax flag, the invoice's SMS. Goods and
+' Invoices: the line's unit, a new return's tax flag, the invoice's SMS. Goods and
 ' warehouse 5411 as InventoryJobsTests sets them up.
 Public Class InvoiceTests
     ' Goods 5411 with a box of 12 (unit 55) in its units list: the line dialog offers the goods' own

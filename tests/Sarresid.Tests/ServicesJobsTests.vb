@@ -1,6 +1,6 @@
 Imports Sarresid
 
-' The services invoice (issue 14, menu Mt_KH_Khadamat), through the list the menu opens. Codes 56xx.
+' The services invoice (menu Mt_KH_Khadamat), through the list the menu opens. Codes 56xx.
 Public Class ServicesJobsTests
     Private Shared Sub Line(ByVal K As Frm_KH_Khadamat, ByVal Cmd As Button, ByVal Code_KHS As Integer, ByVal Num As Integer, ByVal Price As Integer, ByVal Takhfif As Integer)
         On_Modal(Of Frm_KH_Khadamat_Dtl)(Sub(D)

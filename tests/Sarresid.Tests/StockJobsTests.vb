@@ -1,6 +1,6 @@
 Imports Sarresid
 
-' The stock jobs that the update scripts of Frm_ST_Load serve (issue 18), from the main window's menus:
+' The stock jobs that the update scripts of Frm_ST_Load serve, from the main window's menus:
 ' goods 5801 and 5802 in warehouses 5801 and 5802, 10 of goods 5801 bought into warehouse 5801 and 3 sold.
 Public Class StockJobsTests
     Private Shared ReadOnly Property Mdi As MdiMainForm

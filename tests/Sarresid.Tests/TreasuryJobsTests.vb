@@ -1,7 +1,7 @@
 ﻿Imports Xunit
 Imports Sarresid
 
-' The treasury menu jobs (issue 13) through the program's own forms, on the sample period, with the
+' The treasury menu jobs through the program's own forms, on the sample period, with the
 ' codes 63xx: accounts 6301.., bank 63, bank accounts 6301/6302, cash box 6301, cheque book 6301.
 Public Class TreasuryJobsTests
 

@@ -1,6 +1,6 @@
 Imports Sarresid
 
-' The voucher editor of the default setting (issue 20): Frm_HS_Sanad, its lines through the line
+' The voucher editor of the default setting: Frm_HS_Sanad, its lines through the line
 ' dialog Frm_HS_Sabt_New. Records: group 7601, accounts 7601 and 7602, vouchers 7601 and 7602.
 Public Class VoucherEditorTests
 
