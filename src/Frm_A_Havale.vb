@@ -592,7 +592,12 @@ L0:
                     ' with a factor of 12 checks 36.
                     num = CDbl(DGW.Rows(i).Cells(5).Value) * CDbl(DGW.Rows(i).Cells(7).Value)
                     ' The other lines of the same goods and warehouse, in base units.
-                    Dim Num_Other As Double = E_Data.Find_Data(Me, "Select isnull(Sum(Num_F*Zarib),0) from " & Me.Name_TMP_Data & " Where Code_K = " & Val(DGW.Rows(i).Cells(2).Value) & " AND Code_AN = " & Val(DGW.Rows(i).Cells(1).Value) & " AND ID_FF <> " & Val(DGW.Rows(i).Cells(8).Value))
+                    Dim Num_Other As Double = 0
+                    For j As Integer = 0 To DGW.RowCount - 1
+                        If j <> i AndAlso Val(DGW.Rows(j).Cells(2).Value) = Val(DGW.Rows(i).Cells(2).Value) AndAlso Val(DGW.Rows(j).Cells(1).Value) = Val(DGW.Rows(i).Cells(1).Value) Then
+                            Num_Other += CDbl(DGW.Rows(j).Cells(5).Value) * CDbl(DGW.Rows(j).Cells(7).Value)
+                        End If
+                    Next
                     ' A failed stock check returns False before any SQL is built, so nothing is
                     ' written.
                     If Not Mdl_A_Mojodi(Me, num, Num_Other, DGW.Rows(i).Cells(2).Value, DGW.Rows(i).Cells(1).Value, 0, Z_Date1.Text, False) Then Exit Function
