@@ -41,7 +41,7 @@ Public Class Frm_HS_Tankhah
     '//////////////////////////////////////////////////////////////////////////////////////////////////
     Private Sub SMA()
         ' If the scratch table cannot be created, the method exits before the grid is initialized.
-        If Not E_Data.Sql_Command(Me, " Create Table " & xTmp_ST & " (Code_HS int Not Null,Date_TND varchar(10) Not Null,Sharh_TND COLLATE Arabic_CI_AS Varchar(200) Not Null,Price_TND int)", True, "", Nothing) Then Exit Sub
+        If Not E_Data.Sql_Command(Me, " Create Table " & xTmp_ST & " (Code_HS int Not Null,Date_TND varchar(10) Not Null,Sharh_TND Varchar(200) COLLATE Arabic_CI_AS Not Null,Price_TND int)", True, "", Nothing) Then Exit Sub
         If TableCode > 0 Then
             ' Saved lines are copied into the scratch table, so grid edits do not touch
             ' HS_Tankhah_Dtl until save.
@@ -121,8 +121,15 @@ Public Class Frm_HS_Tankhah
         End If
         ' A sheet with no lines is silently not saved.
         If MSH.RowCount = 0 Then Exit Sub
-        ' Setting DialogResult closes the form when it is shown modally.
-        If S_Data() Then Me.DialogResult = Windows.Forms.DialogResult.Yes
+        ' The header, the deletion of the old lines and the new lines are saved together or not at
+        ' all. Setting DialogResult closes the form when it is shown modally.
+        If Not E_Data.Begin_Transaction("TN" & ID_SYS_TMP) Then Exit Sub
+        If S_Data() Then
+            E_Data.Commit_Transaction("TN" & ID_SYS_TMP)
+            Me.DialogResult = Windows.Forms.DialogResult.Yes
+        Else
+            E_Data.RollBack_Transaction(Me, "TN" & ID_SYS_TMP)
+        End If
     End Sub
     '////////////////////////////////////////////////////////////////////////////////////////////////////
     Public Sub L_Data()
@@ -166,12 +173,12 @@ ErrorHandler:
         Dim Stinsert As String = ""
         Dim X_Tankhah As Long = Val(txtCode.Text)
         For I As Integer = 0 To MSH.RowCount - 2
-            Stinsert &= "Union  Select " & X_Tankhah & "," & Val(MSH.Rows(I).Cells(0).Value) & ",'" & Sql_Text(MSH.Rows(I).Cells(1).Value) & "','" & Sql_Text(MSH.Rows(I).Cells(2).Value) & "'," & Val(MSH.Rows(I).Cells(3).Value) & ""
+            Stinsert &= "Union All Select " & X_Tankhah & "," & Val(MSH.Rows(I).Cells(0).Value) & ",'" & Sql_Text(MSH.Rows(I).Cells(1).Value) & "','" & Sql_Text(MSH.Rows(I).Cells(2).Value) & "'," & Val(MSH.Rows(I).Cells(3).Value) & ""
         Next
-        ' Mid(..., 6) drops the leading "Union" from the first fragment, so "Union  Select 5,..."
-        ' becomes "  Select 5,...". UNION drops duplicate rows, so two identical lines are stored
-        ' once. With no rows before the last, no SELECT remains and the command returns False.
-        If Not E_Data.Sql_Command(Me, " Insert Into HS_Tankhah_Dtl(Code_TN,Code_H,Date_TND,Sharh_TND,Price_TND) " & Mid(Stinsert, 6), True, "", Nothing) Then Return False
+        ' Mid(..., 10) drops the leading "Union All" from the first fragment, so "Union All Select 5,..."
+        ' becomes " Select 5,...". UNION ALL keeps two identical lines as two. With no rows before
+        ' the last, no SELECT remains and the command returns False.
+        If Not E_Data.Sql_Command(Me, " Insert Into HS_Tankhah_Dtl(Code_TN,Code_H,Date_TND,Sharh_TND,Price_TND) " & Mid(Stinsert, 10), True, "", Nothing) Then Return False
         ' The scratch table is emptied only after every save step has succeeded.
         If Not E_Data.Sql_Command(Me, "Delete From " & xTmp_ST, True, "", Nothing) Then Return False
         Return True

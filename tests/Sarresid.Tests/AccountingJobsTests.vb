@@ -526,7 +526,8 @@ Public Class AccountingJobsTests
     End Function
 #End Region
 #Region "Petty cash, matching, sort and automatic vouchers (codes 72xx)"
-    ' Petty-cash sheet 7201 with two lines on accounts 7201 and 7203.
+    ' Petty-cash sheet 7201 with a line on account 7201 and two identical ones on 7203; a save that
+    ' fails after its lines were taken out leaves the sheet as it was.
     <Fact>
     Public Sub Petty_Cash_Sheet_Saves_Its_Lines()
         Open(False)
@@ -535,7 +536,7 @@ Public Class AccountingJobsTests
         T.Show()
         T.txtCode.Text = "7201" : T.txtName.Text = "تنخواه 7201"
         Dim G As Janus.Windows.GridEX.GridEX = T.MSH.Grid
-        For Each L As Object() In {New Object() {"7201", "خريد", 300}, New Object() {"7203", "كرايه", 200}}
+        For Each L As Object() In {New Object() {"7201", "خريد", 300}, New Object() {"7203", "كرايه", 200}, New Object() {"7203", "كرايه", 200}}
             Dim R As Integer = G.Rows.Count - 1
             For C As Integer = 0 To 3
                 G.CurrentCell = G.Rows(R).Cells(C)
@@ -548,12 +549,20 @@ Public Class AccountingJobsTests
         T.CmdSave.PerformClick()
         Assert.True(T.DialogResult = DialogResult.Yes, E_Error.Last_Message)
         T.Close()
-        Assert.Equal(500.0, Val(Scalar("Select Sum(Price_TND) From HS_Tankhah_Dtl Where Code_TN = 7201")))
-        Assert.Equal(200.0, Val(Scalar("Select Price_TND From HS_Tankhah_Dtl Where Code_TN = 7201 And Code_H = '7203'")))
+        Assert.Equal(700.0, Val(Scalar("Select Sum(Price_TND) From HS_Tankhah_Dtl Where Code_TN = 7201")))
+        Assert.Equal(400.0, Val(Scalar("Select Sum(Price_TND) From HS_Tankhah_Dtl Where Code_TN = 7201 And Code_H = '7203'")))
         T = New Frm_HS_Tankhah With {.TableCode = 7201}
         T.Show()
-        Assert.Equal(3, T.MSH.Grid.Rows.Count)
+        Assert.Equal(4, T.MSH.Grid.Rows.Count)
+        T.txtName.Text = "تنخواه خالي"
+        While T.MSH.Grid.Rows.Count > 1
+            T.MSH.Grid.Rows.RemoveAt(0)
+        End While
+        T.CmdSave.PerformClick()
+        Assert.False(T.DialogResult = DialogResult.Yes)
         T.CmdExit.PerformClick()
+        Assert.Equal(700.0, Val(Scalar("Select Sum(Price_TND) From HS_Tankhah_Dtl Where Code_TN = 7201")))
+        Assert.Equal("تنخواه 7201", Scalar("Select Sharh_TN From HS_Tankhah Where Code_TN = 7201") & "")
         Must_Run("Delete From HS_Tankhah Where Code_TN = 7201")
     End Sub
     ' Matching in the ledger of 7203 (vouchers 7202 and 7203: Dr 200, Cr 200). The ledger's window
