@@ -99,6 +99,10 @@ Public Class Frm_A_G_Kardex
       End Select
     End If
     If CHB_Mojody.Checked Then tx_Where_Moj &= " AND Sum(Num_V)-Sum(Num_S) Between " & Val(txtMojody1.Text) & " AND " & Val(txtMojody2.Text) & " "
+    ' The invoice criteria take the documents as the stock report does, and the stock range the
+    ' goods' stock in the warehouse.
+    If txt_Where_Hav & txt_Shobe <> "" Then txt_Where &= " AND Code_F In (Select Code_F From A_Faktor Where 1 = 1" & txt_Where_Hav & txt_Shobe & ")"
+    If tx_Where_Moj <> "" Then txt_Where &= " AND A_T_Kala.Code_K In (Select Code_K From A_Mojody_List Where Code_AN = " & Val(Z_S_Anbar1.z_ID) & " Group By Code_K Having 1 = 1" & tx_Where_Moj & ")"
 
     Dim t_SQL As String = ""
     t_SQL &= " Select Top 100 Percent ID_FF,Date_F,F.Code_AN,Code_F,A_T_Kala.Code_K,Num_F,Noe_FF,Noe_F,Kind,Noe,Sharh_F,Num_V,Num_S,Code_FF,XBGN,Price_V,Price_S,Name_K,Name_AN,BGM,Price_VR,Price_SR" & _

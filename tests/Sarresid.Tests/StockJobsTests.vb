@@ -364,15 +364,27 @@ Public Class StockJobsTests
     End Sub
 
     ' The kardex, from its menu and from the sale's line (TMI_RPT_Kartex): 10 in, 3 out, 7 left.
+    ' Ticking final invoices keeps both lines; rial invoices, or a stock range without 7, leave none.
     <Fact>
     Public Sub Kardex_Shows_The_Purchase_And_The_Sale()
         Seed()
-        Dim Kardex As New List(Of DataTable)
+        Dim Kardex As New List(Of DataTable), Filtered As New List(Of Integer)
         Menu(Of Frm_A_G_Kardex)(Mdi.Mt_A_G_Kardex, Sub(K)
                                                        K.Z_S_Kala1.z_ID = 5801 : K.Z_S_Anbar1.z_ID = 5801
                                                        On_Prv(Sub(P) Kardex.Add(P.Report))
                                                        K.CmdReport.PerformClick()
+                                                       K.CHB_NoeSanad.Checked = True
+                                                       For Each I As Integer In {0, 1}
+                                                           K.CMB_Noe.SelectedIndex = I
+                                                           On_Prv(Sub(P) Filtered.Add(P.Report.Rows.Count))
+                                                           K.CmdReport.PerformClick()
+                                                       Next
+                                                       K.CHB_NoeSanad.Checked = False
+                                                       K.CHB_Mojody.Checked = True : K.txtMojody1.Text = "8" : K.txtMojody2.Text = "100"
+                                                       On_Prv(Sub(P) Filtered.Add(P.Report.Rows.Count))
+                                                       K.CmdReport.PerformClick()
                                                    End Sub)
+        Assert.Equal({2, 0, 0}, Filtered)
         Edit_Sale(Sub(FE)
                       FE.DGW.CurrentCell = FE.DGW.Rows(0).Cells(1)
                       On_Prv(Sub(P) Kardex.Add(P.Report))
