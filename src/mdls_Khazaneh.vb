@@ -99,7 +99,7 @@ Module mdls_Khazaneh
             Exit Function
         Else
             Dim DS_HS_Sarfasl As New DataSet
-            If E_Data.Open_Data(Meform, DS_HS_Sarfasl, "Select Distinct Mobile_SF,SF_SMS_Noe,SF_SMS_Name,LName_SF + ' ' +  Fame_SF ,Company_SF,Bed + Bes,H_Sarfasl.Code_SF From H_Sarfasl Inner Join K_SSanad On K_SSanad.Code_SF = H_Sarfasl.Code_SF Where len(Mobile_SF) > 7 And  Mobile_SF <> '' And Code_KS = " & Code_KS) = True Then
+            If E_Data.Open_Data(Meform, DS_HS_Sarfasl, "Select Distinct Mobile_SF,SF_SMS_Noe,SF_SMS_Name,LName_SF + ' ' +  Fame_SF ,Company_SF,Bed + Bes,H_Sarfasl.Code_SF,(Select Sum(Bed) - Sum(Bes) From  dbo.HS_Sanad INNER JOIN dbo.HS_SSanad ON dbo.HS_Sanad.Code_S = dbo.HS_SSanad.Code_S Where HS_Sanad.BGN = 1 And HS_Sanad.BGM > 2 And HS_SSanad.Code_SF = H_Sarfasl.Code_SF) From H_Sarfasl Inner Join K_SSanad On K_SSanad.Code_SF = H_Sarfasl.Code_SF Where len(Mobile_SF) > 7 And  Mobile_SF <> '' And Code_KS = " & Code_KS) = True Then
                 With DS_HS_Sarfasl.Tables(0)
                     If .Rows.Count = 0 Then
                         Exit Function
@@ -115,6 +115,8 @@ Module mdls_Khazaneh
                             ' a credit of 0 gives 500000.
                             tmp_Price = CDbl(.Rows(i)(5).ToString)
                             Code_SF = CLng(.Rows(i)(6).ToString)
+                            ' The holder's balance, as the program's other messages take it.
+                            Mande = Val(ESH_Public.Null_Load(.Rows(i)(7)))
 
                             ' Holders whose SMS type is 0 or 3 get no message.
                             If Prs_sms = 0 Or Prs_sms = 3 Then Continue For

@@ -209,6 +209,36 @@ Public Class TreasuryJobsTests
         Dim Lines As New DataSet
         E_Data.Open_Data(Nothing, Lines, "Select Code_H From K_SSanad Where Is_Master = 0 And Code_KS = " & Val(Scalar("Select Code_KS From K_Naghd Where Code_KN = 6303") & "") & " Order By ID_KSS", Nothing, "DB")
         Assert.Equal({"6304", "6305", "6306"}, Lines.Tables("DB").Rows.Cast(Of DataRow).Select(Function(X) X(0) & ""))
+        ' A receipt from a person with a mobile and SMS kind 1 tells him his balance: 400000 by an
+        ' earlier final voucher (the receipt's own voucher is not final).
+        Must_Run("Delete From HS_Sanad Where Code_S = 6308")
+        Must_Run("Delete From H_Sarfasl Where Code_SF = 6308")
+        Must_Run("Insert Into HS_Sanad(Code_S,Date_S,Sharh_S,Code_User,BGN,BGM,Source,Level_U,ID_SYS) Values(6308,'" & Dore_S_Date & "','قبلي',1,1,10,90,1,1)")
+        Must_Run("Insert Into HS_SSanad(Code_S,Code_H,Code_SF,Sharh,Bed,Bes,Source,BGN) Values(6308,'6307',6308,'قبلي',400000,0,90,1)")
+        Must_Run("Insert Into H_Sarfasl (Code_SF,Name_SF,IS_SFM,LName_SF,Fame_SF,Mobile_SF,SF_SMS_Name,SF_SMS_Noe,Serial_SF) Values(6308,'شخص 6308',0,'علي','رضايي','09126308000','جناب آقای',1,'')")
+        Must_Run("Insert Into H_Sarfasl_H(Code_SF,Code_H,HL) Values(6308,'6307','6307_6308')")
+        Dim Could As Boolean = ESH_User.z_User.User_SMS
+        ESH_User.z_User.User_SMS = True
+        Try
+            Dim P As New Frm_K_Naghd
+            P.TableName = CStr(CInt(Z_SH.Ze_Noe_Main.zn_K_D_Naghd))
+            Show(P)
+            P.txtCode.Text = 6304 : P.Z_SH1.z_ID = 6301 : P.txt_Babat.Text = "آزمون" : P.z_Price1.z_Price = 150000
+            With_Dialog(Of Frm_K_Sabt_New)(Sub(X)
+                                               X.Z_Hesab1.z_ID = "6307" : X.Z_Sarfasl1.z_ID = 6308
+                                               X.CmdSave.PerformClick()
+                                           End Sub, Sub() P.Z_Multi1.CmdSNew_Click(P.Z_Multi1.CmdSNew, Nothing))
+            Save(P.CmdSave)
+            P.Close()
+        Finally
+            ESH_User.z_User.User_SMS = Could
+        End Try
+        Using F As New ESH.SMS.frm_SMS_Recive_List(Sarresid.My.MyProject.Forms.MdiMainForm.Z_SMS1, False, MDL_SMS_Set_List(1))
+            Dim T As DataTable = F.Controls.OfType(Of DataGridView).First.DataSource
+            Assert.Contains("مانده حساب شما 400000 ریال", T.Select("Mobile = '09126308000'", "ID Desc").First()("Matn") & "")
+        End Using
+        Must_Run("Delete From HS_Sanad Where Code_S = 6308")
+        Must_Run("Delete From H_Sarfasl_H Where Code_SF = 6308")
     End Sub
 #End Region
 
