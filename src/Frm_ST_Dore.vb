@@ -91,6 +91,8 @@ L0:
     End Sub
 
     Private Function S_Data() As Boolean
+        ' An error, such as a cancelled or failed file delete below, returns False.
+        On Error GoTo L0
         Dim Sql As String = ""
         Me.Cursor = Cursors.WaitCursor
 
@@ -112,8 +114,8 @@ L0:
             If My.Computer.FileSystem.DirectoryExists(_Patch) = False Then My.Computer.FileSystem.CreateDirectory(_Patch)
 
             ' Leftover data files at this path are deleted only after the user agrees; declining
-            ' returns False with nothing created. Both go to the Recycle Bin, and cancelling the
-            ' dialog throws.
+            ' returns False with nothing created. Both go to the Recycle Bin; cancelling the dialog,
+            ' or a missing log file, throws and returns False.
             If My.Computer.FileSystem.FileExists(_Patch & "\RENBEBEX_Maly_Data.MDF") = True Then
                 If E_Error.MDL_MsgBox("در مسير ايجاد دوره انتخابي فايلهاي بانك اطلاعاتي وجود دارند، آيا آنها حذف شوند؟", ESH.Error.ESH_Error.Noe_Msgbox.YesNo, Me.Text) <> MsgBoxResult.Yes Then Exit Function
                 My.Computer.FileSystem.DeleteFile(_Patch & "\RENBEBEX_Maly_Data.MDF", Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
@@ -147,14 +149,14 @@ L1:
             Case TextBox1.Name
                 TextBox2.Focus()
                 TextBox2.Text = "سال مالي " & TextBox1.Text
-                ' Maps the period code to a two-digit year for default dates: 7 gives 97, 390
-                ' gives 90, 1390 gives 90, so all yield 1397 or 1390, from 01/01 to 12/29.
+                ' Maps the period code to the year of the default dates: 7 gives 1397, 90 gives 1390,
+                ' 390 gives 1390, 401 gives 1401 and 1405 stays 1405, from 01/01 to 12/29.
                 Dim Tmp As Long = Val(TextBox1.Text)
                 If Tmp.ToString.Length = 1 Then Tmp = CLng("9" & Tmp.ToString)
-                If Tmp.ToString.Length = 3 Then Tmp = Mid(Tmp.ToString, 2)
-                If Tmp.ToString.Length = 4 Then Tmp = Mid(Tmp.ToString, 3)
-                Z_Date1.Text = "13" & Tmp & "/01/01"
-                Z_Date2.Text = "13" & Tmp & "/12/29"
+                If Tmp.ToString.Length = 3 Then Tmp += 1000
+                If Tmp.ToString.Length = 2 Then Tmp += 1300
+                Z_Date1.Text = Tmp & "/01/01"
+                Z_Date2.Text = Tmp & "/12/29"
             Case TextBox2.Name
                 Z_SH_Company.Focus()
             Case Z_SH_Company.Name

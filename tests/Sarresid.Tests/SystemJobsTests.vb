@@ -139,6 +139,27 @@ Public Class SystemJobsTests
         End Try
         Delete_From_List(Z_SH.Ze_Noe_Main.zn_ST_Dore, "Code_Dore", 8101)
         Assert.Equal(0, Count(ESH_SData, "Select Count(*) From E_Dore Where Code_Dore = 8101"))
+        ' Code 1405 proposes the year 1405; a data file left at the period's folder without its log
+        ' file, deleted when asked, stops the save with nothing stored.
+        Dim L As New Frm_ST_Dore
+        L.Show()
+        L.TextBox1.Text = 1405
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(L.TextBox1, {New KeyPressEventArgs(ChrW(13))})
+        Assert.Equal({"1405/01/01", "1405/12/29"}, {L.Z_Date1.Text, L.Z_Date2.Text})
+        L.TextBox1.Text = 8101 : L.Z_SH_Company.z_ID = 1
+        L.Z_Date1.Text = "1481/01/01" : L.Z_Date2.Text = "1481/12/29"
+        Dim Folder As String = ESH_SData.db_Patch & "\Maly\1\8101"
+        IO.Directory.CreateDirectory(Folder)
+        IO.File.WriteAllText(Folder & "\RENBEBEX_Maly_Data.MDF", "")
+        E_Error.Answer = MsgBoxResult.Yes
+        Try
+            L.CmdSave_Click(Nothing, Nothing)
+        Finally
+            E_Error.Answer = MsgBoxResult.Ok
+        End Try
+        Assert.NotEqual(DialogResult.Yes, L.DialogResult)
+        L.Close()
+        Assert.Equal(0, Count(ESH_SData, "Select Count(*) From E_Dore Where Code_Dore = 8101"))
     End Sub
 #End Region
 
